@@ -1,0 +1,54 @@
+Partial Class F_EXPORT_TOOL_V2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyListView As Control_ListView_heredado.MyListView
+    Friend WithEvents B_DESMARCAR_TODOS_TREE As System.Windows.Forms.Button
+    Friend WithEvents B_MARCAR_TODOS_TREE As System.Windows.Forms.Button
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox_personalizado As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents B_AÑADIR_caracter_personalizado As System.Windows.Forms.Button
+    Friend WithEvents T_caracter_personalizado As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents B_actualizar_nombres_guardado As System.Windows.Forms.Button
+    Friend WithEvents B_AÑADIR_PG_MODELO As System.Windows.Forms.Button
+    Friend WithEvents B_borrar_txt_guardado As System.Windows.Forms.Button
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents txtTextoQR As System.Windows.Forms.TextBox
+    Friend WithEvents C_VALORES_ESPECIALES As System.Windows.Forms.ComboBox
+    Friend WithEvents T_PG_MODELO As System.Windows.Forms.TextBox
+    Friend WithEvents T_VALORES_ESPECIALES As System.Windows.Forms.TextBox
+    Friend WithEvents B_AÑADIR_VALOR_ESPECIAL As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents C_PG_MODELO As System.Windows.Forms.ComboBox
+    Friend WithEvents B_AÑADIR_PP_MODELO As System.Windows.Forms.Button
+    Friend WithEvents T_PP_MODELO As System.Windows.Forms.TextBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents C_PP_MODELO As System.Windows.Forms.ComboBox
+    Friend WithEvents R_personalizado As System.Windows.Forms.RadioButton
+    Friend WithEvents R_guardado_plano_nombre_doc As System.Windows.Forms.RadioButton
+    Friend WithEvents R_guardado_plano_nombre_doc_hoja As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox_opciones_carpeta As System.Windows.Forms.GroupBox
+    Public WithEvents Check_incluir_subcarpetas As System.Windows.Forms.CheckBox
+    Friend WithEvents R_planos_carpeta As System.Windows.Forms.RadioButton
+    Friend WithEvents BrowseButton_carpeta As System.Windows.Forms.Button
+    Friend WithEvents T_ruta_ensamblaje As System.Windows.Forms.TextBox
+    Friend WithEvents R_piezas_carpeta As System.Windows.Forms.RadioButton
+    Friend WithEvents R_ensamblajes_y_piezas_carpetas As System.Windows.Forms.RadioButton
+    Friend WithEvents R_soloensamblaje_carpeta As System.Windows.Forms.RadioButton
+    Friend WithEvents R_seleccionar_carpeta As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox_modelo As System.Windows.Forms.GroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Check_planos As System.Windows.Forms.CheckBox
+    Friend WithEvents R_modelo_actual As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox_opciones As System.Windows.Forms.GroupBox
+    Public WithEvents Check_toolbox As System.Windows.Forms.CheckBox
+    Friend WithEvents R_todo As System.Windows.Forms.RadioButton
+    Friend WithEvents R_piezas As System.Windows.Forms.RadioButton
+    Friend WithEvents R_solo_sup As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents lInfo As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class SWTaskpaneHost_ZalvaRa
+    Inherits System.Windows.Forms.UserControl
+
+End Class
