@@ -1,0 +1,24 @@
+#!/usr/bin/env bash
+# Builds every part, stubs/ and tests (All.slnx), then runs all tests under Mono and Xvfb.
+# Extra arguments go to the xunit console runner (for instance: -namespace Tests.Licence).
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build All.slnx -nologo -v q -clp:ErrorsOnly
+export MONO_IOMAP=all
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+out=$(mktemp)
+set +e
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$out"
+rc=${PIPESTATUS[0]}
+set -e
+# The closing line: N passed, N failed (from the runner's summary).
+python3 - "$out" <<'PY'
+import re, sys
+t = open(sys.argv[1], errors="replace").read()
+m = re.findall(r"Total: (\d+), Errors: (\d+), Failed: (\d+), Skipped: (\d+)", t)
+total, errors, failed, skipped = (int(x) for x in (m[-1] if m else (0, 0, 0, 0)))
+print(f"{total - errors - failed - skipped} passed, {failed + errors} failed, {skipped} skipped")
+PY
+rm -f "$out"
+exit $rc
