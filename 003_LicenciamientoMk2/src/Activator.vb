@@ -132,6 +132,15 @@ Public Class Activator
 
     End Sub
 
+    Private Sub beginTrialLicense()
+        ' The server answers the trial request; on success the calling form is told the license is on.
+        Dim dao As New LicenseDAO(licensorVersion)
+        If dao.requestForTrial(appId, activationController.getFingerPrintWrapper(appId), Me.TextBox3.Text, Me.T_mail.Text, Me.TextBox1.Text, Me.clientNIF.Text, graceDays) Then
+            actForm.returnLicenseStatus(True)
+        End If
+        ProgressBar.Visible = False
+    End Sub
+
     Public Sub disableLicense()
         ' The local license key is deleted only after the deactivation request succeeds. The
         ' calling form is then told the license is off.

@@ -1,0 +1,25 @@
+' The add-in's own user settings (My.Settings): only the members its files use.
+Namespace My
+
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleName()> _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.Zalvara.My.MySettings
+            Get
+                Return Global.Zalvara.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
