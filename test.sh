@@ -3,6 +3,13 @@
 # Extra arguments go to the xunit console runner (for instance: -namespace Tests.Licence).
 set -euo pipefail
 cd "$(dirname "$0")"
+# FTP server for the FileBox QR tests: pure-ftpd on 127.0.0.1:21, user zalvara / zalvara, files under /tmp/zalvara-ftp/root.
+if ! (exec 3<>/dev/tcp/127.0.0.1/21) 2>/dev/null; then
+  d=/tmp/zalvara-ftp; mkdir -p $d/root; chown nobody:nogroup $d/root; rm -f $d/passwd $d/passwd.pdb
+  printf 'zalvara\nzalvara\n' | pure-pw useradd zalvara -u nobody -g nogroup -d $d/root -f $d/passwd -m -F $d/passwd.pdb >/dev/null
+  pure-ftpd -B -S 127.0.0.1,21 -l puredb:$d/passwd.pdb -E -u 1 -p 30000:30100
+  sleep 1
+fi
 dotnet build All.slnx -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
