@@ -12,6 +12,46 @@ Namespace My
             End Get
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property Domain_ftp() As String
+            Get
+                Return CType(Me("Domain_ftp"), String)
+            End Get
+            Set(value As String)
+                Me("Domain_ftp") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property Host_ftp() As String
+            Get
+                Return CType(Me("Host_ftp"), String)
+            End Get
+            Set(value As String)
+                Me("Host_ftp") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property user_ftp() As String
+            Get
+                Return CType(Me("user_ftp"), String)
+            End Get
+            Set(value As String)
+                Me("user_ftp") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property Pass_ftp() As String
+            Get
+                Return CType(Me("Pass_ftp"), String)
+            End Get
+            Set(value As String)
+                Me("Pass_ftp") = value
+            End Set
+        End Property
+
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleName()> _
