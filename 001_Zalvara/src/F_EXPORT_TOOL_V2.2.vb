@@ -210,14 +210,14 @@ salir:
 
                     ' Here the sheet name is appended when the option is checked: A.slddrw with
                     ' sheet S gives A-S.
-                    If R_guardado_plano_nombre_doc.Checked Then
+                    If Not R_guardado_plano_nombre_doc.Checked Then
                         Filename = Path.GetFileNameWithoutExtension(ruta_planos(i))
                         Item.SubItems.Add(Filename & "-" & nombre_hoja_plano(i))
                     Else
                         Filename = Path.GetFileNameWithoutExtension(ruta_planos(i))
                         Item.SubItems.Add(Filename)
                     End If
-
+                    Item.SubItems.Add(ruta_planos(i))
 
                     Try
 
@@ -290,6 +290,7 @@ salir:
             ' DocumentName case strips the folder and extension again.
             Filename = swmodel.GetPathName ' Obtener pathname de archivo principal
             thisConfig = swmodel.GetActiveConfiguration ' Obtenr configuracion active de pieza principal
+            configname = thisConfig.Name
 
 
             Select Case thisConfig.BOMPartNoSource  'variable part number element item A1 con property

@@ -23,6 +23,7 @@ Partial Public Class F_EXPORT_TOOL_V2
     ''' failures are swallowed.
     ''' </summary>
     Public Sub exportar(ByVal worker As BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim tipo_de_documento As String 'el de iniciar se queda
         If worker.CancellationPending Then
             e.Cancel = True
         Else
@@ -139,9 +140,12 @@ EXPORTAR_PDF:
                     Dim swDraw As DrawingDoc
                     ' The PDF section treats swmodel as a drawing. If the cast throws, the outer
                     ' Try ends the export of the remaining formats.
+                    If swmodel.GetType = 3 Then
                     swDraw = swmodel
                     dims = swDraw.GetSheetNames
                     dims = swDraw.GetSheetNames
+                    If hojas_mismo_archivo Then swex.SetSheets(swExportDataSheetsToExport_e.swExportData_ExportAllSheets, Nothing) Else swex.SetSheets(swExportDataSheetsToExport_e.swExportData_ExportSpecifiedSheets, ObjectArrayToDispatchWrapperArray({swDraw.GetCurrentSheet}))
+                    End If
 
                     Try
                         If File.Exists(sPathName) Then

@@ -45,7 +45,7 @@ Partial Public Class F_EXPORT_TOOL_V2
     Private sin_doc_activo_inicial As Boolean 'carga el formulario cuando se ha lanzado la aplicación por que no hay doc inicial
 
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         inicial = True
         TextBoxLvItem = New TextBox With {.Visible = True}
 
@@ -94,7 +94,7 @@ Partial Public Class F_EXPORT_TOOL_V2
     End Sub
     Public Sub leer_ruta_propiedades()
         C_PG_MODELO.Items.Clear()
-        C_PG_MODELO.Items.Clear()
+        C_PP_MODELO.Items.Clear()
         Try
             Dim vasd As Object
             vasd = swApp2.GetUserPreferenceStringValue(25)
