@@ -32,8 +32,17 @@ Public Module Variables_Globales
     Public boolstatus, boolOK, CANCELAR As Boolean
     Public retval, vPropNames As Object
     ' Task pane: licence and registry keys, server and versions, options.
-    Public KeyPath, CLAVE, CLAVE_licencia, SERVER_NAME, appId, user_id, password, MENSAJE_ES, valor_actual_combo_cambiar_vistas As String
-    Public list_combo_cambiar_vistas, version_instalada, version_servidor, version_servidor_WEB, version_licenciamiento_WEB, licensorVersion As Integer
+    Public SERVER_NAME, user_id, password, MENSAJE_ES, valor_actual_combo_cambiar_vistas As String
+    Public version_servidor, version_servidor_WEB, version_licenciamiento_WEB As Integer
+    ' The add-in's licence id and installed versions (as the licence dialog knows them); the registry key whose
+    ' values CLAVE (customer code) and CLAVE_licencia (that customer's key) open the pane's feature tabs.
+    Public appId As String = "zalvara"
+    Public version_instalada As Integer = 4
+    Public licensorVersion As Integer = 3
+    Public KeyPath As String = "HKEY_CURRENT_USER\Software\ZalvaRa"
+    Public CLAVE As String = "id_cliente"
+    Public CLAVE_licencia As String = "clave_licencia"
+    Public list_combo_cambiar_vistas As Integer = 2
     Public buscar_plano_con_SubDir, buscar_plano_con_SubDir_imprimir, all_docs_open, licencia_activada As Boolean
     ' Forms of the add-in kept open between calls (their classes live in the add-in).
     Public form_lista_planos, form_asignar_masa, OBJETO_ADDIN As Object
@@ -51,6 +60,21 @@ Public Module Variables_Globales
     ' Opening drawings from a folder.
     Public directorio, Filtro, plano_a_comprobar, ref_conf, FULLNAME_REFERENCIA, configuracion_ref_doc_abierto As String
     Public IgnorarError, añadir_plano_a_listado As Boolean
+
+    ''' <summary>True when the registry value path\valueName holds code (a customer code or its key).</summary>
+    Public Function leer_regedit(ByVal path As String, ByVal valueName As String, ByVal code As String) As Boolean
+        Return leer_regedit_id_cliente(path, valueName) = code
+    End Function
+
+    ''' <summary>The registry value path\valueName as text ("" when missing).</summary>
+    Public Function leer_regedit_id_cliente(ByVal path As String, ByVal valueName As String) As String
+        Return CStr(Microsoft.Win32.Registry.GetValue(path, valueName, ""))
+    End Function
+
+    ''' <summary>0-based position of the last subcadena in s (-1 when absent).</summary>
+    Public Function LastIndexOf(ByVal s As String, ByVal subcadena As String) As Integer
+        Return s.LastIndexOf(subcadena)
+    End Function
 
     ''' <summary>Reads the excluded folders, one per line, into datos_RUTAS (empty when the file is missing).</summary>
     Public Sub leer_rutas(ByVal source As String)
