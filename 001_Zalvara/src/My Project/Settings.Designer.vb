@@ -52,6 +52,36 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property conSubDir() As Boolean
+            Get
+                Return CType(Me("conSubDir"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("conSubDir") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property conSubDir_print() As Boolean
+            Get
+                Return CType(Me("conSubDir_print"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("conSubDir_print") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property alldocs() As Boolean
+            Get
+                Return CType(Me("alldocs"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("alldocs") = value
+            End Set
+        End Property
+
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleName()> _
