@@ -557,6 +557,7 @@ Class Ftp
         upload_fichero_model = True
         Try
             Dim fname As String = origen.Substring(origen.LastIndexOf("\"c) + 1)
+            If file_ftp_name <> "" Then fname = file_ftp_name
             Using fs As System.IO.Stream = clienteFtp.OpenWrite((destino & fname))
                 Try
                     Dim readCount As Integer = 0
@@ -586,6 +587,13 @@ Class Ftp
 
         Return upload_fichero_model
     End Function
+
+    ''' <summary>
+    ''' Deletes the remote file, or the folder and all it holds when ruta ends in "/".
+    ''' </summary>
+    Public Sub borrar(ByVal ruta As String)
+        If ruta.EndsWith("/") Then clienteFtp.DeleteDirectory(ruta, True) Else clienteFtp.DeleteFile(ruta)
+    End Sub
 
     ''' <summary>
     ''' Always returns True. A failure throws to the caller instead.
