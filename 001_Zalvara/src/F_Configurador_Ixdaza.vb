@@ -67,7 +67,8 @@ Partial Friend Class F_Configurador_Ixdaza
     ''' Declared WithEvents so the BindingSource's own events, such as position changes, can be
     ''' handled with Handles clauses.
     ''' </summary>
-    Private WithEvents bs As BindingSource 'variable para relacionar información con la datagrid
+    ' bs is built once, as the fuller New BindingSource in .2.vb.
+    'Private WithEvents bs As BindingSource 'variable para relacionar información con la datagrid
 
     ''' <summary>
     ''' This field has the same name as its type. Writing the type fully qualified, as here and

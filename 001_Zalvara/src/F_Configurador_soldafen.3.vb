@@ -9,7 +9,9 @@ Partial Public Class F_Configurador_soldafen
     Inherits System.Windows.Forms.Form
 
 #Region "declaraciones"
-    Private WithEvents bs As BindingSource
+    ' bs is built once, as the fuller New BindingSource in .2.vb.
+    'Private WithEvents bs As BindingSource
+    Private nombre_tabla As String
 #End Region
 
 #Region "Cargar formulario"

@@ -82,6 +82,26 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("C:\SOLDAFEN\BIBLIOTECA CAD\PUERTAS\")> _
+        Public Property Ruta_biblio_KV() As String
+            Get
+                Return CType(Me("Ruta_biblio_KV"), String)
+            End Get
+            Set(value As String)
+                Me("Ruta_biblio_KV") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("C:\SOLDAFEN\PROYECTOS\")> _
+        Public Property Ruta_referencias_KV() As String
+            Get
+                Return CType(Me("Ruta_referencias_KV"), String)
+            End Get
+            Set(value As String)
+                Me("Ruta_referencias_KV") = value
+            End Set
+        End Property
+
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleName()> _
