@@ -342,7 +342,7 @@ Partial Public Class F_Filebox_QR
 
     End Sub
 
-    Private Sub actualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub actualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actualizar.Click
 
         Try
             If Me.filesystem_local.SelectedNode IsNot Nothing Then Me.fs_local.actualizar(Me.filesystem_local.SelectedNode)
@@ -354,7 +354,7 @@ Partial Public Class F_Filebox_QR
 
     End Sub
 
-    Private Sub Check_FTP_Appli_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Check_FTP_Appli_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Check_FTP_Appli.CheckedChanged
         Try
 
             If Me.Check_FTP_Appli.Checked = True Then
@@ -482,7 +482,7 @@ Partial Public Class F_Filebox_QR
 
     End Sub
 
-    Private Sub B_Conect_ftp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_Conect_ftp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Conect_ftp.Click
 
         conectar_ftp()
 

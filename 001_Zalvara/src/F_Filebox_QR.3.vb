@@ -18,8 +18,8 @@ Partial Public Class F_Filebox_QR
     Private ruta_destino As String
 
     ' Codificación QR
-    Private colorFondoQR As Integer
-    Private colorQR As Integer
+    Private colorFondoQR As Integer = Color.White.ToArgb()
+    Private colorQR As Integer = Color.Black.ToArgb()
 
     Friend WithEvents opForzarUTF As System.Windows.Forms.CheckBox
     Friend WithEvents txtEscalaPixel As System.Windows.Forms.MaskedTextBox
@@ -80,7 +80,7 @@ Partial Public Class F_Filebox_QR
 
             folderName = folderName & vbCrLf & "________________________________________"
 
-            Return folderName
+            Debug.Print(folderName)
 
         Catch ex As Exception
             respuesta = swApp.SendMsgToUser2(ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
@@ -89,11 +89,11 @@ Partial Public Class F_Filebox_QR
         Return prop_value
     End Function
 
-    Private Sub C_VALORES_ESPECIALES_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub C_VALORES_ESPECIALES_SelectedIndexChanged(sender As Object, e As EventArgs) Handles C_VALORES_ESPECIALES.SelectedIndexChanged
 
     End Sub
 
-    Private Sub C_VALORES_ESPECIALES_SelectedValueChanged(sender As Object, e As EventArgs)
+    Private Sub C_VALORES_ESPECIALES_SelectedValueChanged(sender As Object, e As EventArgs) Handles C_VALORES_ESPECIALES.SelectedValueChanged
         Try
 
             Select Case C_CAMPOS.Text
@@ -143,7 +143,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub B_AÑADIR_VALOR_ESPECIAL_Click(sender As Object, e As EventArgs)
+    Private Sub B_AÑADIR_VALOR_ESPECIAL_Click(sender As Object, e As EventArgs) Handles B_AÑADIR_VALOR_ESPECIAL.Click
 
         Try
             ' Appends rather than replaces, so each click adds the value again.

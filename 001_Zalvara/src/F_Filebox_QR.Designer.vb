@@ -1,6 +1,25 @@
 Partial Class F_Filebox_QR
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
     'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
     'Se puede modificar usando el Diseñador de Windows Forms.  
     'No lo modifique con el editor de código.
@@ -1046,5 +1065,43 @@ Partial Class F_Filebox_QR
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents pColorQR As System.Windows.Forms.Panel
+    Friend WithEvents pColorFondo As System.Windows.Forms.Panel
+    Friend WithEvents btColorQR As System.Windows.Forms.Button
+    Friend WithEvents btColorFondo As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents T_modelo_Actual As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents B_act_modelo As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents btGuardarQR As System.Windows.Forms.Button
+    Friend WithEvents btImprimirQR As System.Windows.Forms.Button
+    Friend WithEvents B_upload_model As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents B_Conect_ftp As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox_FILE_EXPLORER As System.Windows.Forms.GroupBox
+    Friend WithEvents filesystems As System.Windows.Forms.Panel
+    Friend WithEvents B_new_folder_ftp As System.Windows.Forms.Button
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents b_upload As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox_FTP_FILE As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox_LOCAL_FILE As System.Windows.Forms.GroupBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents B_AÑADIR_VALOR_ESPECIAL As System.Windows.Forms.Button
 
 End Class

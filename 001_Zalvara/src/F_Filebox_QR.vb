@@ -34,7 +34,7 @@ Partial Public Class F_Filebox_QR
     Friend WithEvents B_copy As System.Windows.Forms.Button
     Private WithEvents B_borrar_url_qr As System.Windows.Forms.Button
 
-    Private Sub F_Filebox_QR_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub F_Filebox_QR_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         txtEscalaPixel.Text = "4"
         b_download.Enabled = False
@@ -128,7 +128,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub contenedor_Resize(sender As Object, e As System.EventArgs)
+    Private Sub contenedor_Resize(sender As Object, e As System.EventArgs) Handles contenedor.Resize
         Try
             filesystems.Height = contenedor.Height - 20
             Dim unidosdcompo As Double
@@ -144,7 +144,7 @@ Partial Public Class F_Filebox_QR
 
 #Region "Drag and Drop"
 
-    Private Sub filesystem_BeforeExpand(sender As Object, e As System.Windows.Forms.TreeViewCancelEventArgs)
+    Private Sub filesystem_BeforeExpand(sender As Object, e As System.Windows.Forms.TreeViewCancelEventArgs) Handles filesystem_local.BeforeExpand, filesystem_remoto.BeforeExpand
         Try
             Dim appTree As TreeView = CType(sender, TreeView)
             ' Children are loaded when a node expands, using the helper chosen by control name.
@@ -158,7 +158,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub itemDrag(sender As Object, e As System.Windows.Forms.ItemDragEventArgs)
+    Private Sub itemDrag(sender As Object, e As System.Windows.Forms.ItemDragEventArgs) Handles filesystem_local.ItemDrag, filesystem_remoto.ItemDrag
         Try
 
             ' itemDrag drags the tree's SelectedNode rather than the item in the event args, so
@@ -190,7 +190,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub seleccionarItem(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub seleccionarItem(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles filesystem_local.MouseDown, filesystem_remoto.MouseDown
 
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -208,7 +208,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub dragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub dragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles filesystem_local.DragEnter, filesystem_remoto.DragEnter
         Try
             ' This accepts whatever the source offered, which is Copy only from itemDrag.
             e.Effect = e.AllowedEffect
@@ -217,7 +217,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub dragOver(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub dragOver(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles filesystem_local.DragOver, filesystem_remoto.DragOver
         Try
             ' Focus on the targeted TreeView
             Dim appTree As TreeView = CType(sender, TreeView)
@@ -235,7 +235,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub dragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub dragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles filesystem_local.DragDrop, filesystem_remoto.DragDrop
         Try
             Dim appTree As TreeView = CType(sender, TreeView)
 
@@ -266,7 +266,7 @@ Partial Public Class F_Filebox_QR
 #End Region
 
 #Region "Upload Download"
-    Private Sub b_downupload(sender As Object, e As System.EventArgs)
+    Private Sub b_downupload(sender As Object, e As System.EventArgs) Handles b_upload.Click, b_download.Click
         Try
             Dim appbutton As Button = CType(sender, Button)
             ' The button name picks the direction, so renaming a button makes it do nothing.

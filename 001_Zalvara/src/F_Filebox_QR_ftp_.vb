@@ -18,11 +18,11 @@ Partial Public Class F_Filebox_QR
     Dim swmodel_file_name_temp As String
     Dim swExportPDFData As SolidWorks.Interop.sldworks.ExportPdfData
 
-    Private Property actualizar As System.Windows.Forms.Button
+    ' actualizar: the Button declared in F_Filebox_QR.2.vb
     Friend WithEvents t_path_ftp_REMOTO As System.Windows.Forms.TextBox
     Friend WithEvents t_path_ftp_local As System.Windows.Forms.TextBox
 
-    Private Sub B_upload_model_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_upload_model_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_upload_model.Click
 
         Try
             If Not comprobar_conexion_ftp() Then
@@ -278,6 +278,7 @@ Partial Public Class F_Filebox_QR
                         Try
                             formulario_html = New F_HTML
                             formulario_html.ShowDialog()
+                            swmodel_file_name_temp = RUTA_HTML_MODELO_FINAL 'F_HTML lo graba junto al modelo
                         Catch ex As Exception
                             respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message,
                                    swMessageBoxIcon_e.swMbWarning,
@@ -472,7 +473,7 @@ Partial Public Class F_Filebox_QR
     End Sub
 
     '''''funciones relacionadas con el FTP''''''''''''''''''
-    Private Sub filesystem_remoto_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
+    Private Sub filesystem_remoto_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles filesystem_remoto.AfterSelect
 
         '' AÑADIDO ''
         '' Obdetener la ruta del FTP del archivo remoto seleccionado
@@ -510,7 +511,7 @@ Partial Public Class F_Filebox_QR
         End Try
     End Sub
 
-    Private Sub filesystem_local_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
+    Private Sub filesystem_local_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles filesystem_local.AfterSelect
 
         Select Case R_Active_model.Checked
             Case False
@@ -553,7 +554,7 @@ Partial Public Class F_Filebox_QR
         crear_ruta_destino()
     End Sub
 
-    Private Sub B_ERASE_TXT_QR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_ERASE_TXT_QR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_borrar_url_qr.Click
         txtTextoQR.Clear()
         crear_ruta_destino()
     End Sub
@@ -568,7 +569,7 @@ Partial Public Class F_Filebox_QR
 
     End Sub
 
-    Private Sub B_new_folder_ftp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_new_folder_ftp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_new_folder_ftp.Click
 
         If Not comprobar_conexion_ftp() Then
             Me.Focus()
@@ -614,7 +615,7 @@ Partial Public Class F_Filebox_QR
                 'Si crea la carpeta actualizo el TreeView FTP
                 Try
                     'actualizo el treeview
-                    ftp.actualizar(filesystem_remoto.SelectedNode.Parent)
+                    ftp.actualizar(filesystem_remoto.SelectedNode)
                     respuesta = swApp.SendMsgToUser2("Creada " & nueva_carpeta,
                                               swMessageBoxIcon_e.swMbInformation,
                                               swMessageBoxBtn_e.swMbOk)
@@ -649,6 +650,52 @@ Partial Public Class F_Filebox_QR
 
         End Try
 
+    End Sub
+
+    'EDITO el HTML: le añado las capturas del modelo (imágenes <numero>*.jpg/.png junto al HTML)
+    Private Sub EDITAR_HTML(ByVal numero As String)
+        Dim html As String = File.ReadAllText(RUTA_HTML_MODELO_FINAL)
+        Dim imagenes As String = ""
+        For Each img As String In Directory.GetFiles(GetDirectoryName(RUTA_HTML_MODELO_FINAL), numero & "*")
+            If GetExtension(img).ToLower = ".jpg" Or GetExtension(img).ToLower = ".png" Then imagenes &= "<img src=""" & GetFileName(img) & """>" & vbCrLf
+        Next
+        If imagenes <> "" Then File.WriteAllText(RUTA_HTML_MODELO_FINAL, html.Replace("</body>", imagenes & "</body>"))
+    End Sub
+
+    Private Sub B_copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_copy.Click
+        If txtTextoQR.Text <> "" Then Clipboard.SetText(txtTextoQR.Text)
+    End Sub
+
+    Private Sub Menu_ftp_remoto_Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_ftp_remoto_Download.Click
+        downupload("download")
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+        downupload("upload")
+    End Sub
+
+    Private Sub R_Active_model_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles R_Active_model.CheckedChanged, r_pc_file.CheckedChanged
+        b_upload.Enabled = r_pc_file.Checked
+        crear_ruta_destino()
+    End Sub
+
+    'Borra el fichero o la carpeta remota seleccionada (nunca la raíz, ni en FileBoxQR la carpeta del cliente)
+    Private Sub B_delete_file_ftp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_delete_file_ftp.Click, Menu_ftp_remoto_Delete.Click
+        If Not comprobar_conexion_ftp() Then Exit Sub
+        Dim nodo As TreeNode = filesystem_remoto.SelectedNode
+        If nodo Is Nothing OrElse nodo.Parent Is Nothing OrElse (Check_FTP_Appli.Checked AndAlso nodo.Tag.ToString.TrimEnd("/"c) = "/FileboxQr-" & id_cliente) Then
+            respuesta = swApp.SendMsgToUser2("No se puede borrar el elemento seleccionado", swMessageBoxIcon_e.swMbStop, swMessageBoxBtn_e.swMbOk)
+            Exit Sub
+        End If
+        respuesta = swApp.SendMsgToUser2("¿Desea borrar " & nodo.Tag.ToString & "?", swMessageBoxIcon_e.swMbQuestion, swMessageBoxBtn_e.swMbYesNo)
+        If respuesta <> swMessageBoxResult_e.swMbHitYes Then Exit Sub
+        Try
+            ftp.borrar(nodo.Tag.ToString)
+            ftp.actualizar(nodo.Parent)
+            calcular_cuota_ftp_zalvara()
+        Catch ex As Exception
+            respuesta = swApp.SendMsgToUser2(ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
+        End Try
     End Sub
 
 End Class
