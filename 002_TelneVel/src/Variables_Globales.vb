@@ -8,6 +8,18 @@ Public Module Variables_Globales
     Public id_cliente As String = ""
     Public bret As Boolean
 
+    ' The CAD host and the documents being worked on.
+    Public swApp, swapp2 As SolidWorks.Interop.sldworks.SldWorks
+    Public swmodel, swmodel_inicial, modelo_inicial As SolidWorks.Interop.sldworks.ModelDoc2
+    Public swassy As SolidWorks.Interop.sldworks.AssemblyDoc
+    Public swComp As SolidWorks.Interop.sldworks.Component2
+    Public swConfig, thisConfig, swconfigpadre As SolidWorks.Interop.sldworks.Configuration
+    Public swCustPropMgr As SolidWorks.Interop.sldworks.CustomPropertyManager
+    Public swDraw As SolidWorks.Interop.sldworks.DrawingDoc
+    Public swView As SolidWorks.Interop.sldworks.View
+    Public swSheet As SolidWorks.Interop.sldworks.Sheet
+    Public swMass As SolidWorks.Interop.sldworks.MassProperty
+
     ' Paths and names of the document being worked on.
     Public fullname, filelocation, filenamewithext, Filename, Extension, configname As String
     Public ruta_archivo_principal, ruta_modelo_Actual, RUTA_HTML_MODELO_FINAL, numero_de_plano, TITLE As String
