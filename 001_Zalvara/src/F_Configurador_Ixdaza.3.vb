@@ -79,7 +79,7 @@ Partial Friend Class F_Configurador_Ixdaza
                 ' Values come back sorted ascending as text, so after reversing, the first entry
                 ' is the last in that order.
                 Array.Reverse(Lista_valores)
-                nombre_oferta = Lista_valores(0) + 1
+                nombre_oferta = Lista_valores.Max(Function(x) CInt(x)) + 1 ' the highest id, not the last in text order
                 Dim str_nombre_oferta As String = Convert.ToString(nombre_oferta)
                 Dim numero_digitos = Len(str_nombre_oferta)
                 ' Pads to seven characters, for example 42 gives "42" (2 digits) and "I000042".

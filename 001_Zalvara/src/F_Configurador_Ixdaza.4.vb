@@ -308,6 +308,7 @@ Partial Class F_Configurador_Ixdaza
 
             ' The grid receives the new rows through the binding source, not through dv.
             bstemp.DataSource = Table
+            dv.DataSource = Nothing : dv.DataSource = bstemp ' Mono's grid takes the new table only when bound again
             dv.Refresh()
             bEdit = False
 

@@ -54,6 +54,8 @@ Partial Class F_Configurador_Ixdaza
         CONF_MODELO = espesor
 
         'eventualmente se buscara la configuracion para el espesor del modelo a abrir
+        ruta_ENSAMBLAJE_GENERAR = C_FAMILIA.Text & "\" ' never set before: the family's folder and assembly of the library
+        NOMBRE_ENSAMBLAJE_GENERAR = C_FAMILIA.Text & ".SLDASM"
         RUTA_MODELO_GENERAR = ruta_biblioteca & ruta_ENSAMBLAJE_GENERAR & espesor & "\" & NOMBRE_ENSAMBLAJE_GENERAR
 
         'se comprueba si existe el modelo base, si, se abre, no se abre, se indica y se sale 
@@ -170,7 +172,7 @@ Partial Class F_Configurador_Ixdaza
         Catch ex As Exception
 
         End Try
-
+        If App Is Nothing Then App = CreateObject("Excel.Application") ' GetObject(, ...) fails under Mono: the running one
         Try
             ' The sheet must be unprotected before cells can be written. An error here is ignored,
             ' so an unprotected sheet also works.

@@ -45,6 +45,7 @@ Partial Public Class F_Configurador_soldafen
             SqlDataAdapter.Fill(DataTable)
             bstemp.DataSource = DataTable
             With dv
+                .DataSource = Nothing : .DataSource = bstemp ' Mono's grid takes the new table only when bound again
                 .Refresh()
             End With
             bEdit = False
@@ -358,7 +359,7 @@ Partial Public Class F_Configurador_soldafen
         columna_a_buscar6 = "Acabado"
         valor_a_buscar6 = C_VARIANTE_KV.Text
         If C_ACABADO_KV.Text <> "" Then
-            concurrencia = 6
+            concurrencia = concurrencia ' was 6, which no Case serves: the finish is no column of V_MODELOS2, the level stays
         End If
         columna_a_buscar5 = "Mano"
         valor_a_buscar5 = mano

@@ -1,0 +1,117 @@
+Imports Xunit
+Imports Zalvara
+
+Namespace Sql
+    ' The SOLDAFEN configurator against the SQL Server stand-in with the rows of data/Sql/soldafen.sql.
+    ' The form is taken as the pane's B_CONFIGURADOR_SOLDAFEN takes it (Soldafen.form_Configurador_Soldafen),
+    ' with its server setting pointed at the stand-in.
+    Public Class SoldafenTests
+        Implements IDisposable
+
+        Private ReadOnly f As F_Configurador_soldafen
+
+        Public Sub New()
+            LoadRows("SOLDAFEN", "soldafen.sql")
+            swapp2 = New SolidWorks.Interop.sldworks.SldWorks()
+            If Soldafen.form_Configurador_Soldafen Is Nothing OrElse Soldafen.form_Configurador_Soldafen.IsDisposed Then Soldafen.form_Configurador_Soldafen = New F_Configurador_soldafen
+            f = Soldafen.form_Configurador_Soldafen
+            PointAtStandIn(f)
+            f.Show()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            f.Close()
+        End Sub
+
+        Private Function Combo(name As String) As ComboBox
+            Return Ctl(Of ComboBox)(f, name)
+        End Function
+
+        Private Function GridRows() As DataRowCollection
+            Return CType(CType(Ctl(Of DataGridView)(f, "DataGridView1").DataSource, BindingSource).DataSource, DataTable).Rows
+        End Function
+
+        <Fact>
+        Public Sub ConnectListsDatabasesAndTablesAndShowsATable()
+            Ctl(Of Control)(f, "cmbServidores").Text = Server
+            Ctl(Of TextBox)(f, "T_user_name").Text = User
+            Ctl(Of TextBox)(f, "T_password").Text = Password
+            Ctl(Of Button)(f, "B_Conectar").PerformClick()
+            Assert.Equal("Connect", Ctl(Of Label)(f, "L_Estado").Text)
+            Assert.Contains("SOLDAFEN", Items(Combo("listaBasesDatos")))
+            Assert.Contains("V_MODELOS2", Items(Combo("Lista_Tablas")))
+            Combo("Lista_Tablas").SelectedItem = "CLIENTES"
+            Assert.Equal({"ACME", "BETA"}, GridRows().Cast(Of DataRow).Select(Function(r) CStr(r("Cliente"))).ToArray())
+        End Sub
+
+        <Fact>
+        Public Sub LoadFillsTheCombosAndTheCascadeNarrowsTheCodes()
+            Assert.Equal({"BATIENTE", "CORREDERA"}, Items(Combo("C_TIPO_KV")))
+            Assert.Equal({"ACME", "BETA"}, Items(Combo("C_CLIENTE")))
+            Assert.Equal({"P100"}, Items(Combo("C_PEDIDO")))
+            Combo("C_TIPO_KV").SelectedItem = "CORREDERA"
+            Combo("C_TIPO_KV").SelectedItem = "BATIENTE"
+            Assert.Equal({"PHB", "SH"}, Items(Combo("C_FAMILIA_KV")))
+            Assert.Equal({"PHB10K1D", "SH40AD", "SH60AD"}, Items(Combo("C_CODIGO_KV")))
+            Combo("C_FAMILIA_KV").SelectedItem = "SH"
+            Assert.Equal({"40", "60"}, Items(Combo("C_ESPESOR_KV")))
+            Assert.Equal({"A"}, Items(Combo("C_VARIANTE_KV")))
+            Combo("C_ESPESOR_KV").SelectedItem = "60"
+            Assert.Equal({"SH60AD"}, Items(Combo("C_CODIGO_KV")))
+            Ctl(Of RadioButton)(f, "OptionButtonMI").Checked = True
+            Assert.Empty(Items(Combo("C_CODIGO_KV")))
+        End Sub
+
+        <Fact>
+        Public Sub PickingACodeFillsTheCombosTheTemplateAndFindsItsQuotes()
+            Combo("C_CODIGO_KV").SelectedItem = "SH40AD"
+            Assert.Equal("BATIENTE", Combo("C_TIPO_KV").Text)
+            Assert.Equal("SH", Combo("C_FAMILIA_KV").Text)
+            Assert.Equal("40", Combo("C_ESPESOR_KV").Text)
+            Assert.Equal("A", Combo("C_VARIANTE_KV").Text)
+            Assert.Equal(Soldafen.Ruta_archivos_Soldafen & "SH\SH-A\SH-A.sldasm", Soldafen.RUTA_MODELO_GENERAR)
+            Ctl(Of NumericUpDown)(f, "N_Ancho").Value = 900
+            Ctl(Of NumericUpDown)(f, "N_Alto").Value = 2100
+            Ctl(Of RadioButton)(f, "OB_Buscar_en_ofertas").Checked = True
+            Ctl(Of Button)(f, "B_buscar").PerformClick()
+            Assert.Equal("SH40AD-900-2100", Ctl(Of TextBox)(f, "T_PUERTA").Text)
+            Assert.Equal({"P100"}, GridRows().Cast(Of DataRow).Select(Function(r) CStr(r("Pedido"))).ToArray())
+        End Sub
+
+        <Fact>
+        Public Sub AFinishKeepsTheCascadeLevel()
+            Combo("C_ACABADO_KV").SelectedItem = "LACADO"
+            Combo("C_TIPO_KV").SelectedItem = "CORREDERA"
+            Assert.Equal({"VH40BD"}, Items(Combo("C_CODIGO_KV")))
+        End Sub
+
+        <Fact>
+        Public Sub ExportsTheGridToASpreadsheet()
+            Combo("C_CODIGO_KV").SelectedItem = "SH40AD"
+            Ctl(Of Button)(f, "btnSaveToExcel").PerformClick()
+            Dim sheet = CreateObject("Excel.Application").ActiveWorkbook.ActiveSheet
+            Assert.Equal("Codigo", CStr(sheet.Range("B1").Value))
+            Assert.Equal("SH40AD", CStr(sheet.Range("B2").Value))
+            Assert.Null(sheet.Range("B3").Value)
+        End Sub
+
+        <Fact>
+        Public Sub SetsTheLibraryAndReferenceFolders()
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       Dim r = Application.OpenForms.OfType(Of F_Configuracion_Rutas).FirstOrDefault()
+                                       If r Is Nothing OrElse Not r.Visible Then Return
+                                       t.Stop()
+                                       Ctl(Of TextBox)(r, "txtDir_biblio").Text = "/tmp/biblio/"
+                                       Ctl(Of TextBox)(r, "txtDir_referencias").Text = "/tmp/referencias/"
+                                       Ctl(Of Button)(r, "B_SAVE").PerformClick()
+                                       r.Close()
+                                   End Sub
+                t.Start()
+                Ctl(Of Button)(f, "B_conf").PerformClick()
+            End Using
+            Assert.Equal("/tmp/biblio/", Soldafen.ruta_biblioteca_kv)
+            Assert.Equal("/tmp/referencias/", Soldafen.ruta_referencias_kv)
+        End Sub
+    End Class
+End Namespace
