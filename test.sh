@@ -10,6 +10,8 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/21) 2>/dev/null; then
   pure-ftpd -B -S 127.0.0.1,21 -l puredb:$d/passwd.pdb -E -u 1 -p 30000:30100
   sleep 1
 fi
+# SQL Server stand-in for the configurator tests: PostgreSQL and stubs/TdsServer on 127.0.0.1:1433 (idempotent).
+bash stubs/TdsServer/start.sh
 dotnet build All.slnx -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
