@@ -1,5 +1,6 @@
 Imports Xunit
 Imports Zalvara
+Imports TelneVel
 
 Namespace Sql
     ' The IXDAZA configurator against the SQL Server stand-in with the rows of data/Sql/ixdaza.sql. The form is

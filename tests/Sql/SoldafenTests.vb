@@ -1,5 +1,6 @@
 Imports Xunit
 Imports Zalvara
+Imports TelneVel
 
 Namespace Sql
     ' The SOLDAFEN configurator against the SQL Server stand-in with the rows of data/Sql/soldafen.sql.
