@@ -90,6 +90,7 @@ Namespace SolidWorks.Interop.swdocumentmgr
     End Interface
     Public Interface SwDMDocument10
         Inherits SwDMDocument
+        Function GetPreviewPNGBitmap(ByRef result As SwDmPreviewError) As Object
     End Interface
     Public Interface SwDMDocument12
         Inherits SwDMDocument10
@@ -213,6 +214,13 @@ Namespace SolidWorks.Interop.swdocumentmgr
                 Return "PreviewPNG"
             End Get
         End Property
+
+        ''' <summary>The preview of the active configuration (a drawing has none).</summary>
+        Public Function GetPreviewPNGBitmap(ByRef result As SwDmPreviewError) As Object Implements SwDMDocument10.GetPreviewPNGBitmap
+            Dim c = ConfigurationManager.GetConfigurationByName(Data.Active)
+            If c Is Nothing Then result = SwDmPreviewError.swDmPreviewErrorNoPreview : Return Nothing
+            Return c.GetPreviewBitmap(result)
+        End Function
 
         Public Function GetViews() As Object Implements SwDMDocument.GetViews
             Dim l As New List(Of Object)

@@ -211,6 +211,28 @@ Namespace SolidWorks.Interop.sldworks
         Public Function CreateTaskpaneView3(ByVal Bitmap As Object, ByVal ToolTip As String) As TaskpaneView
             Return CreateTaskpaneView2("", ToolTip)
         End Function
+
+        ''' <summary>Menu items added by add-ins: the item's text and the name of the add-in method it runs.</summary>
+        Public ReadOnly MenuItems As New Dictionary(Of String, String)
+        Private addinCallbacks As Object
+
+        Public Function SetAddinCallbackInfo2(ByVal ModuleHandle As Long, ByVal AddinCallbacks As Object, ByVal Cookie As Integer) As Boolean
+            Me.addinCallbacks = AddinCallbacks
+            Return True
+        End Function
+
+        Public Function AddMenuItem4(ByVal DocumentType As Integer, ByVal Cookie As Integer, ByVal MenuItem As String, ByVal Position As Integer, ByVal MenuCallback As String, ByVal MenuEnableMethod As String, ByVal HintString As String, ByVal BitmapFilename As String) As Integer
+            MenuItems(MenuItem) = MenuCallback
+            Return MenuItems.Count
+        End Function
+
+        ''' <summary>The stand-in's own (the user picking a menu item): runs the item of that text or method name.</summary>
+        Public Sub RunMenuItem(ByVal name As String)
+            For Each item In MenuItems
+                If item.Key = name OrElse item.Value = name Then CallByName(addinCallbacks, item.Value, CallType.Method) : Return
+            Next
+            Throw New ArgumentException("No menu item " & name)
+        End Sub
     End Class
 
     ''' <summary>A task pane view: AddControl makes the control class whose ProgId (or full name) is given.</summary>
