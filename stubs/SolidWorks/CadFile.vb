@@ -12,6 +12,7 @@
 '     material Name
 '     mass 1.25                         kg          volume 0.00016   m3         density 7850   kg/m3
 '     thickness 0.002                   m, sheet-metal thickness (a sheet-metal part has one)
+'     size 0.5 0.3 0.002                m, length width height of the bounding box
 '     body Name                         a solid body (a sheet-metal body is named as such by "thickness")
 '     dim NAME@FEATURE=0.5              a dimension value in m
 '     component File.SLDPRT|Config|suppressed|toolbox     file relative to this document's folder; flags optional
@@ -21,6 +22,7 @@
 '     format a3 - iso.slddrt            the sheet format file
 '     view Name|Model.SLDPRT|Config[|*Isometric[|mode]]   a drawing view of a model (file relative to the drawing's
 '                                       folder), its orientation and display mode (swDisplayMode_e, 3 shaded)
+'     bom Model.SLDASM|Config           a bill of materials of that model configuration
 '     picture File.png|x|y|width|height[|format]   a picture placed on the sheet (m), "format" when in the sheet format
 ' A file written by an export or print (PDF, DXF, DWG, STEP, ...) is plain text too:
 '   exported <format> / source <path> / configuration <name> / sheet <name> (one line per sheet, each followed
@@ -51,6 +53,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Format As String = ""
         Public Views As New List(Of CadViewData)
         Public Pictures As New List(Of CadPictureData)
+        Public Boms As New List(Of String())
     End Class
 
     Public Class CadPictureData
@@ -71,6 +74,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Mass, Volume, Density, Thickness As Double
         Public Bodies As New List(Of String)
         Public Dims As New List(Of String())
+        Public Size As Double() = {0, 0, 0}
         Public Components As New List(Of CadComponentData)
     End Class
 
@@ -115,6 +119,9 @@ Namespace SolidWorks.Interop.sldworks
                         Dim p = v.Split("|"c)
                         If sh IsNot Nothing Then sh.Views.Add(New CadViewData With {.Name = p(0), .Model = If(p.Length > 1, p(1), ""), .Config = If(p.Length > 2, p(2), ""),
                                                                                    .Orientation = If(p.Length > 3, p(3), ""), .Mode = If(p.Length > 4, CInt(Num(p(4))), -1)})
+                    Case "bom"
+                        Dim p = (v & "|").Split("|"c)
+                        If sh IsNot Nothing Then sh.Boms.Add({p(0), p(1)})
                     Case "picture"
                         Dim p = (v & "||||").Split("|"c)
                         If sh IsNot Nothing Then sh.Pictures.Add(New CadPictureData With {.File = p(0), .X = Num(p(1)), .Y = Num(p(2)), .Width = Num(p(3)), .Height = Num(p(4)), .InFormat = p(5).Trim() = "format"})
@@ -127,6 +134,7 @@ Namespace SolidWorks.Interop.sldworks
                             Case "volume" : cfg.Volume = Num(v)
                             Case "density" : cfg.Density = Num(v)
                             Case "thickness" : cfg.Thickness = Num(v)
+                            Case "size" : cfg.Size = v.Split(" "c).Where(Function(x) x <> "").Select(Function(x) Num(x)).Concat({0.0, 0.0, 0.0}).Take(3).ToArray()
                             Case "body" : cfg.Bodies.Add(v)
                             Case "dim" : SetProp(cfg.Dims, Before(v, "="), After(v, "="))
                             Case "component"
@@ -187,6 +195,7 @@ Namespace SolidWorks.Interop.sldworks
                 If c.Volume <> 0 Then sb.AppendLine("volume " & Str(c.Volume))
                 If c.Density <> 0 Then sb.AppendLine("density " & Str(c.Density))
                 If c.Thickness <> 0 Then sb.AppendLine("thickness " & Str(c.Thickness))
+                If c.Size.Any(Function(x) x <> 0) Then sb.AppendLine("size " & String.Join(" ", c.Size.Select(Function(x) Str(x))))
                 For Each b In c.Bodies : sb.AppendLine("body " & b) : Next
                 For Each d In c.Dims : sb.AppendLine("dim " & d(0) & "=" & d(1)) : Next
                 For Each k In c.Components
@@ -200,6 +209,7 @@ Namespace SolidWorks.Interop.sldworks
                 If s.Format <> "" Then sb.AppendLine("format " & s.Format)
                 For Each v In s.Views : sb.AppendLine("view " & v.Name & "|" & v.Model & "|" & v.Config & "|" & v.Orientation & If(v.Mode >= 0, "|" & v.Mode, "")) : Next
                 For Each p In s.Pictures : sb.AppendLine("picture " & p.ToString()) : Next
+                For Each b In s.Boms : sb.AppendLine("bom " & b(0) & "|" & b(1)) : Next
             Next
             Dim dir = IO.Path.GetDirectoryName(IO.Path.GetFullPath(target))
             If dir <> "" Then Directory.CreateDirectory(dir)

@@ -57,6 +57,7 @@ Namespace SolidWorks.Interop.sldworks
         Function GetBodies2(ByVal BodyType As Integer, ByVal BVisibleOnly As Boolean) As Object
         Function IsWeldment() As Boolean
         Function GetMaterialPropertyName2(ByVal ConfigName As String, ByRef Database As String) As String
+        Function GetPartBox(ByVal BoolAbsolute As Boolean) As Object
         Function ExportToDWG2(ByVal FilePath As String, ByVal ModelName As String, ByVal Action As Integer, ByVal ExportToSingleFile As Boolean, ByVal Alignment As Object, ByVal IsXDirFlipped As Boolean, ByVal IsYDirFlipped As Boolean, ByVal SheetMetalOptions As Integer, ByVal Views As Object) As Boolean
     End Interface
 
@@ -66,6 +67,8 @@ Namespace SolidWorks.Interop.sldworks
         Sub FixComponent()
         Sub UnfixComponent()
         Function DissolveSubAssembly() As Boolean
+        Function GetBox(ByVal Options As Integer) As Object
+        Function ReplaceComponents(ByVal FileName As String, ByVal ConfigName As String, ByVal ReplaceAllInstance As Boolean, ByVal ReAttachMates As Boolean) As Boolean
         Sub ForceRebuild2(ByVal TopOnly As Boolean)
     End Interface
 
@@ -80,6 +83,8 @@ Namespace SolidWorks.Interop.sldworks
         Sub EditTemplate()
         Function SetupSheet5(ByVal Name As String, ByVal PaperSize As Integer, ByVal TemplateIn As Integer, ByVal Scale1 As Double, ByVal Scale2 As Double, ByVal FirstAngle As Boolean, ByVal TemplateName As String, ByVal Width As Double, ByVal Height As Double, ByVal PropertyViewName As String, ByVal RemoveModifiedNotes As Boolean) As Boolean
         Function Create3rdAngleViews2(ByVal ModelName As String) As Boolean
+        Function FirstFeature() As Object
+        Function CreateDrawViewFromModelView3(ByVal ModelName As String, ByVal ViewName As String, ByVal LocX As Double, ByVal LocY As Double, ByVal LocZ As Double) As View
     End Interface
 
     ''' <summary>The one document class behind ModelDoc2, PartDoc, AssemblyDoc and DrawingDoc.</summary>
@@ -93,6 +98,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Visible As Boolean = True
         Public [ReadOnly] As Boolean
         Friend ToolboxFlag As Boolean
+        Friend ReadOnly TextFormats As New Dictionary(Of Integer, TextFormat)
         Private currentSheet As String = ""
         Private ReadOnly prefDouble As New Dictionary(Of Integer, Double)
         Friend ReadOnly PrefInt As New Dictionary(Of Integer, Integer) From {{259, 2}, {260, 4}, {263, 0}}
@@ -268,13 +274,13 @@ Namespace SolidWorks.Interop.sldworks
 
         ''' <summary>The feature tree the code walks: a solid body folder (one cut-list folder per body), and for a
         ''' sheet-metal configuration the SheetMetal (its thickness) and FlatPattern features.</summary>
-        Public Function FirstFeature() As Object Implements ModelDoc.FirstFeature
+        Public Function FirstFeature() As Object Implements ModelDoc.FirstFeature, DrawingDoc.FirstFeature
             Dim c = ActiveConfig()
             Dim list As New List(Of Feature)
             If c IsNot Nothing AndAlso Data.Type = 1 Then
-                Dim folder As New Feature("Solid Bodies", "SolidBodyFolder") With {.Definition = New BodyFolder(c.Bodies.Select(Function(b) New Body2(b)).ToList())}
+                Dim folder As New Feature("Solid Bodies", "SolidBodyFolder") With {.Definition = New BodyFolder(c.Bodies.Select(Function(b) New Body2(b, c)).ToList())}
                 For Each b In c.Bodies
-                    folder.Subs.Add(New Feature(b, "CutListFolder") With {.Definition = New BodyFolder(New List(Of Body2) From {New Body2(b)})})
+                    folder.Subs.Add(New Feature(b, "CutListFolder") With {.Definition = New BodyFolder(New List(Of Body2) From {New Body2(b, c)})})
                 Next
                 list.Add(folder)
                 If c.Thickness > 0 Then
@@ -282,6 +288,11 @@ Namespace SolidWorks.Interop.sldworks
                     list.Add(New Feature("Flat-Pattern", "FlatPattern"))
                 End If
             End If
+            For Each s In Data.Sheets
+                For Each b In s.Boms
+                    list.Add(New Feature("Bill of Materials" & (list.Count + 1), "BomFeat") With {.Definition = New BomFeature(Me, b)})
+                Next
+            Next
             Feature.Chain(list)
             Return If(list.Count = 0, Nothing, list(0))
         End Function
@@ -337,7 +348,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetBodies2(ByVal BodyType As Integer, ByVal BVisibleOnly As Boolean) As Object Implements PartDoc.GetBodies2
             Dim c = ActiveConfig()
             If c Is Nothing OrElse c.Bodies.Count = 0 Then Return Nothing
-            Return c.Bodies.Select(Function(b) CObj(New Body2(b))).ToArray()
+            Return c.Bodies.Select(Function(b) CObj(New Body2(b, c))).ToArray()
         End Function
 
         Public Function IsWeldment() As Boolean Implements PartDoc.IsWeldment
@@ -359,6 +370,29 @@ Namespace SolidWorks.Interop.sldworks
             Dim fmt = Path.GetExtension(FilePath).TrimStart("."c).ToUpperInvariant()
             CadFile.WriteExport(FilePath, fmt & " flat pattern", If(ModelName = "", Data.Path, ModelName), c.Name,
                                 {"thickness " & CadFile.Str(c.Thickness), "options " & SheetMetalOptions})
+            Return True
+        End Function
+
+        ''' <summary>The active configuration's box (m): 0,0,0 to its "size".</summary>
+        Public Function GetPartBox(ByVal BoolAbsolute As Boolean) As Object Implements PartDoc.GetPartBox
+            Dim c = ActiveConfig()
+            Return New Double() {0, 0, 0, c.Size(0), c.Size(1), c.Size(2)}
+        End Function
+
+        Public Function GetBox(ByVal Options As Integer) As Object Implements AssemblyDoc.GetBox
+            Return GetPartBox(True)
+        End Function
+
+        ''' <summary>The selected components (or all instances of their file) now use FileName.</summary>
+        Public Function ReplaceComponents(ByVal FileName As String, ByVal ConfigName As String, ByVal ReplaceAllInstance As Boolean, ByVal ReAttachMates As Boolean) As Boolean Implements AssemblyDoc.ReplaceComponents
+            Dim sel = DirectCast(SelectionManager, SelectionMgr).Items.OfType(Of Component2)().ToList()
+            If sel.Count = 0 Then Return False
+            For Each k In sel
+                Dim old = k.Data.File
+                For Each d In If(ReplaceAllInstance, k.Assembly.ActiveConfig().Components.Where(Function(x) x.File = old).ToList(), New List(Of CadComponentData) From {k.Data})
+                    d.File = FileName : d.Config = ConfigName
+                Next
+            Next
             Return True
         End Function
 
@@ -442,6 +476,16 @@ Namespace SolidWorks.Interop.sldworks
             s.Paper = PaperSize
             If Not String.IsNullOrEmpty(TemplateName) Then s.Format = TemplateName
             Return True
+        End Function
+
+        Public Function CreateDrawViewFromModelView3(ByVal ModelName As String, ByVal ViewName As String, ByVal LocX As Double, ByVal LocY As Double, ByVal LocZ As Double) As View Implements DrawingDoc.CreateDrawViewFromModelView3
+            Dim s = Data.Sheet(currentSheet)
+            If s Is Nothing OrElse Not File.Exists(ModelName) Then Return Nothing
+            Dim m = App.Load(ModelName, 0)
+            s.Views.Add(New CadViewData With {.Name = "Drawing View" & (s.Views.Count + 1), .Model = ModelName, .Config = If(m Is Nothing, "", m.Data.Active), .Orientation = ViewName})
+            Dim v As New View(Me, s, s.Views.Count - 1)
+            v.Position = New Double() {LocX, LocY}
+            Return v
         End Function
 
         ''' <summary>Front, top and right views of the model on the current sheet.</summary>

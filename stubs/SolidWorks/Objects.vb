@@ -32,6 +32,10 @@ Namespace SolidWorks.Interop.sldworks
         Public Property UseAlternateNameInBOM As Boolean
         Public Property BOMPartNoSource As Integer = swBOMPartNumberSource_e.swBOMPartNumber_DocumentName
 
+        Public Function [Select](ByVal Append As Boolean) As Boolean
+            Return True
+        End Function
+
         Public Function IsDerived() As Boolean
             Return Data.Parent <> ""
         End Function
@@ -185,6 +189,8 @@ Namespace SolidWorks.Interop.sldworks
             If d IsNot Nothing Then d.ToolboxFlag = Data.Toolbox
             Return d
         End Function
+
+        Public Property Transform2 As MathTransform
 
         Public Function GetChildren() As Object
             Dim l = Kids()
@@ -383,6 +389,17 @@ Namespace SolidWorks.Interop.sldworks
             Return True
         End Function
 
+        Public Function GetUserPreferenceTextFormat(ByVal UserPreferenceValue As Integer, ByVal UserPreferenceOption As Integer) As Object
+            Dim f As TextFormat = Nothing
+            If Not doc.TextFormats.TryGetValue(UserPreferenceValue, f) Then f = New TextFormat() : doc.TextFormats(UserPreferenceValue) = f
+            Return f
+        End Function
+
+        Public Function SetUserPreferenceTextFormat(ByVal UserPreferenceValue As Integer, ByVal UserPreferenceOption As Integer, ByVal Value As Object) As Boolean
+            doc.TextFormats(UserPreferenceValue) = TryCast(Value, TextFormat)
+            Return Value IsNot Nothing
+        End Function
+
         Public ReadOnly Property ToolboxPartType As Integer
             Get
                 Return If(doc.ToolboxFlag, 1, 0)
@@ -492,6 +509,18 @@ Namespace SolidWorks.Interop.sldworks
             End Set
         End Property
 
+        Public Property ScaleDecimal As Double = 1
+        Public Property Position As Object = New Double() {0, 0}
+
+        ''' <summary>The view's box on the sheet (m): the model's size at the view scale around Position.</summary>
+        Public Function GetOutline() As Object
+            Dim m = TryCast(ReferencedDocument, SwDocument)
+            Dim c = If(m Is Nothing, Nothing, m.Data.Config(Data.Config))
+            Dim w = If(c Is Nothing, 0, c.Size(0)) * ScaleDecimal, h = If(c Is Nothing, 0, c.Size(1)) * ScaleDecimal
+            Dim p = CType(Position, Double())
+            Return New Double() {p(0) - w / 2, p(1) - h / 2, p(0) + w / 2, p(1) + h / 2}
+        End Function
+
         Public Function IsModelLoaded() As Boolean
             Return True
         End Function
@@ -564,9 +593,16 @@ Namespace SolidWorks.Interop.sldworks
 
     Public Class Body2
         Private ReadOnly bodyName As String
-        Friend Sub New(ByVal name As String)
+        Private ReadOnly cfg As CadConfigData
+        Friend Sub New(ByVal name As String, ByVal cfg As CadConfigData)
             bodyName = name
+            Me.cfg = cfg
         End Sub
+
+        ''' <summary>1 when the body is sheet metal (its configuration has a sheet-metal thickness), else 0.</summary>
+        Public Function IsSheetMetal() As Integer
+            Return If(cfg IsNot Nothing AndAlso cfg.Thickness > 0, 1, 0)
+        End Function
         Public Property Name As String
             Get
                 Return bodyName
@@ -683,6 +719,72 @@ Namespace SolidWorks.Interop.sldworks
         Friend Sub New(ByVal doc As SwDocument)
             Me.doc = doc
         End Sub
+
+        Public Function InsertWeldmentFeature() As Object
+            Return If(doc.Data.Type = 1, New Feature("Weldment", "WeldMemberFeat"), Nothing)
+        End Function
+
+        ''' <summary>Saves each body as its own part file (the active configuration's material, one body each) and,
+        ''' when an assembly name is given, an assembly of those parts.</summary>
+        Public Function CreateSaveBodyFeature(ByVal Bodies As Object, ByVal FileNames As Object, ByVal AssemblyName As String, ByVal ConsumeCutlist As Boolean, ByVal PropagateProps As Boolean) As Object
+            Dim c = doc.ActiveConfig()
+            Dim names = CType(FileNames, IEnumerable).Cast(Of Object).Select(Function(o) CStr(o)).ToArray()
+            Dim parts = CType(Bodies, IEnumerable).Cast(Of Object).ToArray()
+            Dim asm As New CadFile With {.Type = 2, .Path = If(AssemblyName, "")}
+            For k = 0 To Math.Min(names.Length, parts.Length) - 1
+                Dim f As New CadFile With {.Type = 1, .Path = names(k)}
+                Dim pc = f.Config("")
+                pc.Material = c.Material : pc.Density = c.Density : pc.Thickness = c.Thickness
+                pc.Bodies.Add(DirectCast(parts(k), Body2).Name)
+                If PropagateProps Then pc.Props.AddRange(c.Props.Select(Function(p) CType(p.Clone(), String())))
+                f.Save(names(k))
+                asm.Config("").Components.Add(New CadComponentData With {.File = names(k), .Config = pc.Name})
+            Next
+            If Not String.IsNullOrEmpty(AssemblyName) Then asm.Save(AssemblyName)
+            Return New Feature("Save Bodies", "SaveBodyFeature")
+        End Function
+    End Class
+
+    Public Class MathUtility
+        Public Function CreateTransform(ByVal ArrayDataIn As Object) As MathTransform
+            Return New MathTransform With {.ArrayData = ArrayDataIn}
+        End Function
+    End Class
+
+    Public Class MathTransform
+        Public Property ArrayData As Object
+    End Class
+
+    Public Class ModelView
+    End Class
+
+    ''' <summary>A bill of materials on a drawing sheet ("bom" line): the model it lists and the configuration.</summary>
+    Public Class BomFeature
+        Private ReadOnly doc As SwDocument
+        Private ReadOnly data As String()
+        Friend Sub New(ByVal doc As SwDocument, ByVal data As String())
+            Me.doc = doc
+            Me.data = data
+        End Sub
+        Public Function GetReferencedModelName() As String
+            Return doc.Data.Resolve(data(0))
+        End Function
+        Public Property Configuration As String
+            Get
+                Return data(1)
+            End Get
+            Set(value As String)
+                data(1) = value
+            End Set
+        End Property
+    End Class
+
+    Public Class TextFormat
+        Public Property CharHeight As Double = 0.0035
+        Public Property CharHeightInPts As Integer = 10
+        Public Property TypeFaceName As String = "Century Gothic"
+        Public Property Bold As Boolean
+        Public Property Italic As Boolean
     End Class
 
     Public Class SelectionMgr
@@ -692,6 +794,10 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         Public Function GetSelectedObjectComponent2(ByVal Index As Integer) As Object
             Return If(Index >= 1 AndAlso Index <= Items.Count, TryCast(Items(Index - 1), Component2), Nothing)
+        End Function
+
+        Public Function GetSelectedObjectsComponent4(ByVal Index As Integer, ByVal Mark As Integer) As Object
+            Return GetSelectedObjectComponent2(Index)
         End Function
     End Class
 

@@ -212,6 +212,21 @@ Namespace SolidWorks.Interop.sldworks
             Return CreateTaskpaneView2("", ToolTip)
         End Function
 
+        ''' <summary>The property manager page shown now (Nothing when none); see PropertyManager.vb.</summary>
+        Public ReadOnly Property ActivePropertyManagerPage As PropertyManagerPage2
+        Friend Sub SetActivePage(ByVal page As PropertyManagerPage2)
+            _ActivePropertyManagerPage = page
+        End Sub
+
+        Public Function GetMathUtility() As Object
+            Return New MathUtility()
+        End Function
+
+        Public Function CreatePropertyManagerPage(ByVal Title As String, ByVal Options As Integer, ByVal Handler As Object, ByRef Errors As Integer) As Object
+            Errors = 0
+            Return New PropertyManagerPage2(Title, Handler)
+        End Function
+
         ''' <summary>Menu items added by add-ins: the item's text and the name of the add-in method it runs.</summary>
         Public ReadOnly MenuItems As New Dictionary(Of String, String)
         Private addinCallbacks As Object
