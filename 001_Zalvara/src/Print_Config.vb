@@ -53,6 +53,11 @@ Public Class Print_Config
 
     End Sub
 
+    ''' <summary>Reads the printer per paper size as the drawing list it returns to (form_lista_planos) does.</summary>
+    Private Function leer_impresoras(ByVal source As String) As Boolean
+        Return form_lista_planos.leer_impresoras(source)
+    End Function
+
     Public Function escribir__impresoras(ByVal source As String) As Object
         Try
             If System.IO.File.Exists(source) Then

@@ -247,7 +247,7 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         Try
             If activatorGui Is Nothing Then
                 activatorGui = New Licenciamiento_Mk2.Activator(appId, Me, graceDays, version_instalada)
-
+                activatorGui.SHOWDIALOG()
             Else
                 activatorGui.SHOWDIALOG()
             End If

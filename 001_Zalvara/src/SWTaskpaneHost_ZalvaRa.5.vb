@@ -137,7 +137,7 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
     ''' <summary>
     ''' Tab 0 is the menu page.
     ''' </summary>
-    Private Sub B_MENU_Click_1(sender As Object, e As EventArgs) Handles B_MENU.Click
+    Private Sub B_MENU_Click_1(sender As Object, e As EventArgs) Handles B_MENU.Click, B_home_utilidades.Click, B_HOME_COD_QR.Click, Button15.Click, Button5.Click, Button11.Click
         TabControl.SelectTab(0)
     End Sub
     ''' <summary>
@@ -293,12 +293,36 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         End Try
         Try
             form_lista_planos = New F_Lista_Planos()
+            form_lista_planos.swapp = swapp2
             ' ShowDialog is modal, so the panel waits here until the list is closed.
             form_lista_planos.ShowDialog()
         Catch ex As Exception
             respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
         End Try
 
+    End Sub
+
+    Private Sub B_qr_panel_Click(sender As Object, e As EventArgs) Handles B_qr_panel.Click
+        TabControl.SelectTab(TabPage_Cod_QR)
+    End Sub
+
+    Private Sub B_llenar_treeview_Click(sender As Object, e As EventArgs) Handles B_llenar_treeview.Click
+        Try
+            Dim form_treeview As New Aw_Treview
+            form_treeview.swapp = swapp2
+            form_treeview.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
+    Private Sub B_CREAR_PLANO_Click(sender As Object, e As EventArgs) Handles B_CREAR_PLANO.Click
+        Try
+            swApp = swapp2
+            crear_planos(swApp.ActiveDoc)
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
     End Sub
 
     Private Sub B_GP_Click(sender As Object, e As EventArgs) Handles B_GP.Click

@@ -1,0 +1,1 @@
+Public Class F_Lista_Planos : Inherits Aw_Treview : End Class
