@@ -19,6 +19,8 @@ Public Module Variables_Globales
     Public swView As SolidWorks.Interop.sldworks.View
     Public swSheet As SolidWorks.Interop.sldworks.Sheet
     Public swMass As SolidWorks.Interop.sldworks.MassProperty
+    ' The configuration list of the pane's "Cambiar Vistas Dibujo" page (id list_combo_cambiar_vistas).
+    Public combobox1 As SolidWorks.Interop.sldworks.PropertyManagerPageCombobox
 
     ' Paths and names of the document being worked on.
     Public fullname, filelocation, filenamewithext, Filename, Extension, configname As String
