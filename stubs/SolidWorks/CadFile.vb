@@ -99,7 +99,8 @@ Namespace SolidWorks.Interop.sldworks
         End Function
 
         Public Shared Function Load(ByVal path As String) As CadFile
-            Dim f As New CadFile With {.Path = IO.Path.GetFullPath(path), .Type = TypeOfExtension(path)}
+            path = HostPath(path)
+            Dim f As New CadFile With {.Path = path, .Type = TypeOfExtension(path)}
             Dim cfg As CadConfigData = Nothing, sh As CadSheetData = Nothing
             For Each raw In File.ReadAllLines(path)
                 Dim line = raw.Trim()
@@ -178,8 +179,8 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Resolve(ByVal p As String) As String
             If String.IsNullOrEmpty(p) Then Return ""
             p = p.Replace("\"c, IO.Path.DirectorySeparatorChar)
-            If IO.Path.IsPathRooted(p) Then Return p
-            Return IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(Path), p))
+            If IO.Path.IsPathRooted(p) Then Return HostPath(p)
+            Return HostPath(IO.Path.Combine(IO.Path.GetDirectoryName(Path), p))
         End Function
 
         Public Sub Save(ByVal target As String)
@@ -211,13 +212,14 @@ Namespace SolidWorks.Interop.sldworks
                 For Each p In s.Pictures : sb.AppendLine("picture " & p.ToString()) : Next
                 For Each b In s.Boms : sb.AppendLine("bom " & b(0) & "|" & b(1)) : Next
             Next
-            Dim dir = IO.Path.GetDirectoryName(IO.Path.GetFullPath(target))
+            target = HostPath(target)
+            Dim dir = IO.Path.GetDirectoryName(target)
             If dir <> "" Then Directory.CreateDirectory(dir)
             File.WriteAllText(target, sb.ToString())
         End Sub
 
         ''' <summary>Writes an exported or printed file: what was exported, from where, in what format.</summary>
-        Public Shared Sub WriteExport(ByVal target As String, ByVal format As String, ByVal source As String, ByVal config As String, ByVal sheets As IEnumerable(Of String))
+        Public Shared Sub WriteExport(ByVal target As String, ByVal format As String, ByVal source As String, ByVal config As String, ByVal sheets As IEnumerable(Of String), Optional ByVal more As String = "")
             Dim sb As New StringBuilder()
             sb.AppendLine("exported " & format)
             sb.AppendLine("source " & source)
@@ -225,10 +227,30 @@ Namespace SolidWorks.Interop.sldworks
             If sheets IsNot Nothing Then
                 For Each s In sheets : sb.AppendLine("sheet " & s) : Next
             End If
-            Dim dir = IO.Path.GetDirectoryName(IO.Path.GetFullPath(target))
+            If more <> "" Then sb.AppendLine(more)
+            target = HostPath(target)
+            Dim dir = IO.Path.GetDirectoryName(target)
             If dir <> "" Then Directory.CreateDirectory(dir)
             File.WriteAllText(target, sb.ToString())
         End Sub
+
+        ''' <summary>A path as this machine has it: the host takes \ and / as separators and does not mind the
+        ''' case of names, so an existing file or folder is found whatever the case it is written in.</summary>
+        Public Shared Function HostPath(ByVal p As String) As String
+            If String.IsNullOrEmpty(p) Then Return ""
+            If IO.Path.DirectorySeparatorChar = "/"c Then p = p.Replace("\"c, "/"c)
+            p = IO.Path.GetFullPath(p)
+            If File.Exists(p) OrElse Directory.Exists(p) Then Return p
+            Dim dir = IO.Path.GetDirectoryName(p)
+            If String.IsNullOrEmpty(dir) Then Return p
+            dir = HostPath(dir)
+            If Directory.Exists(dir) Then
+                For Each e In Directory.GetFileSystemEntries(dir)
+                    If String.Equals(IO.Path.GetFileName(e), IO.Path.GetFileName(p), StringComparison.OrdinalIgnoreCase) Then Return e
+                Next
+            End If
+            Return IO.Path.Combine(dir, IO.Path.GetFileName(p))
+        End Function
 
         Public Shared Function GetProp(ByVal list As List(Of String()), ByVal name As String) As String()
             For Each p In list

@@ -48,7 +48,7 @@ Namespace SolidWorks.Interop.swdocumentmgr
         Implements SwDMApplication3
 
         Public Function GetDocument(ByVal FullPathName As String, ByVal DocumentType As Integer, ByVal AllowReadOnly As Boolean, ByRef result As Integer) As SwDMDocument Implements SwDMApplication.GetDocument
-            If String.IsNullOrEmpty(FullPathName) OrElse Not File.Exists(FullPathName) Then result = SwDmDocumentOpenError.swDmDocumentOpenErrorFail : Return Nothing
+            If String.IsNullOrEmpty(FullPathName) OrElse Not File.Exists(CadFile.HostPath(FullPathName)) Then result = SwDmDocumentOpenError.swDmDocumentOpenErrorFail : Return Nothing
             Dim t = CadFile.TypeOfExtension(FullPathName)
             If t = 0 OrElse (DocumentType <> 0 AndAlso DocumentType <> t) Then result = SwDmDocumentOpenError.swDmDocumentOpenErrorNonSW : Return Nothing
             result = SwDmDocumentOpenError.swDmDocumentOpenErrorNone

@@ -194,7 +194,7 @@ Namespace SolidWorks.Interop.sldworks
             Errors = 0 : Warnings = 0
             If String.IsNullOrEmpty(NewName) Then Errors = 1 : Return False
             Try
-                NewName = Path.GetFullPath(NewName)
+                NewName = CadFile.HostPath(NewName)
                 If CadFile.TypeOfExtension(NewName) = Data.Type Then
                     Data.Save(NewName)
                     If (Options And swSaveAsOptions_e.swSaveAsOptions_Copy) = 0 Then Data.Path = NewName
@@ -368,8 +368,8 @@ Namespace SolidWorks.Interop.sldworks
             If Data.Type <> 1 OrElse c Is Nothing Then Return False
             If Action = swExportToDWG_e.swExportToDWG_ExportSheetMetal AndAlso c.Thickness <= 0 Then Return False
             Dim fmt = Path.GetExtension(FilePath).TrimStart("."c).ToUpperInvariant()
-            CadFile.WriteExport(FilePath, fmt & " flat pattern", If(ModelName = "", Data.Path, ModelName), c.Name,
-                                {"thickness " & CadFile.Str(c.Thickness), "options " & SheetMetalOptions})
+            CadFile.WriteExport(FilePath, fmt & " flat pattern", If(ModelName = "", Data.Path, ModelName), c.Name, Nothing,
+                                "thickness " & CadFile.Str(c.Thickness) & vbCrLf & "options " & SheetMetalOptions)
             Return True
         End Function
 
@@ -480,7 +480,7 @@ Namespace SolidWorks.Interop.sldworks
 
         Public Function CreateDrawViewFromModelView3(ByVal ModelName As String, ByVal ViewName As String, ByVal LocX As Double, ByVal LocY As Double, ByVal LocZ As Double) As View Implements DrawingDoc.CreateDrawViewFromModelView3
             Dim s = Data.Sheet(currentSheet)
-            If s Is Nothing OrElse Not File.Exists(ModelName) Then Return Nothing
+            If s Is Nothing OrElse Not File.Exists(CadFile.HostPath(ModelName)) Then Return Nothing
             Dim m = App.Load(ModelName, 0)
             s.Views.Add(New CadViewData With {.Name = "Drawing View" & (s.Views.Count + 1), .Model = ModelName, .Config = If(m Is Nothing, "", m.Data.Active), .Orientation = ViewName})
             Dim v As New View(Me, s, s.Views.Count - 1)
@@ -491,7 +491,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>Front, top and right views of the model on the current sheet.</summary>
         Public Function Create3rdAngleViews2(ByVal ModelName As String) As Boolean Implements DrawingDoc.Create3rdAngleViews2
             Dim s = Data.Sheet(currentSheet)
-            If s Is Nothing OrElse Not File.Exists(ModelName) Then Return False
+            If s Is Nothing OrElse Not File.Exists(CadFile.HostPath(ModelName)) Then Return False
             Dim m = App.Load(ModelName, 0)
             Dim cfg = If(m Is Nothing, "", m.Data.Active)
             For Each n In {"Front", "Top", "Right"}

@@ -894,15 +894,17 @@ Namespace SolidWorks.Interop.sldworks
             Dim map As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For k = 0 To names.Length - 1
                 Dim t = If(saveTo IsNot Nothing AndAlso k < saveTo.Length AndAlso saveTo(k) <> "", saveTo(k), Path.GetFileName(names(k)))
-                If Not Path.IsPathRooted(t) Then t = Path.Combine(folder, Path.GetFileName(t))
-                map(names(k)) = Path.GetFullPath(t)
+                If Not t.Contains("/") AndAlso Not t.Contains("\") Then t = Path.Combine(CadFile.HostPath(folder), t)
+                map(names(k)) = CadFile.HostPath(t)
             Next
             Dim result As New List(Of Object)
             For Each src In names
                 Dim f = CadFile.Load(src)
                 Dim fix = Function(p As String) As String
                               Dim full = f.Resolve(p)
-                              Return If(map.ContainsKey(full), map(full), p)
+                              If Not map.ContainsKey(full) Then Return p
+                              Dim n = map(full)
+                              Return If(String.Equals(Path.GetDirectoryName(n), Path.GetDirectoryName(map(src)), StringComparison.OrdinalIgnoreCase), Path.GetFileName(n), n)
                           End Function
                 For Each c In f.Configs
                     For Each k In c.Components : k.File = fix(k.File) : Next
@@ -934,6 +936,7 @@ Namespace SolidWorks.Interop.sldworks
 
         ''' <summary>Places a picture on the current sheet (drawings), kept as a "picture" line of that sheet.</summary>
         Public Function InsertSketchPicture(ByVal FileName As String) As SketchPicture
+            FileName = CadFile.HostPath(FileName)
             If Not File.Exists(FileName) Then Return Nothing
             Dim s = TryCast(doc.GetCurrentSheet(), Sheet)
             Dim p As New CadPictureData With {.File = Path.GetFullPath(FileName), .InFormat = doc.EditingTemplate}

@@ -63,19 +63,17 @@ Namespace SolidWorks.Interop.sldworks
 
         Friend Function Find(ByVal name As String) As SwDocument
             If String.IsNullOrEmpty(name) Then Return Nothing
-            For Each d In docs
-                If String.Equals(d.GetPathName(), name, StringComparison.OrdinalIgnoreCase) Then Return d
-            Next
-            For Each d In docs
-                If String.Equals(d.GetTitle(), name, StringComparison.OrdinalIgnoreCase) OrElse
-                   String.Equals(Path.GetFileName(d.GetPathName()), Path.GetFileName(name), StringComparison.OrdinalIgnoreCase) AndAlso
-                   (Path.GetDirectoryName(name) = "" OrElse d.GetPathName() = "") Then Return d
-            Next
-            Return Nothing
+            ' A full path names one document; a bare name is a document's title (its file name).
+            If name.Contains("/") OrElse name.Contains("\") Then
+                Dim full = CadFile.HostPath(name)
+                Return docs.FirstOrDefault(Function(d) String.Equals(d.GetPathName(), full, StringComparison.OrdinalIgnoreCase))
+            End If
+            Return docs.FirstOrDefault(Function(d) String.Equals(d.GetTitle(), name, StringComparison.OrdinalIgnoreCase))
         End Function
 
         ''' <summary>Opens (loads) a document without making it active: the components and view models do so.</summary>
         Friend Function Load(ByVal fileName As String, ByRef errors As Integer) As SwDocument
+            fileName = CadFile.HostPath(fileName)
             Dim d = Find(fileName)
             If d IsNot Nothing Then Return d
             If Not File.Exists(fileName) Then errors = swFileLoadError_e.swFileNotFoundError : Return Nothing
