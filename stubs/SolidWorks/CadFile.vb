@@ -15,7 +15,8 @@
 '     size 0.5 0.3 0.002                m, length width height of the bounding box
 '     body Name                         a solid body (a sheet-metal body is named as such by "thickness")
 '     dim NAME@FEATURE=0.5              a dimension value in m
-'     component File.SLDPRT|Config|suppressed|toolbox     file relative to this document's folder; flags optional
+'     partnosource 1                    where the BOM part number comes from (swBOMPartNumberSource_e; 2 document name)
+'     component File.SLDPRT|Config|suppressed|toolbox|fixed     file relative to this document's folder; flags optional
 '   active Name                         the active configuration
 '   sheet Name                          a drawing sheet
 '     paper A3                          A4, A4V, A3, A2, A1, A0, A, AV, B, C, D, E, USER or the size code 0-12
@@ -37,6 +38,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Config As String = ""
         Public Suppressed As Boolean
         Public Toolbox As Boolean
+        Public Fixed As Boolean
     End Class
 
     Public Class CadViewData
@@ -76,6 +78,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Dims As New List(Of String())
         Public Size As Double() = {0, 0, 0}
         Public Components As New List(Of CadComponentData)
+        Public PartNoSource As Integer = 2
     End Class
 
     ''' <summary>One document file of the stand-in: read, changed and written back.</summary>
@@ -137,6 +140,7 @@ Namespace SolidWorks.Interop.sldworks
                             Case "thickness" : cfg.Thickness = Num(v)
                             Case "size" : cfg.Size = v.Split(" "c).Where(Function(x) x <> "").Select(Function(x) Num(x)).Concat({0.0, 0.0, 0.0}).Take(3).ToArray()
                             Case "body" : cfg.Bodies.Add(v)
+                            Case "partnosource" : cfg.PartNoSource = CInt(Num(v))
                             Case "dim" : SetProp(cfg.Dims, Before(v, "="), After(v, "="))
                             Case "component"
                                 Dim p = v.Split("|"c)
@@ -144,6 +148,7 @@ Namespace SolidWorks.Interop.sldworks
                                 For k = 2 To p.Length - 1
                                     If p(k).Trim().ToLowerInvariant() = "suppressed" Then c.Suppressed = True
                                     If p(k).Trim().ToLowerInvariant() = "toolbox" Then c.Toolbox = True
+                                    If p(k).Trim().ToLowerInvariant() = "fixed" Then c.Fixed = True
                                 Next
                                 cfg.Components.Add(c)
                         End Select
@@ -198,9 +203,10 @@ Namespace SolidWorks.Interop.sldworks
                 If c.Thickness <> 0 Then sb.AppendLine("thickness " & Str(c.Thickness))
                 If c.Size.Any(Function(x) x <> 0) Then sb.AppendLine("size " & String.Join(" ", c.Size.Select(Function(x) Str(x))))
                 For Each b In c.Bodies : sb.AppendLine("body " & b) : Next
+                If c.PartNoSource <> 2 Then sb.AppendLine("partnosource " & c.PartNoSource)
                 For Each d In c.Dims : sb.AppendLine("dim " & d(0) & "=" & d(1)) : Next
                 For Each k In c.Components
-                    sb.AppendLine("component " & k.File & "|" & k.Config & If(k.Suppressed, "|suppressed", "") & If(k.Toolbox, "|toolbox", ""))
+                    sb.AppendLine("component " & k.File & "|" & k.Config & If(k.Suppressed, "|suppressed", "") & If(k.Toolbox, "|toolbox", "") & If(k.Fixed, "|fixed", ""))
                 Next
             Next
             If Active <> "" AndAlso Type <> 3 Then sb.AppendLine("active " & Active)

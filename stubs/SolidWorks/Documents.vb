@@ -418,10 +418,13 @@ Namespace SolidWorks.Interop.sldworks
             Return 0
         End Function
 
+        ''' <summary>Fixes (or frees) the selected components in place.</summary>
         Public Sub FixComponent() Implements AssemblyDoc.FixComponent
+            For Each c In DirectCast(SelectionManager, SelectionMgr).Items.OfType(Of Component2)() : c.Data.Fixed = True : Next
         End Sub
 
         Public Sub UnfixComponent() Implements AssemblyDoc.UnfixComponent
+            For Each c In DirectCast(SelectionManager, SelectionMgr).Items.OfType(Of Component2)() : c.Data.Fixed = False : Next
         End Sub
 
         Public Function DissolveSubAssembly() As Boolean Implements AssemblyDoc.DissolveSubAssembly

@@ -30,7 +30,14 @@ Namespace SolidWorks.Interop.sldworks
         Public Property Description As String = ""
         Public Property AlternateName As String = ""
         Public Property UseAlternateNameInBOM As Boolean
-        Public Property BOMPartNoSource As Integer = swBOMPartNumberSource_e.swBOMPartNumber_DocumentName
+        Public Property BOMPartNoSource As Integer
+            Get
+                Return Data.PartNoSource
+            End Get
+            Set(value As Integer)
+                Data.PartNoSource = value
+            End Set
+        End Property
 
         Public Function [Select](ByVal Append As Boolean) As Boolean
             Return True
