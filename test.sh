@@ -12,6 +12,14 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/21) 2>/dev/null; then
 fi
 # SQL Server stand-in for the configurator tests: PostgreSQL and stubs/TdsServer on 127.0.0.1:1433 (idempotent).
 bash stubs/TdsServer/start.sh
+# Licence-server and version stand-in (stubs/LicenceServer) on 127.0.0.1:18080, reached as the HTTP proxy.
+if ! (exec 3<>/dev/tcp/127.0.0.1/18080) 2>/dev/null; then
+  python3 stubs/LicenceServer/licence_server.py --port 18080 &
+  licence_server=$!
+  trap 'kill $licence_server' EXIT
+  sleep 1
+fi
+export http_proxy=http://127.0.0.1:18080 no_proxy=127.0.0.1,localhost
 dotnet build All.slnx -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')

@@ -17,6 +17,7 @@ Public Class Splash
 
     Public Sub cargar()
         Dim lc As LicenseController = New LicenseController(Me, graceDays, 3, 40, appId)
+        activatorGui = New Activator(appId, Me, graceDays, 40)
         lc.silentLicenseCheck(appId)
 
     End Sub

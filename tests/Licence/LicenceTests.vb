@@ -1,0 +1,132 @@
+Imports Xunit
+Imports Licenciamiento_Mk2
+Imports Tests.Common
+
+Namespace Licence
+    ''' <summary>Stands where the pane or Splash stands: the form the licence classes report to.</summary>
+    Public Class CallingForm
+        Public ReadOnly Statuses As New List(Of Boolean)
+        Public Sub returnLicenseStatus(ByRef status As Boolean)
+            SyncLock Statuses
+                Statuses.Add(status)
+            End SyncLock
+        End Sub
+    End Class
+
+    ' The licence-server stand-in (stubs/LicenceServer) runs behind http_proxy, as test.sh starts it: it refuses.
+    Public Class LicenceTests
+        Implements IDisposable
+
+        Private ReadOnly app As String = "Test" & Guid.NewGuid().ToString("N")
+        Private ReadOnly caller As New CallingForm
+
+        Public Sub New()
+            ' The client never closes its responses: more connections than the default two keep the calls apart.
+            Net.ServicePointManager.DefaultConnectionLimit = 100
+        End Sub
+
+        Private Function Stored(name As String) As Object
+            Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & app & "_license", app & name, Nothing)
+        End Function
+
+        Private Sub Store(name As String, value As String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & app & "_license", app & name, value)
+        End Sub
+
+        Private Shared Function Find(dlg As Form, name As String) As Control
+            Return dlg.Controls.Find(name, True)(0)
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            My.Computer.Registry.CurrentUser.DeleteSubKeyTree(app & "_license", False)
+        End Sub
+
+        <Fact> Public Sub ActivatingACodeIsRefusedAndSaysSo()
+            Using w As New MessageBoxWatcher
+                Dim dlg As New Activator(app, caller, 15, 4)
+                dlg.Show()
+                Find(dlg, "NewLicense").Text = "ABCD-EFGH-1234"
+                CType(Find(dlg, "ActivateBtn"), Button).PerformClick()
+                Assert.True(w.WaitFor(1))
+                Assert.Equal("La licencia especificada no es correcta", w.Texts(0))
+                dlg.Close()
+            End Using
+            Assert.Null(Stored("_license_content"))
+            Assert.DoesNotContain(True, caller.Statuses)
+        End Sub
+
+        <Fact> Public Sub TrialWithEmptyOrMalformedMailIsStopped()
+            Using w As New MessageBoxWatcher
+                Dim dlg As New Activator(app, caller, 15, 4)
+                dlg.Show()
+                Find(dlg, "T_mail").Text = ""
+                CType(Find(dlg, "FreeTrialBtn"), Button).PerformClick()
+                Find(dlg, "T_mail").Text = "ana.example.com"
+                CType(Find(dlg, "FreeTrialBtn"), Button).PerformClick()
+                Assert.True(w.WaitFor(2))
+                Assert.Equal({"Introduce un mail de contacto", "El mail no es válido"}, w.Texts.ToArray())
+                Assert.False(Find(dlg, "ProgressBar").Visible)
+                dlg.Close()
+            End Using
+        End Sub
+
+        <Fact> Public Sub CompleteTrialRequestIsRefusedByTheServer()
+            Using w As New MessageBoxWatcher
+                Dim dlg As New Activator(app, caller, 15, 4)
+                dlg.Show()
+                Find(dlg, "TextBox3").Text = "Talleres Norte"
+                Find(dlg, "T_mail").Text = "ana@example.com"
+                Find(dlg, "TextBox1").Text = "600111222"
+                Find(dlg, "clientNIF").Text = "B12345678"
+                CType(Find(dlg, "FreeTrialBtn"), Button).PerformClick()
+                Assert.True(w.WaitFor(1))
+                Assert.Contains("No se puede obtener una prueba gratuíta", w.Texts(0))
+                Threading.Thread.Sleep(200)
+                Assert.False(Find(dlg, "ProgressBar").Visible)
+                dlg.Close()
+            End Using
+            Assert.Null(Stored("_license_content"))
+            Assert.DoesNotContain(True, caller.Statuses)
+        End Sub
+
+        <Fact> Public Sub SilentCheckWithoutStoredLicenceReportsFalse()
+            ' The library's example: Splash runs its own silent check and readies the Activator dialog.
+            Using w As New MessageBoxWatcher
+                Dim splash As New Splash()
+                splash.Show()
+                Assert.True(w.WaitFor(2))
+                Assert.All(w.Texts, Sub(t) Assert.Equal("El estado de la licencia es (T/F): False", t))
+                splash.Close()
+            End Using
+        End Sub
+
+        <Fact> Public Sub StoredLicencePastItsDateLimitIsDisabled()
+            Store("_license_content", "ABCD-EFGH-1234")
+            Store("_license_date_limit", Date.Today.AddDays(-1).ToString("yyyy-MM-dd"))
+            Store("_license_content_active", "1")
+            Store("_license_content_licensor_version", "3")
+            Using w As New MessageBoxWatcher
+                Dim controller As New LicenseController(caller, 15, 3, 4, app)
+                controller.silentLicenseCheck(app)
+                Assert.True(w.WaitFor(1))
+                Assert.Contains("La licencia ha caducado", w.Texts(0))
+            End Using
+            Assert.Equal("0", Stored("_license_content_active"))
+            Assert.Equal({False}, caller.Statuses.ToArray())
+        End Sub
+
+        <Fact> Public Sub TransferNotConfirmedKeepsTheLocalLicence()
+            Store("_license_content", "ABCD-EFGH-1234")
+            Store("_license_content_licensor_version", "3")
+            Using w As New MessageBoxWatcher
+                Dim dlg As New Activator(app, caller, 15, 4)
+                dlg.Show()
+                CType(Find(dlg, "TransferLicenseBtn"), Button).PerformClick()
+                Assert.True(w.WaitFor(1))
+                Assert.Contains("No se pudo desactivar la licencia", w.Texts(0))
+                dlg.Close()
+            End Using
+            Assert.Equal("ABCD-EFGH-1234", Stored("_license_content"))
+        End Sub
+    End Class
+End Namespace
