@@ -193,7 +193,7 @@ Namespace SolidWorks.Interop.sldworks
             If isRoot Then Return Assembly
             If Data.Suppressed Then Return Nothing
             Dim d = Assembly.App.Load(GetPathName(), 0)
-            If d IsNot Nothing Then d.ToolboxFlag = Data.Toolbox
+            If d IsNot Nothing AndAlso Data.Toolbox Then d.ToolboxFlag = True
             Return d
         End Function
 
