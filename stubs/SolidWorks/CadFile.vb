@@ -184,7 +184,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Resolve(ByVal p As String) As String
             If String.IsNullOrEmpty(p) Then Return ""
             p = p.Replace("\"c, IO.Path.DirectorySeparatorChar)
-            If IO.Path.IsPathRooted(p) Then Return HostPath(p)
+            If IO.Path.IsPathRooted(p) OrElse String.IsNullOrEmpty(Path) Then Return HostPath(p)
             Return HostPath(IO.Path.Combine(IO.Path.GetDirectoryName(Path), p))
         End Function
 

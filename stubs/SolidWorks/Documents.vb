@@ -98,6 +98,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Visible As Boolean = True
         Public [ReadOnly] As Boolean
         Friend ToolboxFlag As Boolean
+        Friend ReadOnly Owners As New HashSet(Of SwDocument)   ' documents this one is loaded for (hidden)
         Friend ReadOnly TextFormats As New Dictionary(Of Integer, TextFormat)
         Private currentSheet As String = ""
         Private ReadOnly prefDouble As New Dictionary(Of Integer, Double)
@@ -357,7 +358,7 @@ Namespace SolidWorks.Interop.sldworks
 
         Public Function GetMaterialPropertyName2(ByVal ConfigName As String, ByRef Database As String) As String Implements PartDoc.GetMaterialPropertyName2
             Dim c = Data.Config(ConfigName)
-            Database = If(c Is Nothing OrElse c.Material = "", "", "SOLIDWORKS Materials")
+            Database = If(c Is Nothing OrElse c.Material = "", "", "Materials")
             Return If(c Is Nothing, "", c.Material)
         End Function
 
@@ -484,7 +485,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function CreateDrawViewFromModelView3(ByVal ModelName As String, ByVal ViewName As String, ByVal LocX As Double, ByVal LocY As Double, ByVal LocZ As Double) As View Implements DrawingDoc.CreateDrawViewFromModelView3
             Dim s = Data.Sheet(currentSheet)
             If s Is Nothing OrElse Not File.Exists(CadFile.HostPath(ModelName)) Then Return Nothing
-            Dim m = App.Load(ModelName, 0)
+            Dim m = App.Load(ModelName, 0, Me)
             s.Views.Add(New CadViewData With {.Name = "Drawing View" & (s.Views.Count + 1), .Model = ModelName, .Config = If(m Is Nothing, "", m.Data.Active), .Orientation = ViewName})
             Dim v As New View(Me, s, s.Views.Count - 1)
             v.Position = New Double() {LocX, LocY}
@@ -495,7 +496,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Create3rdAngleViews2(ByVal ModelName As String) As Boolean Implements DrawingDoc.Create3rdAngleViews2
             Dim s = Data.Sheet(currentSheet)
             If s Is Nothing OrElse Not File.Exists(CadFile.HostPath(ModelName)) Then Return False
-            Dim m = App.Load(ModelName, 0)
+            Dim m = App.Load(ModelName, 0, Me)
             Dim cfg = If(m Is Nothing, "", m.Data.Active)
             For Each n In {"Front", "Top", "Right"}
                 s.Views.Add(New CadViewData With {.Name = "Drawing View" & (s.Views.Count + 1), .Model = ModelName, .Config = cfg})

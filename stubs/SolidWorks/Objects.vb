@@ -192,7 +192,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetModelDoc2() As Object
             If isRoot Then Return Assembly
             If Data.Suppressed Then Return Nothing
-            Dim d = Assembly.App.Load(GetPathName(), 0)
+            Dim d = Assembly.App.Load(GetPathName(), 0, Top)
             If d IsNot Nothing AndAlso Data.Toolbox Then d.ToolboxFlag = True
             Return d
         End Function
@@ -495,7 +495,7 @@ Namespace SolidWorks.Interop.sldworks
         Public ReadOnly Property ReferencedDocument As ModelDoc2
             Get
                 If index < 0 OrElse Data.Model = "" Then Return Nothing
-                Return doc.App.Load(doc.Data.Resolve(Data.Model), 0)
+                Return doc.App.Load(doc.Data.Resolve(Data.Model), 0, doc)
             End Get
         End Property
 

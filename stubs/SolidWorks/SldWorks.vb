@@ -50,7 +50,7 @@ Namespace SolidWorks.Interop.sldworks
                 Case swMessageBoxIcon_e.swMbQuestion : style = style Or MsgBoxStyle.Question
                 Case swMessageBoxIcon_e.swMbStop : style = style Or MsgBoxStyle.Critical
             End Select
-            Select Case MsgBox(Message, style, "SOLIDWORKS")
+            Select Case MsgBox(Message, style, "CAD")
                 Case MsgBoxResult.Yes : Return swMessageBoxResult_e.swMbHitYes
                 Case MsgBoxResult.No : Return swMessageBoxResult_e.swMbHitNo
                 Case MsgBoxResult.Cancel : Return swMessageBoxResult_e.swMbHitCancel
@@ -72,14 +72,16 @@ Namespace SolidWorks.Interop.sldworks
         End Function
 
         ''' <summary>Opens (loads) a document without making it active: the components and view models do so.</summary>
-        Friend Function Load(ByVal fileName As String, ByRef errors As Integer) As SwDocument
+        Friend Function Load(ByVal fileName As String, ByRef errors As Integer, Optional ByVal owner As SwDocument = Nothing) As SwDocument
             fileName = CadFile.HostPath(fileName)
             Dim d = Find(fileName)
-            If d IsNot Nothing Then Return d
-            If Not File.Exists(fileName) Then errors = swFileLoadError_e.swFileNotFoundError : Return Nothing
-            d = New SwDocument(Me, CadFile.Load(fileName))
-            d.Visible = False
-            docs.Add(d)
+            If d Is Nothing Then
+                If Not File.Exists(fileName) Then errors = swFileLoadError_e.swFileNotFoundError : Return Nothing
+                d = New SwDocument(Me, CadFile.Load(fileName))
+                d.Visible = False
+                docs.Add(d)
+            End If
+            If owner IsNot Nothing AndAlso owner IsNot d Then d.Owners.Add(owner)
             Return d
         End Function
 
@@ -117,6 +119,10 @@ Namespace SolidWorks.Interop.sldworks
             If d Is Nothing Then Return
             docs.Remove(d)
             If active Is d Then active = Nothing
+            ' Documents loaded only for this one (its components, the models of its views) are unloaded with it.
+            For Each o In docs.Where(Function(x) x.Owners.Remove(d)).ToList()
+                If Not o.Visible AndAlso o.Owners.Count = 0 Then CloseDoc(o.GetPathName())
+            Next
             For Each o In docs
                 If o.Visible Then active = o
             Next
