@@ -118,7 +118,7 @@ Partial Public Class F_DXF_NEW
 
             Try
 
-                sPathName = RUTA_SALIDA
+                Dim sPathName As String = RUTA_SALIDA & "\" & num_pieza
 
                 Try
                     ' An existing bitmap at this path is kept and never overwritten. ".bmp" is

@@ -403,7 +403,7 @@ omitir:
                 End If
 
                 ' This child's model becomes the parent model for the next level down.
-                TraverseComponent2(swChildComp, nLevel + 1, nodo_padre, swchildcompmodel2)
+                TraverseComponent2(swChildComp, nLevel + 1, nodo_padre_con_dibujo, swchildcompmodel2)
             Catch ex As Exception
 
             End Try

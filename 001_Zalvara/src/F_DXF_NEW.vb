@@ -36,7 +36,7 @@ Partial Public Class F_DXF_NEW
     ''' <summary>
     ''' Each step swallows its own errors so loading continues, except where it exits explicitly.
     ''' </summary>
-    Private Sub new_dxf_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub new_dxf_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             swModel = swApp.ActiveDoc

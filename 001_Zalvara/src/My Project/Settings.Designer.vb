@@ -12,6 +12,26 @@ Namespace My
             End Get
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+        Public Property check_options() As Boolean
+            Get
+                Return CType(Me("check_options"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("check_options") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property Check_export_archivo_unico() As Boolean
+            Get
+                Return CType(Me("Check_export_archivo_unico"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("Check_export_archivo_unico") = value
+            End Set
+        End Property
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")> _
         Public Property Domain_ftp() As String
             Get
