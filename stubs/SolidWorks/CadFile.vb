@@ -15,7 +15,7 @@
 '     size 0.5 0.3 0.002                m, length width height of the bounding box
 '     body Name                         a solid body (a sheet-metal body is named as such by "thickness")
 '     dim NAME@FEATURE=0.5              a dimension value in m
-'     partnosource 1                    where the BOM part number comes from (swBOMPartNumberSource_e; 2 document name)
+'     partnosource 1                    where the BOM part number comes from (swBOMPartNumberSource_e; 1 document name)
 '     component File.SLDPRT|Config|suppressed|toolbox|fixed     file relative to this document's folder; flags optional
 '   active Name                         the active configuration
 '   sheet Name                          a drawing sheet
@@ -78,7 +78,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Dims As New List(Of String())
         Public Size As Double() = {0, 0, 0}
         Public Components As New List(Of CadComponentData)
-        Public PartNoSource As Integer = 2
+        Public PartNoSource As Integer = 1
     End Class
 
     ''' <summary>One document file of the stand-in: read, changed and written back.</summary>
@@ -203,7 +203,7 @@ Namespace SolidWorks.Interop.sldworks
                 If c.Thickness <> 0 Then sb.AppendLine("thickness " & Str(c.Thickness))
                 If c.Size.Any(Function(x) x <> 0) Then sb.AppendLine("size " & String.Join(" ", c.Size.Select(Function(x) Str(x))))
                 For Each b In c.Bodies : sb.AppendLine("body " & b) : Next
-                If c.PartNoSource <> 2 Then sb.AppendLine("partnosource " & c.PartNoSource)
+                If c.PartNoSource <> 1 Then sb.AppendLine("partnosource " & c.PartNoSource)
                 For Each d In c.Dims : sb.AppendLine("dim " & d(0) & "=" & d(1)) : Next
                 For Each k In c.Components
                     sb.AppendLine("component " & k.File & "|" & k.Config & If(k.Suppressed, "|suppressed", "") & If(k.Toolbox, "|toolbox", "") & If(k.Fixed, "|fixed", ""))

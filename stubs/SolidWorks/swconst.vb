@@ -62,10 +62,10 @@ Namespace SolidWorks.Interop.swconst
         swDefaultTemplatePart = 8 : swDefaultTemplateAssembly = 9 : swDefaultTemplateDrawing = 10
     End Enum
     Public Enum swBOMPartNumberSource_e
-        swBOMPartNumber_ConfigurationName = 1 : swBOMPartNumber_DocumentName = 2 : swBOMPartNumber_ParentName = 3 : swBOMPartNumber_UserSpecified = 4
+        swBOMPartNumber_ConfigurationName = 2 : swBOMPartNumber_DocumentName = 1 : swBOMPartNumber_ParentName = 4 : swBOMPartNumber_UserSpecified = 8
     End Enum
     Public Enum swBomPartNoSource_e
-        swConfiguration = 1 : swCustomProperty = 2 : swAlternateConfiguration = 3 : swParentConfiguration = 4 : swCompName = 5
+        swConfiguration = 2 : swCustomProperty = 3 : swAlternateConfiguration = 8 : swParentConfiguration = 4 : swCompName = 1
     End Enum
     Public Enum swDwgPaperSizes_e
         swDwgPaperAsize = 0 : swDwgPaperAsizeVertical = 1 : swDwgPaperBsize = 2 : swDwgPaperCsize = 3 : swDwgPaperDsize = 4 : swDwgPaperEsize = 5
