@@ -10,8 +10,10 @@ extern int GdiplusStartup(uintptr_t *token, const StartupInput *in, void *out);
 extern int GdipBitmapSetPixel(void *bitmap, int x, int y, uint32_t argb);
 void *SHGetFileInfo(const char *path, unsigned int attrs, SHFILEINFO *psfi, int cb, unsigned int flags)
 {
-    struct stat st; void *bmp = 0; int x, y;
-    uint32_t c = (path && stat(path, &st) == 0 && S_ISDIR(st.st_mode)) ? 0xFFE8C040u : 0xFFF8F8F8u;
+    struct stat st; void *bmp = 0; int x, y; char p[4096] = "";
+    if (path) strncpy(p, path, sizeof p - 1);
+    for (x = 0; p[x]; x++) if (p[x] == '\\') p[x] = '/';   /* host-style paths */
+    uint32_t c = (stat(p, &st) == 0 && S_ISDIR(st.st_mode)) ? 0xFFE8C040u : 0xFFF8F8F8u;
     StartupInput in = { 1, 0, 0, 0 }; uintptr_t token;
     if (GdipCreateBitmapFromScan0(16, 16, 0, 0x26200A, 0, &bmp) != 0) GdiplusStartup(&token, &in, 0); /* GDI+ not yet started */
     if (!bmp && GdipCreateBitmapFromScan0(16, 16, 0, 0x26200A /* 32bpp ARGB */, 0, &bmp) != 0) return 0;
