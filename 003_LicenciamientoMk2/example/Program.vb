@@ -1,5 +1,9 @@
 Module Program
     Sub Main()
-        Application.Run(New Licenciamiento_Mk2.Splash())
+        Dim splash As New Licenciamiento_Mk2.Splash()
+        ' Splash's Load runs its silent check and hides the form; Windows shows it after Load anyway, Mono does not.
+        splash.Show()
+        splash.Show()
+        Application.Run(splash)
     End Sub
 End Module
