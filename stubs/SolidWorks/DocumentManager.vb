@@ -52,7 +52,7 @@ Namespace SolidWorks.Interop.swdocumentmgr
             Dim t = CadFile.TypeOfExtension(FullPathName)
             If t = 0 OrElse (DocumentType <> 0 AndAlso DocumentType <> t) Then result = SwDmDocumentOpenError.swDmDocumentOpenErrorNonSW : Return Nothing
             result = SwDmDocumentOpenError.swDmDocumentOpenErrorNone
-            Return New DMDocument(CadFile.Load(FullPathName), Not AllowReadOnly)
+            Return New DMDocument(CadFile.Load(FullPathName))
         End Function
 
         Public Function GetSearchOptionObject() As SwDMSearchOption Implements SwDMApplication.GetSearchOptionObject
@@ -61,29 +61,17 @@ Namespace SolidWorks.Interop.swdocumentmgr
     End Class
 
     Public Class SwDMSearchOption
-        Public Property SearchFilters As Integer = 7
-        Private ReadOnly paths As New List(Of String)
-        Public Function AddSearchPath(ByVal Path As String) As Boolean
-            paths.Add(Path)
-            Return True
-        End Function
     End Class
 
     Public Interface SwDMDocument
         ReadOnly Property FullName As String
         Sub CloseDoc()
-        Function Save() As Integer
-        Function GetDocumentType() As Integer
         ReadOnly Property ConfigurationManager As SwDMConfigurationMgr
         Function GetSheetNames() As Object
         Function GetSheetCount() As Integer
         Function GetSheetFormatPath(ByVal SheetName As String, ByRef FormatPath As String) As swSheetFormatPathResult
         Function GetSheetProperties(ByVal SheetName As String, ByRef Properties As Object) As swSheetPropertiesResult
         Function GetCustomProperty(ByVal FieldName As String, ByRef FieldType As SwDmCustomInfoType) As String
-        Function GetCustomPropertyNames() As Object
-        Function GetCustomPropertyCount() As Integer
-        Function AddCustomProperty(ByVal FieldName As String, ByVal FieldType As SwDmCustomInfoType, ByVal FieldValue As String) As Boolean
-        Sub SetCustomProperty(ByVal FieldName As String, ByVal FieldValue As String)
         Function GetAllExternalReferences4(ByVal pSrcOption As SwDMSearchOption, ByRef pBrokenRefVar As Object, ByRef pIsVirtual As Object, ByRef pTimeStamp As Object) As Object
         Function GetViews() As Object
         ReadOnly Property PreviewStreamName As String
@@ -102,16 +90,14 @@ Namespace SolidWorks.Interop.swdocumentmgr
         Inherits SwDMDocument13
     End Interface
 
-    ''' <summary>A document as the Document Manager reads it; SetCustomProperty/AddCustomProperty are written back by Save.</summary>
+    ''' <summary>A document as the Document Manager reads it.</summary>
     Public Class DMDocument
         Implements SwDMDocument16
 
         Friend ReadOnly Data As CadFile
-        Private ReadOnly writable As Boolean
 
-        Friend Sub New(ByVal data As CadFile, ByVal writable As Boolean)
+        Friend Sub New(ByVal data As CadFile)
             Me.Data = data
-            Me.writable = writable
         End Sub
 
         Public ReadOnly Property FullName As String Implements SwDMDocument.FullName
@@ -122,16 +108,6 @@ Namespace SolidWorks.Interop.swdocumentmgr
 
         Public Sub CloseDoc() Implements SwDMDocument.CloseDoc
         End Sub
-
-        Public Function Save() As Integer Implements SwDMDocument.Save
-            If Not writable Then Return 1
-            Data.Save(Data.Path)
-            Return 0
-        End Function
-
-        Public Function GetDocumentType() As Integer Implements SwDMDocument.GetDocumentType
-            Return Data.Type
-        End Function
 
         Public ReadOnly Property ConfigurationManager As SwDMConfigurationMgr Implements SwDMDocument.ConfigurationManager
             Get
@@ -168,25 +144,6 @@ Namespace SolidWorks.Interop.swdocumentmgr
         Public Function GetCustomProperty(ByVal FieldName As String, ByRef FieldType As SwDmCustomInfoType) As String Implements SwDMDocument.GetCustomProperty
             Return DMConfiguration.ReadProp(Data.Props, FieldName, FieldType)
         End Function
-
-        Public Function GetCustomPropertyNames() As Object Implements SwDMDocument.GetCustomPropertyNames
-            Return If(Data.Props.Count = 0, Nothing, Data.Props.Select(Function(p) p(0)).ToArray())
-        End Function
-
-        Public Function GetCustomPropertyCount() As Integer Implements SwDMDocument.GetCustomPropertyCount
-            Return Data.Props.Count
-        End Function
-
-        Public Function AddCustomProperty(ByVal FieldName As String, ByVal FieldType As SwDmCustomInfoType, ByVal FieldValue As String) As Boolean Implements SwDMDocument.AddCustomProperty
-            If CadFile.GetProp(Data.Props, FieldName) IsNot Nothing Then Return False
-            Data.Props.Add({FieldName, FieldValue & ""})
-            Return True
-        End Function
-
-        Public Sub SetCustomProperty(ByVal FieldName As String, ByVal FieldValue As String) Implements SwDMDocument.SetCustomProperty
-            Dim p = CadFile.GetProp(Data.Props, FieldName)
-            If p IsNot Nothing Then p(1) = FieldValue & ""
-        End Sub
 
         ''' <summary>Full paths of the documents this one references: components of every configuration, view models.</summary>
         Public Function GetAllExternalReferences4(ByVal pSrcOption As SwDMSearchOption, ByRef pBrokenRefVar As Object, ByRef pIsVirtual As Object, ByRef pTimeStamp As Object) As Object Implements SwDMDocument.GetAllExternalReferences4
@@ -243,11 +200,6 @@ Namespace SolidWorks.Interop.swdocumentmgr
                 Return data.Name
             End Get
         End Property
-        Public ReadOnly Property SheetName As String
-            Get
-                Return sheet.Name
-            End Get
-        End Property
         ''' <summary>The file name (with extension) of the model the view shows.</summary>
         Public ReadOnly Property ReferencedDocument As String
             Get
@@ -297,10 +249,7 @@ Namespace SolidWorks.Interop.swdocumentmgr
 
     Public Interface SwDMConfiguration
         ReadOnly Property Name As String
-        Function GetParentConfigurationName() As String
         Function GetCustomProperty(ByVal FieldName As String, ByRef FieldType As SwDmCustomInfoType) As String
-        Function GetCustomPropertyNames() As Object
-        Function GetCustomPropertyCount() As Integer
         Function GetPreviewBitmap(ByRef result As SwDmPreviewError) As Object
     End Interface
     Public Interface SwDMConfiguration2
@@ -333,20 +282,8 @@ Namespace SolidWorks.Interop.swdocumentmgr
             End Get
         End Property
 
-        Public Function GetParentConfigurationName() As String Implements SwDMConfiguration.GetParentConfigurationName
-            Return data.Parent
-        End Function
-
         Public Function GetCustomProperty(ByVal FieldName As String, ByRef FieldType As SwDmCustomInfoType) As String Implements SwDMConfiguration.GetCustomProperty
             Return ReadProp(data.Props, FieldName, FieldType)
-        End Function
-
-        Public Function GetCustomPropertyNames() As Object Implements SwDMConfiguration.GetCustomPropertyNames
-            Return If(data.Props.Count = 0, Nothing, data.Props.Select(Function(p) p(0)).ToArray())
-        End Function
-
-        Public Function GetCustomPropertyCount() As Integer Implements SwDMConfiguration.GetCustomPropertyCount
-            Return data.Props.Count
         End Function
 
         ''' <summary>A picture of the document: its kind, file name and configuration drawn on a small bitmap

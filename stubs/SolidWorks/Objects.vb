@@ -29,7 +29,6 @@ Namespace SolidWorks.Interop.sldworks
 
         Public Property Description As String = ""
         Public Property AlternateName As String = ""
-        Public Property UseAlternateNameInBOM As Boolean
         Public Property BOMPartNoSource As Integer
             Get
                 Return Data.PartNoSource
@@ -86,17 +85,6 @@ Namespace SolidWorks.Interop.sldworks
             End Get
         End Property
 
-        Public Function AddConfiguration2(ByVal Name As String, ByVal Comment As String, ByVal AlternateName As String, ByVal Options As Integer, ByVal ParentConfigName As String, ByVal Description As String, ByVal Rebuild As Boolean) As Configuration
-            If doc.Data.Config(Name) IsNot Nothing Then Return Nothing
-            Dim src = doc.ActiveConfig()
-            Dim c As New CadConfigData With {.Name = Name, .Parent = ParentConfigName, .Material = src.Material, .Mass = src.Mass, .Volume = src.Volume, .Density = src.Density, .Thickness = src.Thickness}
-            c.Bodies.AddRange(src.Bodies)
-            c.Dims.AddRange(src.Dims.Select(Function(d) CType(d.Clone(), String())))
-            c.Components.AddRange(src.Components)
-            doc.Data.Configs.Add(c)
-            doc.Data.Active = Name
-            Return New Configuration(doc, c)
-        End Function
     End Class
 
     ''' <summary>A component of an assembly configuration: its file and referenced configuration, suppression and
@@ -172,20 +160,9 @@ Namespace SolidWorks.Interop.sldworks
             Return If(Data.Suppressed, swComponentSuppressionState_e.swComponentSuppressed, swComponentSuppressionState_e.swComponentFullyResolved)
         End Function
 
-        Public Function SetSuppression2(ByVal State As Integer) As Integer
-            Data.Suppressed = (State = swComponentSuppressionState_e.swComponentSuppressed)
-            Return 1
-        End Function
-
         Public Function IsSuppressed() As Boolean
             Return Data.Suppressed
         End Function
-
-        Public ReadOnly Property IsToolbox As Boolean
-            Get
-                Return Data.Toolbox
-            End Get
-        End Property
 
         ''' <summary>The component's document (loaded into the application as the host does); Nothing when suppressed
         ''' or missing.</summary>
@@ -244,12 +221,6 @@ Namespace SolidWorks.Interop.sldworks
             Return 0
         End Function
 
-        Public Function Add3(ByVal FieldName As String, ByVal FieldType As Integer, ByVal FieldValue As String, ByVal OverwriteExisting As Integer) As Integer
-            If OverwriteExisting = swCustomPropertyAddOption_e.swCustomPropertyOnlyIfNew Then Return Add2(FieldName, FieldType, FieldValue)
-            CadFile.SetProp(list, FieldName, FieldValue & "")
-            Return 0
-        End Function
-
         Public Function Add(ByVal FieldName As String, ByVal FieldType As Integer, ByVal FieldValue As String) As Boolean
             Return Add2(FieldName, FieldType, FieldValue) = 0
         End Function
@@ -262,19 +233,11 @@ Namespace SolidWorks.Interop.sldworks
             Return 0
         End Function
 
-        Public Function Set2(ByVal FieldName As String, ByVal FieldValue As String) As Integer
-            Return [Set](FieldName, FieldValue)
-        End Function
-
         Public Function Delete(ByVal FieldName As String) As Integer
             Dim p = CadFile.GetProp(list, FieldName)
             If p Is Nothing Then Return 1
             list.Remove(p)
             Return 0
-        End Function
-
-        Public Function Delete2(ByVal FieldName As String) As Integer
-            Return Delete(FieldName)
         End Function
 
         ''' <summary>The value as written and resolved: "SW-Mass", "SW-Volume", "SW-Density", "SW-Material"
@@ -287,24 +250,9 @@ Namespace SolidWorks.Interop.sldworks
             Return ValOut <> ResolvedValOut
         End Function
 
-        Public Function Get5(ByVal FieldName As String, ByVal UseCached As Boolean, ByRef ValOut As String, ByRef ResolvedValOut As String, ByRef WasResolved As Boolean) As Integer
-            Dim found = CadFile.GetProp(list, FieldName) IsNot Nothing
-            WasResolved = Get4(FieldName, UseCached, ValOut, ResolvedValOut)
-            Return If(found, 0, 1)
-        End Function
-
         Public Function Get2(ByVal FieldName As String, ByRef ValOut As String, ByRef ResolvedValOut As String) As Boolean
             Get4(FieldName, False, ValOut, ResolvedValOut)
             Return CadFile.GetProp(list, FieldName) IsNot Nothing
-        End Function
-
-        Public Function [Get](ByVal FieldName As String) As String
-            Dim p = CadFile.GetProp(list, FieldName)
-            Return If(p Is Nothing, "", p(1))
-        End Function
-
-        Public Function GetType2(ByVal FieldName As String) As Integer
-            Return If(CadFile.GetProp(list, FieldName) Is Nothing, swCustomInfoType_e.swCustomInfoUnknown, swCustomInfoType_e.swCustomInfoText)
         End Function
 
         Private Function Resolve(ByVal v As String) As String
@@ -680,11 +628,6 @@ Namespace SolidWorks.Interop.sldworks
             End Get
         End Property
 
-        Public ReadOnly Property Density As Double
-            Get
-                Return DensityOf(doc.ActiveConfig())
-            End Get
-        End Property
     End Class
 
     ''' <summary>A dimension NAME@FEATURE whose value (m) each configuration keeps ("dim" lines).</summary>
@@ -787,18 +730,12 @@ Namespace SolidWorks.Interop.sldworks
     End Class
 
     Public Class TextFormat
-        Public Property CharHeight As Double = 0.0035
         Public Property CharHeightInPts As Integer = 10
-        Public Property TypeFaceName As String = "Century Gothic"
         Public Property Bold As Boolean
-        Public Property Italic As Boolean
     End Class
 
     Public Class SelectionMgr
         Friend ReadOnly Items As New List(Of Object)
-        Public Function GetSelectedObjectCount2(ByVal Mark As Integer) As Integer
-            Return Items.Count
-        End Function
         Public Function GetSelectedObjectComponent2(ByVal Index As Integer) As Object
             Return If(Index >= 1 AndAlso Index <= Items.Count, TryCast(Items(Index - 1), Component2), Nothing)
         End Function
@@ -812,9 +749,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Property PrinterPaperSize As Integer = 9
         Public Property Orientation As Integer = 2
         Public Property ScaleToFit As Boolean = True
-        Public Property Scale2 As Integer = 100
         Public Property HighQuality As Boolean
-        Public Property DrawingColor As Integer
     End Class
 
     ''' <summary>Which sheets a PDF export writes (SetSheets), and 3D PDF for models.</summary>
@@ -822,7 +757,6 @@ Namespace SolidWorks.Interop.sldworks
         Friend Which As Integer = swExportDataSheetsToExport_e.swExportData_ExportAllSheets
         Friend Sheets As New List(Of String)
         Public Property ExportAs3D As Boolean
-        Public Property ViewPdfAfterSaving As Boolean
 
         Public Function SetSheets(ByVal Which As Integer, ByVal Sheets As Object) As Boolean
             Me.Which = Which

@@ -31,9 +31,6 @@ Namespace SolidWorks.Interop.swconst
     Public Enum swCustomInfoType_e
         swCustomInfoUnknown = 0 : swCustomInfoNumber = 3 : swCustomInfoDouble = 5 : swCustomInfoYesOrNo = 11 : swCustomInfoText = 30 : swCustomInfoDate = 64
     End Enum
-    Public Enum swCustomPropertyAddOption_e
-        swCustomPropertyOnlyIfNew = 0 : swCustomPropertyDeleteAndAdd = 1 : swCustomPropertyReplaceValue = 2
-    End Enum
     Public Enum swExportDataFileType_e
         swExportPdfData = 1
     End Enum
