@@ -130,7 +130,7 @@ Namespace SolidWorks.Interop.sldworks
                         Dim p = (v & "||||").Split("|"c)
                         If sh IsNot Nothing Then sh.Pictures.Add(New CadPictureData With {.File = p(0), .X = Num(p(1)), .Y = Num(p(2)), .Width = Num(p(3)), .Height = Num(p(4)), .InFormat = p(5).Trim() = "format"})
                     Case Else
-                        If cfg Is Nothing Then cfg = f.Config("")
+                        If cfg Is Nothing Then cfg = f.EnsureConfig()
                         Select Case key
                             Case "parent" : cfg.Parent = v
                             Case "material" : cfg.Material = v
@@ -154,7 +154,7 @@ Namespace SolidWorks.Interop.sldworks
                         End Select
                 End Select
             Next
-            If f.Type <> 3 AndAlso f.Configs.Count = 0 Then f.Config("")
+            If f.Type <> 3 Then f.EnsureConfig()
             If f.Active = "" AndAlso f.Configs.Count > 0 Then f.Active = f.Configs(0).Name
             Return f
         End Function
@@ -166,11 +166,13 @@ Namespace SolidWorks.Interop.sldworks
                 If String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase) Then Return c
             Next
             If Configs.Count > 0 AndAlso String.IsNullOrEmpty(name) Then Return Configs(0)
-            If Not String.IsNullOrEmpty(name) AndAlso Configs.Count > 0 Then Return Nothing
-            Dim n As New CadConfigData With {.Name = If(String.IsNullOrEmpty(name), "Default", name)}
-            Configs.Add(n)
-            If Active = "" Then Active = n.Name
-            Return n
+            Return Nothing
+        End Function
+
+        ''' <summary>The active configuration; a part or assembly without any gets "Default".</summary>
+        Public Function EnsureConfig() As CadConfigData
+            If Configs.Count = 0 Then Configs.Add(New CadConfigData With {.Name = "Default"}) : Active = "Default"
+            Return Config("")
         End Function
 
         Public Function Sheet(ByVal name As String) As CadSheetData

@@ -683,12 +683,12 @@ Namespace SolidWorks.Interop.sldworks
             Dim asm As New CadFile With {.Type = 2, .Path = If(AssemblyName, "")}
             For k = 0 To Math.Min(names.Length, parts.Length) - 1
                 Dim f As New CadFile With {.Type = 1, .Path = names(k)}
-                Dim pc = f.Config("")
+                Dim pc = f.EnsureConfig()
                 pc.Material = c.Material : pc.Density = c.Density : pc.Thickness = c.Thickness
                 pc.Bodies.Add(DirectCast(parts(k), Body2).Name)
                 If PropagateProps Then pc.Props.AddRange(c.Props.Select(Function(p) CType(p.Clone(), String())))
                 f.Save(names(k))
-                asm.Config("").Components.Add(New CadComponentData With {.File = names(k), .Config = pc.Name})
+                asm.EnsureConfig().Components.Add(New CadComponentData With {.File = names(k), .Config = pc.Name})
             Next
             If Not String.IsNullOrEmpty(AssemblyName) Then asm.Save(AssemblyName)
             Return New Feature("Save Bodies", "SaveBodyFeature")

@@ -148,7 +148,7 @@ Namespace SolidWorks.Interop.sldworks
             If (TemplateName & "").ToLowerInvariant().EndsWith(".asmdot") Then t = 2
             untitled += 1
             Dim f As New CadFile With {.Type = t}
-            If t = 3 Then f.Sheets.Add(New CadSheetData With {.Name = "Sheet1", .Paper = PaperSize}) Else f.Config("")
+            If t = 3 Then f.Sheets.Add(New CadSheetData With {.Name = "Sheet1", .Paper = PaperSize}) Else f.EnsureConfig()
             Dim d As New SwDocument(Me, f) With {.Title = {"Part", "Assem", "Draw"}(t - 1) & untitled}
             docs.Add(d)
             active = d
