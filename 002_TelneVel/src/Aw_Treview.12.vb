@@ -382,7 +382,7 @@ hiciste_una_referencia_fuera_de_los_límites_de_la_matriz:
         T_VALORES_ESPECIALES2.Text = "VE[" & C_VALORES_ESPECIALES2.Text & "]"
     End Sub
 
-    Private Sub B_actualizar_nombres_guardado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_actualizar_nombres_guardado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
             If cambios_tiempo_real = True Then
                 Call LLENAR_LISTVIEW_CON_MARCADOS_ARBOL_DEF()

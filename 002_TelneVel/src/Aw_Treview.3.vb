@@ -101,7 +101,7 @@ Partial Public Class Aw_Treview
 
         ''' aqui se prepara el listview '''''
 
-        ListView1.View = View.Details
+        ListView1.View = System.Windows.Forms.View.Details
         ListView1.Columns.Add("Nombre", 230, HorizontalAlignment.Left) 'LEFT
         ListView1.Columns.Add("Hoja", 50, HorizontalAlignment.Left) 'LEFT
         ListView1.Columns.Add("Tamaño hoja", 110, HorizontalAlignment.Center) 'center

@@ -426,6 +426,7 @@ nombredearchivo:
 
             Try
                 form_Print_Config = New Print_Config
+                form_Print_Config.swapp = swapp
                 ' ShowDialog blocks until the settings form closes, so the focus calls run
                 ' afterwards.
                 form_Print_Config.ShowDialog()

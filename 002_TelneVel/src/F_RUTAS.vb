@@ -174,7 +174,7 @@ Public Class F_RUTAS
             VECTORr(indexEditar) = LISTBOX.Items.Item(indexEditar)
         Next
 
-        Return VECTOR
+        Return VECTORr
     End Function
 
 End Class

@@ -58,7 +58,7 @@ Public Class Print_Config
         End Try
         ' Shown even when saving failed, since errors above are swallowed.
         respuesta = swapp.SendMsgToUser2("Para que los cambios surjan efecto, cierre y vuelva a iniciar la función", swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk)
-        Me.Finalize()
+        Me.Close()
         Try
             Me.Show()
             Me.Focus()
@@ -104,7 +104,7 @@ Public Class Print_Config
     End Function
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Finalize()
+        Me.Close()
 
     End Sub
 

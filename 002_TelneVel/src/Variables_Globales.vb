@@ -21,6 +21,16 @@ Public Module Variables_Globales
     Public swMass As SolidWorks.Interop.sldworks.MassProperty
     ' The configuration list of the pane's "Cambiar Vistas Dibujo" page (id list_combo_cambiar_vistas).
     Public combobox1 As SolidWorks.Interop.sldworks.PropertyManagerPageCombobox
+    ' Document Manager (reads documents without opening them in the host).
+    Public swClassFact As SolidWorks.Interop.swdocumentmgr.SwDMClassFactory
+    Public swDocMgr As SolidWorks.Interop.swdocumentmgr.SwDMApplication
+    Public swCfgMgr As SolidWorks.Interop.swdocumentmgr.SwDMConfigurationMgr
+    Public swCfg As SolidWorks.Interop.swdocumentmgr.SwDMConfiguration13
+    Public vCfgNameArr As Object
+    Public nDocType As SolidWorks.Interop.swdocumentmgr.SwDmDocumentType
+    ' Forms of this library kept open between calls.
+    Public form_Print_Config As Print_Config
+    Public form_Rutas As F_RUTAS
 
     ' Paths and names of the document being worked on.
     Public fullname, filelocation, filenamewithext, Filename, Extension, configname As String
