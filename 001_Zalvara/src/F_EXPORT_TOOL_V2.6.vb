@@ -225,6 +225,11 @@ Partial Public Class F_EXPORT_TOOL_V2
     Private Sub hiloSegundoPlano_DoWork(sender As Object, e As DoWorkEventArgs) Handles hiloSegundoPlano.DoWork
         iniciar(CType(sender, BackgroundWorker), e)
     End Sub
+    ''' <summary>iniciar hides and shows the form from the worker thread; under Mono that waits forever
+    ''' unless it is done on the form's own thread.</summary>
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        If InvokeRequired Then Invoke(Sub() SetVisibleCore(value)) Else MyBase.SetVisibleCore(value)
+    End Sub
     Private Sub hiloSegundoPlano_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles hiloSegundoPlano.RunWorkerCompleted
         ProgressBar.Visible = False : lInfo.Visible = False
         btCancelarProceso.Enabled = False : B_INICIAR.Enabled = True
