@@ -95,8 +95,9 @@ Public Module Variables_Globales
         Return CStr(Microsoft.Win32.Registry.GetValue(path, valueName, ""))
     End Function
 
-    ''' <summary>0-based position of the last subcadena in s (-1 when absent).</summary>
+    ''' <summary>0-based position of the last subcadena in s (-1 when absent); "\" also finds "/", the folder separator under Mono.</summary>
     Public Function LastIndexOf(ByVal s As String, ByVal subcadena As String) As Integer
+        If subcadena = "\" Then Return s.LastIndexOfAny({"\"c, "/"c})
         Return s.LastIndexOf(subcadena)
     End Function
 
