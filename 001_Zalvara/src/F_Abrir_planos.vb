@@ -52,7 +52,7 @@ Public Class F_Abrir_planos
             txtDir.Text = directorio
             txtFiltro.Text = Filtro
             chkConSubDir.Checked = .conSubDir
-            chkIgnorarError.Checked = IgnorarError
+            chkIgnorarError.Checked = .IgnorarError
         End With
         With My.Application.Info
             LabelInfo.Text = .Title & " v" & .Version.ToString & " - " & .Copyright

@@ -99,7 +99,6 @@ Public Class F_Asignar_masa
                 Case 2
                     B_GR.Checked = True
                     unidades = "GRAMOS"
-                    swMass.UseSystemUnits = False
                 Case 3
                     B_kg.Checked = True
                     unidades = "KILOS"
@@ -119,6 +118,7 @@ Public Class F_Asignar_masa
                     unidades = "KILOS"
             End Select
             swMass = swmodel.Extension.CreateMassProperty
+            If unidades = "GRAMOS" Then swMass.UseSystemUnits = False
             Mass = swMass.Mass
             N_Masa.Value = Mass
         Catch ex As Exception
@@ -235,8 +235,9 @@ Public Class F_Asignar_masa
         Try
             Dim swMass As SolidWorks.Interop.sldworks.MassProperty = swmodel.Extension.CreateMassProperty
             swMass.UseSystemUnits = False
-            masa = Convert.ToDouble(N_Masa.Value)
+            masa = Convert.ToDouble(N_Masa.Value) / 2.20462
             Density = masa / Volume
+            boolOK = swmodel.SetUserPreferenceDoubleValue(7, Density)
             boolstatus = swmodel.Extension.SetUserPreferenceInteger(259, 0, 4)
             swmodel.ToolsMassProps()
         Catch ex As Exception

@@ -9,7 +9,7 @@ Public Class F_HTML
 
             ' Throws when the eDrawings control is not registered; the Catch swallows it and the
             ' export then does nothing.
-            mytype = Type.GetTypeFromProgID("EModelView.EModelViewControl", True)
+            mytype = CreateObject("EModelView.EModelViewControl").GetType() ' Mono has no GetTypeFromProgID
             myEdraw = New AxControl2(mytype.GUID.ToString)
             myEdraw.BeginInit()
             Me.SuspendLayout()

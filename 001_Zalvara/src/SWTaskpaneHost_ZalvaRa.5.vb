@@ -633,4 +633,40 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
 
     End Sub
 
+    Private Sub B_Asignar_Peso_Click(sender As Object, e As EventArgs) Handles B_Asignar_Peso.Click
+        Try
+            swApp = swapp2
+            swmodel_inicial = swApp.ActiveDoc
+            If swmodel_inicial Is Nothing OrElse swmodel_inicial.GetType = 3 Then
+                respuesta = swapp2.SendMsgToUser2("Esta función solo es aplicable a piezas y ensamblajes.", 1, 2)
+                Exit Sub
+            End If
+            swMass = swmodel_inicial.Extension.CreateMassProperty
+            Volume = swMass.Volume
+            form_asignar_masa = New F_Asignar_masa
+            form_asignar_masa.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
+    Private Sub B_config_property_tool_Click(sender As Object, e As EventArgs) Handles B_config_property_tool.Click
+        Dim form_propiedades As New F_Custom_property
+        form_propiedades.Show()
+    End Sub
+
+    Private Sub B_HTML_Click(sender As Object, e As EventArgs) Handles B_HTML.Click
+        Try
+            Dim formulario_html As New F_HTML
+            formulario_html.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
+    Private Sub B_CONF_HTML_Click(sender As Object, e As EventArgs) Handles B_CONF_HTML.Click
+        Dim form_html_export As New F_HTML_EXPORT
+        form_html_export.Show()
+    End Sub
+
 End Class

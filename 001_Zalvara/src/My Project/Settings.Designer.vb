@@ -122,6 +122,76 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("-1, -1")> _
+        Public Property Location() As Global.System.Drawing.Point
+            Get
+                Return CType(Me("Location"), Global.System.Drawing.Point)
+            End Get
+            Set(value As Global.System.Drawing.Point)
+                Me("Location") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("927, 602")> _
+        Public Property Size() As Global.System.Drawing.Size
+            Get
+                Return CType(Me("Size"), Global.System.Drawing.Size)
+            End Get
+            Set(value As Global.System.Drawing.Size)
+                Me("Size") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property IgnorarError() As Boolean
+            Get
+                Return CType(Me("IgnorarError"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("IgnorarError") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("*.slddrw")> _
+        Public Property Filtro() As String
+            Get
+                Return CType(Me("Filtro"), String)
+            End Get
+            Set(value As String)
+                Me("Filtro") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property Calidad_Simple() As Integer
+            Get
+                Return CType(Me("Calidad_Simple"), Integer)
+            End Get
+            Set(value As Integer)
+                Me("Calidad_Simple") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property Calidad_Avanzada() As Integer
+            Get
+                Return CType(Me("Calidad_Avanzada"), Integer)
+            End Get
+            Set(value As Integer)
+                Me("Calidad_Avanzada") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property Export_normals() As Boolean
+            Get
+                Return CType(Me("Export_normals"), Boolean)
+            End Get
+            Set(value As Boolean)
+                Me("Export_normals") = value
+            End Set
+        End Property
+
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleName()> _
