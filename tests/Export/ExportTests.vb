@@ -106,6 +106,11 @@ Namespace Export
             Assert.Equal(4, Filas(1).Length)
             Marcar("R_planos_carpeta")
             Assert.Equal({"bracket.slddrw|Hoja1", "bracket.slddrw|Hoja2"}, Filas(1).OrderBy(Function(x) x))
+            Marcar("R_guardado_plano_nombre_doc_hoja")
+            Formatos("CheckedListBox_dibujo", "DWG")
+            Assert.Equal({"Proceso Terminado"}, Exportar())
+            Assert.Equal({"bracket-Hoja1.dwg", "bracket-Hoja2.dwg"}, Salidas())
+            Assert.Contains("sheet Hoja2", File.ReadAllText(Path.Combine(dir, "bracket-Hoja2.dwg")))
         End Sub
 
         ' Job 3: a custom output name from the tokens, then one name edited in place.
