@@ -316,6 +316,18 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         End Try
     End Sub
 
+    Private Sub B_EXPORT_TOOL_Click(sender As Object, e As EventArgs) Handles B_EXPORT_TOOL.Click
+        Try
+            swApp = swapp2
+            swmodel = swApp.ActiveDoc
+            swmodel_inicial = swmodel
+            Dim form_export As New F_EXPORT_TOOL_V2
+            form_export.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
     Private Sub B_CREAR_PLANO_Click(sender As Object, e As EventArgs) Handles B_CREAR_PLANO.Click
         Try
             swApp = swapp2
