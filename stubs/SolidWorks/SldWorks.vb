@@ -128,6 +128,13 @@ Namespace SolidWorks.Interop.sldworks
             Next
         End Sub
 
+        ''' <summary>Closes every open document (the stand-in keeps no unsaved changes apart).</summary>
+        Public Function CloseAllDocuments(ByVal IncludeUnsaved As Boolean) As Boolean
+            docs.Clear()
+            active = Nothing
+            Return True
+        End Function
+
         Public Function GetDocuments() As Object
             If docs.Count = 0 Then Return Nothing
             Return docs.Cast(Of Object).ToArray()
