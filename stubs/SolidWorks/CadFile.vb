@@ -1,7 +1,8 @@
 ' Stand-in for the CAD host's interop (not the real product): the document model that the application
 ' (sldworks) and the Document Manager (swdocumentmgr) both read and write.
 '
-' A document is a small plain-text file with the CAD extension (.SLDPRT, .SLDASM, .SLDDRW). One item a line,
+' A document is a small plain-text file with the CAD extension (.SLDPRT, .SLDASM, .SLDDRW, in any case; the add-in
+' builds lowercase names, so the samples use them). Paths may use \ or /. One item a line,
 ' "keyword value"; blank lines and lines starting with # are skipped. Lines after "config" belong to that
 ' configuration, lines after "sheet" to that sheet, until the next "config" or "sheet".
 '   type part|assembly|drawing          (also taken from the extension when missing)
