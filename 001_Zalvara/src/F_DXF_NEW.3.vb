@@ -118,7 +118,7 @@ Partial Public Class F_DXF_NEW
 
             Try
 
-                Dim sPathName As String = RUTA_SALIDA & "\" & num_pieza
+                Dim sPathName As String = (RUTA_SALIDA & "\" & num_pieza).Replace("\"c, System.IO.Path.DirectorySeparatorChar)
 
                 Try
                     ' An existing bitmap at this path is kept and never overwritten. ".bmp" is

@@ -413,7 +413,7 @@ Partial Public Class F_DXF_NEW
                         Try
                             ' The component is closed after its exports so documents do not pile
                             ' up over a long list.
-                            swApp.CloseDoc((swModelPieza.GetPathName))
+                            If swModelPieza.GetPathName <> filename3 Then swApp.CloseDoc((swModelPieza.GetPathName))
                         Catch ex As Exception
                         End Try
 

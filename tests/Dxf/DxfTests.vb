@@ -1,0 +1,90 @@
+Imports System.IO
+Imports Xunit
+Imports SolidWorks.Interop.sldworks
+Imports Tests.Common
+Imports Zalvara
+Imports TelneVel
+
+Namespace Dxf
+    ' F_DXF_NEW as the pane's B_new_dxf opens it (behind the licence gate), on the stand-in documents in data/Dxf.
+    Public Class DxfTests
+        Implements IDisposable
+
+        Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "dxf" & Guid.NewGuid().ToString("N"))
+        Private ReadOnly app As New SldWorks()
+        Private ReadOnly w As New MessageBoxWatcher()
+        Private form As F_DXF_NEW
+
+        Public Sub New()
+            Directory.CreateDirectory(dir)
+            For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Dxf"))
+                File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+            Next
+            Variables_Globales.swApp = app
+            Variables_Globales.swapp2 = app
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            form?.Close()
+            w.Dispose()
+            Directory.Delete(dir, True)
+        End Sub
+
+        ''' <summary>Opens the document and the form as the pane's button does.</summary>
+        Private Function Abrir(doc As String) As F_DXF_NEW
+            Dim e, wn As Integer
+            app.OpenDoc6(Path.Combine(dir, doc), 0, 0, "", e, wn)
+            form = New F_DXF_NEW()
+            form.Show()
+            Application.DoEvents()
+            Return form
+        End Function
+
+        Private Function C(Of T As Control)(name As String) As T
+            Return CType(form.Controls.Find(name, True)(0), T)
+        End Function
+
+        Private Function Filas() As List(Of DataGridViewRow)
+            Return C(Of DataGridView)("DataGridView1").Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        End Function
+
+        <Fact> Public Sub CargaPiezaDeChapaListaSusConfiguraciones()
+            Abrir("Chapa.SLDPRT")
+            Dim r = Filas()
+            Assert.Equal(2, r.Count)
+            Assert.Equal("100-A", r(0).Cells("NºDrawing").Value)
+            Assert.Equal("AISI 304", r(0).Cells("Material").Value)
+            Assert.Equal(2.0, r(0).Cells("Thickness").Value)
+            Assert.Equal(1.57, r(0).Cells("Weight").Value)
+            Assert.Equal(200000.0, r(0).Cells("Volumen").Value)
+            Assert.Equal("500 x 200 x 2", r(0).Cells("Dimensions").Value)
+            Assert.Equal("S235", r(1).Cells("Material").Value)
+            Assert.Equal(3.0, r(1).Cells("Thickness").Value)
+            Assert.Equal(Path.Combine(dir, "DXF", "100-A"), C(Of TextBox)("T_nueva_ruta").Text.Replace("\", Path.DirectorySeparatorChar))
+            Assert.Empty(w.Texts)
+        End Sub
+
+        <Fact> Public Sub CargaEnsamblajeCuentaSusPiezasDeChapa()
+            Abrir("Conjunto.SLDASM")
+            Dim r = Filas()
+            Assert.Equal({"100-A", "100-B"}, r.Select(Function(x) CStr(x.Cells("NºDrawing").Value)))
+            Assert.Equal(2, r(0).Cells("Qty.").Value)
+            Assert.Equal(1, r(1).Cells("Qty.").Value)
+            Assert.Equal("Conjunto", r(0).Cells("Código_Padre").Value)
+        End Sub
+
+        <Fact> Public Sub IniciarExportaLasFilasMarcadas()
+            Abrir("Chapa.SLDPRT")
+            Dim salida = Path.Combine(dir, "salida")
+            C(Of TextBox)("T_nueva_ruta").Text = salida
+            Filas()(1).Cells("Check").Value = False
+            C(Of Button)("B_INICIAR").PerformClick()
+            Assert.Equal("Proceso Terminado", w.Texts.Last())
+            Dim n = "100-A - AISI 304 - 2 mm - 1 qty"
+            Assert.Equal({n & "-3views.dxf", n & "-Hoja1.dxf", n & "-Hoja2.dxf", n & ".dxf", n & ".pdf", n & ".step", "100-A.bmp", "100-A.xml"},
+                         Directory.GetFiles(salida).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal))
+            Assert.Contains("options 1", File.ReadAllLines(Path.Combine(salida, n & ".dxf")))
+        End Sub
+
+    End Class
+End Namespace
