@@ -24,6 +24,7 @@ Public Class F_Configuracion_Rutas
                 ' The shared value is set before Save, so the rest of the program sees the new
                 ' path even if Save throws.
                 Soldafen.ruta_biblioteca_kv = .Ruta_biblio_KV
+                Soldafen.Ruta_archivos_Soldafen = .Ruta_biblio_KV ' the name the configurator reads the library by
                 .Save()
             End With
         Catch ex As Exception

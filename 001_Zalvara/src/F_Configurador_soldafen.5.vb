@@ -281,7 +281,7 @@ Partial Public Class F_Configurador_soldafen
     Private Sub PACKANDGO()
 
 
-        ruta_referencias_kv = "C:\SOLDAFEN\PROYECTOS\"
+        If ruta_referencias_kv = "" Then ruta_referencias_kv = "C:\SOLDAFEN\PROYECTOS\" ' the root set in F_Configuracion_Rutas, else the fixed one
 
         RUTA_PEDIDO = ruta_referencias_kv & C_PEDIDO.Text
         RUTA_REFERENCIA = RUTA_PEDIDO & "\" & C_REFERENCIA.Text
@@ -460,7 +460,7 @@ salir_i:
 
 
                 ' Files outside the template folder are blanked, same as the other-hand drawings.
-                If LCase(FULL_CARPETA_MODELO_GENERAR) <> LCase(Path.GetDirectoryName(pgFileNames(i))) Then
+                If LCase(Path.GetDirectoryName(FULL_CARPETA_MODELO_GENERAR & "\")) <> LCase(Path.GetDirectoryName(pgFileNames(i))) Then ' both sides in the same separators (Mono)
                     pgFileNames(i) = vbNullString
 
                 End If

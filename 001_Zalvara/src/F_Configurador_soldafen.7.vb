@@ -67,7 +67,7 @@ Partial Public Class F_Configurador_soldafen
                 ' configurations. Both sides are lower-cased, so case differences in the path do
                 ' not matter. This uses the RUTA_CAD field; the local of the same name in
                 ' AÑADIR_A_BASE_DE_DATOS does not set it.
-                If LCase(Path.GetDirectoryName(swmodel.GetPathName)) = LCase(RUTA_CAD) Then
+                If LCase(Path.GetDirectoryName(swmodel.GetPathName)) = LCase(Path.GetDirectoryName(RUTA_CAD & "\")) Then ' same separators (Mono)
                     Dim swParent As Component2 = swComp.GetParent
                     swConfig = swmodel.GetActiveConfiguration
                     configname = swComp.ReferencedConfiguration

@@ -9,10 +9,10 @@ Public Module Soldafen
     ''' <summary>
     ''' Fixed local library and project folders.
     ''' </summary>
-    Public ruta_biblioteca_kv As String = "C:\SOLDAFEN\BIBLIOTECA CAD\PUERTAS\"
-    Public ruta_referencias_kv As String = "C:\SOLDAFEN\PROYECTOS\"
+    Public ruta_biblioteca_kv As String = My.Settings.Ruta_biblio_KV ' saved by F_Configuracion_Rutas; default "C:\SOLDAFEN\BIBLIOTECA CAD\PUERTAS\"
+    Public ruta_referencias_kv As String = My.Settings.Ruta_referencias_KV ' default "C:\SOLDAFEN\PROYECTOS\"
 
-    Public Ruta_archivos_Soldafen As String = "C:\SOLDAFEN\BIBLIOTECA CAD\PUERTAS\"
+    Public Ruta_archivos_Soldafen As String = My.Settings.Ruta_biblio_KV ' the library the code reads (F_Configuracion_Rutas sets it)
 
 
     ''' <summary>
