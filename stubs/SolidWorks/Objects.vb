@@ -834,16 +834,18 @@ Namespace SolidWorks.Interop.sldworks
             If names Is Nothing Then names = Collect().ToArray()
             Dim map As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For k = 0 To names.Length - 1
+                If saveTo IsNot Nothing AndAlso k < saveTo.Length AndAlso String.IsNullOrEmpty(saveTo(k)) AndAlso saveTo.Any(Function(x) x <> "") Then Continue For ' a blank name leaves the document out
                 Dim t = If(saveTo IsNot Nothing AndAlso k < saveTo.Length AndAlso saveTo(k) <> "", saveTo(k), Path.GetFileName(names(k)))
-                If Not t.Contains("/") AndAlso Not t.Contains("\") Then t = Path.Combine(CadFile.HostPath(folder), t)
+                If flatten OrElse (Not t.Contains("/") AndAlso Not t.Contains("\")) Then t = Path.Combine(CadFile.HostPath(folder), Path.GetFileName(CadFile.HostPath(t)))
                 map(names(k)) = CadFile.HostPath(t)
             Next
             Dim result As New List(Of Object)
             For Each src In names
+                If Not map.ContainsKey(src) Then Continue For
                 Dim f = CadFile.Load(src)
                 Dim fix = Function(p As String) As String
                               Dim full = f.Resolve(p)
-                              If Not map.ContainsKey(full) Then Return p
+                              If Not map.ContainsKey(full) Then Return If(map.ContainsKey(src) AndAlso flatten, full, p)
                               Dim n = map(full)
                               Return If(String.Equals(Path.GetDirectoryName(n), Path.GetDirectoryName(map(src)), StringComparison.OrdinalIgnoreCase), Path.GetFileName(n), n)
                           End Function

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 Imports Zalvara
 Imports TelneVel
@@ -77,6 +78,44 @@ Namespace Sql
             Ctl(Of Button)(f, "B_buscar").PerformClick()
             Assert.Equal("SH40AD-900-2100", Ctl(Of TextBox)(f, "T_PUERTA").Text)
             Assert.Equal({"P100"}, GridRows().Cast(Of DataRow).Select(Function(r) CStr(r("Pedido"))).ToArray())
+        End Sub
+
+        <Fact>
+        Public Sub GenerarMakesTheProjectCopiesTheModelAndRecordsTheQuote()
+            Dim root = Path.Combine(Path.GetTempPath(), "soldafen-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+            Dim libDir = Path.Combine(root, "PUERTAS", "SH", "SH-A")
+            Directory.CreateDirectory(libDir)
+            For Each src In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Sql", "PUERTAS", "SH", "SH-A"))
+                File.Copy(src, Path.Combine(libDir, Path.GetFileName(src)))
+            Next
+            ' The library and project folders as F_Configuracion_Rutas sets them.
+            Soldafen.Ruta_archivos_Soldafen = root & "/PUERTAS/"
+            Soldafen.ruta_referencias_kv = root & "/PROYECTOS/"
+            Combo("C_CODIGO_KV").SelectedItem = "SH40AD"
+            Ctl(Of NumericUpDown)(f, "N_Ancho").Value = 900
+            Ctl(Of NumericUpDown)(f, "N_Alto").Value = 2100
+            Combo("C_PEDIDO").Text = "P200"
+            Combo("C_REFERENCIA").Text = "R7"
+            Combo("C_CLIENTE").SelectedItem = "BETA"
+            Combo("C_PROVEEDOR").SelectedItem = "HERRAJES SL"
+            Using w As New Common.MessageBoxWatcher()
+                Ctl(Of Button)(f, "B_GENERAR").PerformClick()
+                Assert.Empty(w.Texts)
+            End Using
+
+            Dim cad = Path.Combine(root, "PROYECTOS", "P200", "R7", "CAD")
+            Assert.Equal({"SH40AD-900-2100-1.SLDPRT", "SH40AD-900-2100.SLDASM", "SH40AD-900-2100.SLDDRW"},
+                         Directory.GetFiles(cad).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+            Dim asm = swapp2.ActiveDoc
+            Assert.Equal("SH40AD-900-2100", asm.GetActiveConfiguration().Name)
+            Assert.Equal(0.9, asm.Parameter("ANCHO@ANCHO").SystemValue, 6)
+            Dim v As String = "", resolved As String = ""
+            asm.Extension.CustomPropertyManager("SH40AD-900-2100").Get2("PUERTA", v, resolved)
+            Assert.Equal("SH40AD-900-2100", resolved)
+            Assert.Equal(2, Scalar("SOLDAFEN", "Select Cliente From OFERTAS WHERE (Pedido = @p0) AND (Referencia = @p1) AND (Puerta = @p2)", "P200", "R7", "SH40AD-900-2100"))
+            Assert.Equal(2L, Scalar("SOLDAFEN", "Select count(*) From OFERTAS"))
+            Ctl(Of Button)(f, "B_GENERAR").PerformClick()
+            Assert.Equal(2L, Scalar("SOLDAFEN", "Select count(*) From OFERTAS"))
         End Sub
 
         <Fact>
