@@ -9,6 +9,8 @@ Partial Public Class F_DXF_NEW
 
     Public Sub New()
         InitializeComponent()
+        ' The list holds only the parts read from the model; B_todas/B_NINGUNA tick every row, a new-row line included.
+        DataGridView1.AllowUserToAddRows = False
     End Sub
 
     ' Una pieza es de chapa si tiene alguna operación de chapa.

@@ -86,5 +86,51 @@ Namespace Dxf
             Assert.Contains("options 1", File.ReadAllLines(Path.Combine(salida, n & ".dxf")))
         End Sub
 
+        <Fact> Public Sub OpcionesDeChapaFormatoYNombreSinMaterial()
+            Abrir("Chapa.SLDPRT")
+            Dim salida = Path.Combine(dir, "salida")
+            C(Of TextBox)("T_nueva_ruta").Text = salida
+            Filas()(1).Cells("Check").Value = False
+            C(Of Button)("B_NINGUNA_OP").PerformClick()
+            C(Of CheckBox)("Check_exportar_dxf_de_la_pieza").Checked = True
+            C(Of RadioButton)("R_guardado_exportacion").Checked = True
+            C(Of RadioButton)("B_DWG").Checked = True
+            C(Of CheckBox)("check_bit3").Checked = True
+            C(Of CheckBox)("check_bit5").Checked = True
+            C(Of Button)("B_INICIAR").PerformClick()
+            Assert.Equal({"100-A.dwg"}, Directory.GetFiles(salida).Select(Function(f) Path.GetFileName(f)))
+            Assert.Contains("options 21", File.ReadAllLines(Path.Combine(salida, "100-A.dwg")))
+        End Sub
+
+        <Theory>
+        <InlineData("100-A.slddrw", "Esta función solo es aplicable a  piezas y ensamblajes.")>
+        <InlineData("Bloque.SLDPRT", "Esta aplicación sólo es aplicable a Piezas de chapa")>
+        Public Sub RechazaPlanosYPiezasQueNoSonDeChapa(doc As String, mensaje As String)
+            Abrir(doc)
+            Assert.True(w.WaitFor(1))
+            Assert.Equal(mensaje, w.Texts(0))
+            Assert.Empty(Filas())
+        End Sub
+
+        <Fact> Public Sub MarcarTodasNingunaYAbrirUbicacion()
+            Abrir("Chapa.SLDPRT")
+            C(Of Button)("B_NINGUNA").PerformClick()
+            C(Of Button)("B_INICIAR").PerformClick()
+            Assert.Equal("Debes marcar al menos un componente", w.Texts.Last())
+            C(Of Button)("B_todas").PerformClick()
+            Assert.All(Filas(), Sub(r) Assert.Equal(True, r.Cells("Check").Value))
+            ' explorer.exe is the stand-in in stubs/Explorer; it notes what it opens in EXPLORER_LOG.
+            Dim log = Path.Combine(dir, "explorer.log")
+            Environment.SetEnvironmentVariable("EXPLORER_LOG", log)
+            Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/Explorer")) & ":" & Environment.GetEnvironmentVariable("PATH"))
+            C(Of TextBox)("T_nueva_ruta").Text = dir
+            C(Of Button)("B_ABRIR_UBICACION").PerformClick()
+            Dim limite = Date.Now.AddSeconds(10)
+            While Not File.Exists(log) AndAlso Date.Now < limite
+                Threading.Thread.Sleep(100)
+            End While
+            Assert.Equal(dir, File.ReadAllText(log).Trim())
+        End Sub
+
     End Class
 End Namespace
