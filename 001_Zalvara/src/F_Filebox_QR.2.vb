@@ -614,7 +614,7 @@ Partial Public Class F_Filebox_QR
             Megabytes = Bytes / 1024 / 1024
             ' Format rounds to two decimals and the resulting string is converted back to Double
             ' on return.
-            BytesToMegabytes = Format((Megabytes), "###,###,##0.00")
+            BytesToMegabytes = Strings.Format((Megabytes), "###,###,##0.00")
 
         Catch ex As Exception
             respuesta = swApp.SendMsgToUser2(ex.Message, SwConst.swMessageBoxIcon_e.swMbWarning, SwConst.swMessageBoxBtn_e.swMbOk)
