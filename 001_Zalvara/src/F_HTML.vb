@@ -50,7 +50,7 @@ Public Class F_HTML
 
         Try
             Me.Close()
-            Me.Finalize()
+            If Not Me.Modal Then Me.Finalize() ' under Mono, Finalize in a modal Load never ends ShowDialog
         Catch ex As Exception
         End Try
 
