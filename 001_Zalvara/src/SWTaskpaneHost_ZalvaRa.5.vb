@@ -681,4 +681,13 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         form_html_export.Show()
     End Sub
 
+    Private Sub B_FILEBOXQR_Click(sender As Object, e As EventArgs) Handles B_FILEBOXQR.Click
+        Try
+            Dim form_filebox_qr As New F_Filebox_QR
+            form_filebox_qr.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
 End Class
