@@ -19,6 +19,7 @@
 '     partnosource 1                    where the BOM part number comes from (swBOMPartNumberSource_e; 1 document name)
 '     component File.SLDPRT|Config|suppressed|toolbox|fixed     file relative to this document's folder; flags optional
 '   active Name                         the active configuration
+'   cell B8=3000                        a cell of the document's design table (spreadsheet address)
 '   sheet Name                          a drawing sheet
 '     paper A3                          A4, A4V, A3, A2, A1, A0, A, AV, B, C, D, E, USER or the size code 0-12
 '     format a3 - iso.slddrt            the sheet format file
@@ -90,6 +91,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Configs As New List(Of CadConfigData)
         Public Sheets As New List(Of CadSheetData)
         Public Active As String = ""
+        Public Table As New List(Of String())   ' design-table cells: address, value
 
         Private Shared ReadOnly PaperNames As String() = {"A", "AV", "B", "C", "D", "E", "A4", "A4V", "A3", "A2", "A1", "A0", "USER"}
 
@@ -117,6 +119,7 @@ Namespace SolidWorks.Interop.sldworks
                     Case "config" : cfg = New CadConfigData With {.Name = v} : f.Configs.Add(cfg) : sh = Nothing
                     Case "sheet" : sh = New CadSheetData With {.Name = v} : f.Sheets.Add(sh) : cfg = Nothing
                     Case "active" : f.Active = v
+                    Case "cell" : SetProp(f.Table, Before(v, "="), After(v, "="))
                     Case "prop" : SetProp(If(cfg Is Nothing, f.Props, cfg.Props), Before(v, "="), After(v, "="))
                     Case "paper" : If sh IsNot Nothing Then sh.Paper = PaperCode(v)
                     Case "format" : If sh IsNot Nothing Then sh.Format = v
@@ -213,6 +216,7 @@ Namespace SolidWorks.Interop.sldworks
                 Next
             Next
             If Active <> "" AndAlso Type <> 3 Then sb.AppendLine("active " & Active)
+            For Each c In Table : sb.AppendLine("cell " & c(0) & "=" & c(1)) : Next
             For Each s In Sheets
                 sb.AppendLine("sheet " & s.Name)
                 sb.AppendLine("paper " & PaperNames(Math.Min(Math.Max(s.Paper, 0), 12)))

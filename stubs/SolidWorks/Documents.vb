@@ -338,11 +338,28 @@ Namespace SolidWorks.Interop.sldworks
             End Get
         End Property
 
+        Private tableBook As Object   ' the design table while it is open in the spreadsheet
+
+        ''' <summary>Opens the design table ("cell" lines) as a workbook of the running spreadsheet (ProgId Excel.Application).</summary>
         Public Function InsertFamilyTableEdit() As Boolean Implements ModelDoc.InsertFamilyTableEdit
-            Return Data.Type <> 3
+            If Data.Type = 3 Then Return False
+            Try
+                tableBook = CreateObject("Excel.Application").Workbooks.Add()
+            Catch ex As Exception
+                Return False
+            End Try
+            For Each c In Data.Table : tableBook.ActiveSheet.Range(c(0)).Value = c(1) : Next
+            Return True
         End Function
 
+        ''' <summary>Takes the workbook's cells back into the design table and closes the workbook.</summary>
         Public Sub CloseFamilyTable() Implements ModelDoc.CloseFamilyTable
+            If tableBook Is Nothing Then Return
+            Data.Table.Clear()
+            For Each k In tableBook.ActiveSheet.Values.Keys
+                CadFile.SetProp(Data.Table, ChrW(64 + CInt(k.Item2)) & CStr(k.Item1), CStr(tableBook.ActiveSheet.Values(k)))
+            Next
+            tableBook.Close() : tableBook = Nothing
         End Sub
 
         ' ---- PartDoc ----

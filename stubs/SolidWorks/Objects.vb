@@ -858,7 +858,7 @@ Namespace SolidWorks.Interop.sldworks
                 ' An open document's unsaved changes go with it.
                 Dim open = doc.App.Find(src)
                 If open IsNot Nothing AndAlso open IsNot Nothing Then
-                    f.Props = open.Data.Props
+                    f.Props = open.Data.Props : f.Table = open.Data.Table
                     For Each c In open.Data.Configs
                         Dim fc = f.Config(c.Name)
                         If fc IsNot Nothing Then fc.Props = c.Props : fc.Dims = c.Dims : fc.Mass = c.Mass : fc.Density = c.Density

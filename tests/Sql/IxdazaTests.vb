@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 Imports Zalvara
 Imports TelneVel
@@ -43,7 +44,7 @@ Namespace Sql
             Assert.Equal({"CONG", "CONS", "GC"}, Items(Combo("C_TIPO_TEMPERATURA")))
             Assert.Equal({"M1-50H", "M1-50V", "M2-50H"}, Items(Combo("C_MOTOR")))
             Assert.Equal({"RAPIDA", "SECCIONAL"}, Items(Combo("C_FAMILIA")))
-            Assert.Equal("LIBRARY_ROOT", GetField(f, "ruta_biblioteca"))
+            Assert.Equal("/tmp/zalvara-ixdaza/", GetField(f, "ruta_biblioteca"))
             ' Offers 9 and 10: the next code follows the highest id, not the last in text order ("9").
             Assert.Equal("I000011", Ctl(Of TextBox)(f, "T_CODIGO").Text)
         End Sub
@@ -60,6 +61,34 @@ Namespace Sql
             Assert.Equal("MOT-L", Ctl(Of TextBox)(f, "T_MOTOR").Text)
             Assert.Equal("M2-50H", Combo("C_MOTOR").Text)
             Assert.Equal("ffnl08", Combo("C_TAMBOR").Text)
+        End Sub
+
+        <Fact>
+        Public Sub GenerarWritesTheDesignTableAndPacksTheOffer()
+            Const root As String = "/tmp/zalvara-ixdaza"
+            If Directory.Exists(root) Then Directory.Delete(root, True)
+            Dim libDir = Path.Combine(root, "RAPIDA", "090")
+            Directory.CreateDirectory(libDir)
+            For Each src In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Sql", "IXDAZA", "RAPIDA", "090"))
+                File.Copy(src, Path.Combine(libDir, Path.GetFileName(src)))
+            Next
+            Combo("C_FAMILIA").SelectedItem = "RAPIDA"
+            Ctl(Of NumericUpDown)(f, "N_Ancho").Value = 2000
+            Ctl(Of NumericUpDown)(f, "N_Alto").Value = 3000
+            Ctl(Of NumericUpDown)(f, "N_TEMPERATURA").Value = 5
+            Combo("C_PEDIDO").Text = "P11"
+            Using w As New Common.MessageBoxWatcher()
+                Ctl(Of Button)(f, "B_GENERAR").PerformClick()
+                Assert.Empty(w.Texts)
+            End Using
+            Dim cad = Path.Combine(root, "PROYECTOS", "I000011", "CAD")
+            Assert.Equal({"I000011-LAMA.SLDPRT", "I000011-RAPIDA.SLDASM"}, Directory.GetFiles(cad).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+            Dim text = File.ReadAllLines(Path.Combine(cad, "I000011-RAPIDA.SLDASM"))
+            Assert.Contains("cell B8=3000", text)
+            Assert.Contains("cell B9=2000", text)
+            Assert.Contains("cell B10=90", text)
+            Assert.Contains("cell B24=P11", text)
+            Assert.Contains("component I000011-LAMA.SLDPRT|090", text)
         End Sub
 
         <Theory>
