@@ -690,4 +690,22 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         End Try
     End Sub
 
+    Private Sub B_CONFIGURADOR_SOLDAFEN_Click(sender As Object, e As EventArgs) Handles B_CONFIGURADOR_SOLDAFEN.Click
+        Try
+            If form_Configurador_Soldafen Is Nothing OrElse form_Configurador_Soldafen.IsDisposed Then form_Configurador_Soldafen = New F_Configurador_soldafen
+            form_Configurador_Soldafen.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
+    Private Sub B_CONFIGURADOR_IXDAZA_Click(sender As Object, e As EventArgs) Handles B_CONFIGURADOR_IXDAZA.Click
+        Try
+            Dim form_configurador_ixdaza As New F_Configurador_Ixdaza
+            form_configurador_ixdaza.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
 End Class
