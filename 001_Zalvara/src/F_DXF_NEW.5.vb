@@ -176,6 +176,7 @@ Partial Public Class F_DXF_NEW
                     Dim var_config As String
                     var_config = swChildComp.ReferencedConfiguration
                     Part = swchildcompmodel2
+                    swchildcompmodel2.ShowConfiguration2(var_config)
                     Dim Bodies As Object
                     Dim Body As Body2
                     Bodies = Part.GetBodies2(CInt(swBodyType_e.swAllBodies), True)

@@ -70,6 +70,7 @@ Namespace Dxf
             Assert.Equal({"100-A", "100-B"}, r.Select(Function(x) CStr(x.Cells("NºDrawing").Value)))
             Assert.Equal(2, r(0).Cells("Qty.").Value)
             Assert.Equal(1, r(1).Cells("Qty.").Value)
+            Assert.Equal(3.0, r(1).Cells("Thickness").Value)
             Assert.Equal("Conjunto", r(0).Cells("Código_Padre").Value)
         End Sub
 
