@@ -708,4 +708,13 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         End Try
     End Sub
 
+    Private Sub B_new_dxf_Click(sender As Object, e As EventArgs) Handles B_new_dxf.Click
+        Try
+            Dim form_dxf As New F_DXF_NEW
+            form_dxf.Show()
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
 End Class
