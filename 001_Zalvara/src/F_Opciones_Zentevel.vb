@@ -32,13 +32,13 @@ Public Class F_Opciones_Zentevel
             If File.Exists(TABLA_CRUZADA_formatos_REEMPLAZAR) = True Then
             Else
                 ' Creating the empty file here keeps leer_rutas from showing its error box.
-                fs = System.IO.File.Create(TABLA_CRUZADA_formatos_REEMPLAZAR)
+                fs = System.IO.File.Create(TABLA_CRUZADA_formatos_REEMPLAZAR) : fs.Close()
             End If
 
 
             If File.Exists(ruta_sw_formatos) = True Then
             Else
-                fs = System.IO.File.Create(ruta_sw_formatos)
+                fs = System.IO.File.Create(ruta_sw_formatos) : fs.Close()
             End If
 
 
@@ -126,7 +126,7 @@ Public Class F_Opciones_Zentevel
             Dim target As String = Nothing
             If File.Exists(TABLA_CRUZADA_formatos_REEMPLAZAR) = True Then
             Else
-                fs = System.IO.File.Create(TABLA_CRUZADA_formatos_REEMPLAZAR)
+                fs = System.IO.File.Create(TABLA_CRUZADA_formatos_REEMPLAZAR) : fs.Close()
             End If
 
             If My.Computer.FileSystem.FileExists(ruta) Then
