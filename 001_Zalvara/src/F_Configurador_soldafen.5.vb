@@ -47,6 +47,7 @@ Partial Public Class F_Configurador_soldafen
         Try
 
             form_lista_planos = New F_Lista_Planos()
+            form_lista_planos.swapp = swapp2 ' the list's host, as the pane's B_Imprimir_Planos gives it
             form_lista_planos.ShowDialog()
         Catch ex As Exception
             respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)

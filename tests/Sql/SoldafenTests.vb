@@ -119,6 +119,23 @@ Namespace Sql
         End Sub
 
         <Fact>
+        Public Sub PrintDrawingsOpensTheDrawingListForTheActiveAssembly()
+            Dim asm = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Sql", "PUERTAS", "SH", "SH-A", "SH-A.sldasm")
+            swapp2.OpenDoc6(asm, 2, 0, "SH-AD", 0, 0)
+            Dim shown As Form = Nothing
+            Using t As New Timer With {.Interval = 200}, w As New Common.MessageBoxWatcher()
+                AddHandler t.Tick, Sub()
+                                       If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then Return
+                                       Dim l = Application.OpenForms.OfType(Of F_Lista_Planos).FirstOrDefault(Function(x) x.Visible)
+                                       If l IsNot Nothing Then shown = l : l.Close()
+                                   End Sub
+                t.Start()
+                Ctl(Of Button)(f, "B_Imprimir_Planos_kv").PerformClick()
+            End Using
+            Assert.NotNull(shown)
+        End Sub
+
+        <Fact>
         Public Sub AFinishKeepsTheCascadeLevel()
             Combo("C_ACABADO_KV").SelectedItem = "LACADO"
             Combo("C_TIPO_KV").SelectedItem = "CORREDERA"
