@@ -11,7 +11,8 @@ pg_lsclusters -h | awk 'NR==1 {print $4}' | grep -q online || pg_ctlcluster $clu
 psql_pg() { su postgres -c "psql -q -X -v ON_ERROR_STOP=1 $*"; }
 until su postgres -c "psql -X -tAc 'select 1'" >/dev/null 2>&1; do sleep 0.5; done
 su postgres -c "psql -X -tAc \"select 1 from pg_roles where rolname='sa'\"" | grep -q 1 ||
-  psql_pg "-c \"create role sa login createdb password '$pass'\""
+  psql_pg "-c \"create role sa login createdb\""
+psql_pg "-c \"alter role sa password '$pass'\""
 for name in SOLDAFEN IXDAZA APLICACIONES; do
   if ! su postgres -c "psql -X -tAc \"select 1 from pg_database where datname='$name'\"" | grep -q 1; then
     psql_pg "-c 'create database \"$name\" owner sa'"
