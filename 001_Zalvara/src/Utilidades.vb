@@ -55,7 +55,7 @@ Public Module Utilidades
             Exit Sub
         End If
         filelocation = Path.GetDirectoryName(fullname)
-        Process.Start(filelocation)
+        Process.Start("explorer.exe", filelocation)
     End Sub
 
     ''' <summary>Abrir Plano de documento: opens the drawing of the active configuration.</summary>
@@ -176,8 +176,8 @@ Public Module Utilidades
     End Sub
 
     ''' <summary>
-    ''' Separar configuraciones: each configuration of the active model is saved as its own file, named by
-    ''' its number, holding only that configuration.
+    ''' Separar configuraciones: each configuration of the active model is saved beside it as its own file,
+    ''' named after the configuration, holding only that configuration.
     ''' </summary>
     Public Sub SEPARAR_CONFIGURACIONES()
         If documento_activo() Is Nothing Then Exit Sub
@@ -189,7 +189,7 @@ Public Module Utilidades
         Dim nombres() As String = modelo.GetConfigurationNames
         Dim separados As Integer = 0
         For Each nombre As String In nombres
-            Dim archivo As String = Path.ChangeExtension(plano_de_configuracion(modelo, modelo.GetConfigurationByName(nombre)), Path.GetExtension(modelo.GetPathName))
+            Dim archivo As String = Path.Combine(Path.GetDirectoryName(modelo.GetPathName), nombre & Path.GetExtension(modelo.GetPathName))
             If String.Equals(archivo, modelo.GetPathName, StringComparison.OrdinalIgnoreCase) Then Continue For
             modelo.Extension.SaveAs(archivo, swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Copy + swSaveAsOptions_e.swSaveAsOptions_Silent, Nothing, nErrors, nWarnings)
             Dim copia As ModelDoc2 = abrir_archivo(swApp, archivo, False)
