@@ -328,10 +328,18 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         End Try
     End Sub
 
-    Private Sub B_CREAR_PLANO_Click(sender As Object, e As EventArgs) Handles B_CREAR_PLANO.Click
+    Private Sub B_CREAR_PLANO_Click(sender As Object, e As EventArgs) Handles B_CREAR_PLANO.Click, Button14.Click, Button20.Click
         Try
             swApp = swapp2
             crear_planos(swApp.ActiveDoc)
+        Catch ex As Exception
+            respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
+        End Try
+    End Sub
+
+    Private Sub B_sep_parasolido_Click(sender As Object, e As EventArgs) Handles B_sep_parasolido.Click
+        Try
+            separar_ensamblaje()
         Catch ex As Exception
             respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message, 1, 2)
         End Try
@@ -667,7 +675,7 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         form_propiedades.Show()
     End Sub
 
-    Private Sub B_HTML_Click(sender As Object, e As EventArgs) Handles B_HTML.Click
+    Private Sub B_HTML_Click(sender As Object, e As EventArgs) Handles B_HTML.Click, Button21.Click
         Try
             Dim formulario_html As New F_HTML
             formulario_html.Show()
