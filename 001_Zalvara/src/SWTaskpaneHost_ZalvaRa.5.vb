@@ -302,6 +302,10 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
 
     End Sub
 
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        traducir_TODO()
+    End Sub
+
     Private Sub B_qr_panel_Click(sender As Object, e As EventArgs) Handles B_qr_panel.Click
         TabControl.SelectTab(TabPage_Cod_QR)
     End Sub
