@@ -277,7 +277,7 @@ Partial Public Class F_Filebox_QR
 
                         Try
                             formulario_html = New F_HTML
-                            formulario_html.ShowDialog()
+                            formulario_html.Show() 'Mono: ShowDialog of a form that closes in its own Load never returns; Show runs the same Load
                             swmodel_file_name_temp = RUTA_HTML_MODELO_FINAL 'F_HTML lo graba junto al modelo
                         Catch ex As Exception
                             respuesta = swapp2.SendMsgToUser2("Error en la función: " & ex.Message,
