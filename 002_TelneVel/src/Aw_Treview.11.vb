@@ -570,6 +570,7 @@ Partial Public Class Aw_Treview
                     ' here and the flag stays False.
                     nombre_qr = System.IO.Path.GetFileNameWithoutExtension(txtTextoQR.Text)
                     nombre_qr = tmpPath & "\images\" & nombre_qr & ".jpg"
+                    nombre_qr = Path.GetFullPath(nombre_qr) ' GDI+ under Mono takes "/" only
 
                     imgQR.Image.Save(nombre_qr, System.Drawing.Imaging.ImageFormat.Jpeg)
                     IMAGEN_QR_GUARDADA = True

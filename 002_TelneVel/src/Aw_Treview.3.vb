@@ -49,10 +49,10 @@ Partial Public Class Aw_Treview
         Dim imageList1 As New ImageList()
         Try
             ' The insertion order fixes the tree image indexes: 0 drawing, 1 part, 2 assembly.
-            imageList1.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath + "\Resources\Drawings - small.bmp"))
-            imageList1.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath + "\Resources\part.bmp"))
+            imageList1.Images.Add(Image.FromFile(Path.GetFullPath(My.Application.Info.DirectoryPath + "\Resources\Drawings - small.bmp")))
+            imageList1.Images.Add(Image.FromFile(Path.GetFullPath(My.Application.Info.DirectoryPath + "\Resources\part.bmp")))
 
-            imageList1.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath + "\Resources\assembly.bmp"))
+            imageList1.Images.Add(Image.FromFile(Path.GetFullPath(My.Application.Info.DirectoryPath + "\Resources\assembly.bmp")))
 
             ' Asigna el imageList al Treeview
             TreeView1.ImageList = imageList1

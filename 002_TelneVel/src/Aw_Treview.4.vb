@@ -62,6 +62,7 @@ Partial Public Class Aw_Treview
             Try
                 Dim cache_preview As String
                 cache_preview = carpeta_cache & "\" & Path.GetFileNameWithoutExtension(swfilename) & "-" & configname & ".bmp"
+                cache_preview = Path.GetFullPath(cache_preview) ' GDI+ under Mono takes "/" only
 
                 ' An existing cache file is kept as it is, so a preview that has since changed
                 ' keeps its old bitmap until the file is deleted.
