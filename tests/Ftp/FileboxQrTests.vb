@@ -104,6 +104,10 @@ Namespace Ftp
             LocalFolder()
             Answering(DialogResult.OK, Sub() C(Of Button)("b_download").PerformClick())
             Assert.Equal("remote text", File.ReadAllText(Path.Combine(local, "remoto.txt")))
+            Walk("filesystem_remoto", "\", dir)
+            LocalFolder()
+            Answering(DialogResult.OK, Sub() C(Of Button)("b_download").PerformClick())
+            Assert.Equal("remote text", File.ReadAllText(Path.Combine(local, dir, "remoto.txt")))
 
             Walk("filesystem_remoto", "\", dir)
             C(Of TextBox)("T_new_ftp_folder").Text = "nueva"
