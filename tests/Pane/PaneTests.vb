@@ -49,6 +49,16 @@ Namespace Pane
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
         End Sub
 
+        Private Shared Function Escucha(puerto As Integer) As Boolean
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", puerto)
+                    Return True
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Return False
+            End Try
+        End Function
+
         Private Function Activo() As ModelDoc2
             Return CType(app.ActiveDoc, ModelDoc2)
         End Function
@@ -57,16 +67,31 @@ Namespace Pane
             Return File.ReadAllLines(Path.Combine(dir, plano)).Where(Function(l) l.StartsWith("view ")).ToArray()
         End Function
 
-        <Fact> Public Sub LaCargaMuestraElDialogoDeLicenciaConLosBotonesYPestanasApagados()
-            Dim host As New Form
-            host.Controls.Add(pane)
-            host.Show()
-            Dim limite = Date.Now.AddSeconds(20)
+        ''' <summary>Load as the host example does it, the vendor's stand-in (as proxy) answering a newer version.</summary>
+        <Fact> Public Sub LaCargaAvisaDeLaVersionYMuestraElDialogoDeLicenciaConLosBotonesYPestanasApagados()
+            Dim servidor = Process.Start(New ProcessStartInfo("python3", "licence_server.py --port 18781 --app-version 5") With {
+                .UseShellExecute = False, .WorkingDirectory = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "LicenceServer")})
+            Dim proxy = Net.WebRequest.DefaultWebProxy
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", 18781)
             Dim dlg As Form = Nothing
-            While dlg Is Nothing AndAlso Date.Now < limite
-                Application.DoEvents()
-                dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) TypeOf f Is Licenciamiento_Mk2.Activator AndAlso f.Visible)
-            End While
+            Try
+                Dim espera = Date.Now.AddSeconds(10)
+                While Date.Now < espera AndAlso Not Escucha(18781)
+                    Threading.Thread.Sleep(100)
+                End While
+                Dim host As New Form
+                host.Controls.Add(pane)
+                host.Show()
+                Dim limite = Date.Now.AddSeconds(20)
+                While dlg Is Nothing AndAlso Date.Now < limite
+                    Application.DoEvents()
+                    dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) TypeOf f Is Licenciamiento_Mk2.Activator AndAlso f.Visible)
+                End While
+            Finally
+                Net.WebRequest.DefaultWebProxy = proxy
+                servidor.Kill()
+            End Try
+            Assert.Contains("ZalvaRa debe actualizarse...", w.Texts)
             Assert.NotNull(dlg)
             Assert.False(C(Of Button)("B_ISO_SAVE").Enabled)
             Assert.False(C(Of Panel)("Panel_Utilidades").Enabled)
@@ -97,6 +122,18 @@ Namespace Pane
             Assert.False(C(Of Button)("B_GP").Enabled)
             Assert.False(C(Of Panel)("Panel_Utilidades").Enabled)
             Assert.False(licencia_activada)
+        End Sub
+
+        <Fact> Public Sub InfoLicenciaMuestraElDialogoDeLicencia()
+            Dim visto As Boolean
+            Dim reloj As New Timer With {.Interval = 200}
+            AddHandler reloj.Tick, Sub()
+                                       Dim dlg = Application.OpenForms.OfType(Of Licenciamiento_Mk2.Activator)().FirstOrDefault(Function(f) f.Visible)
+                                       If dlg IsNot Nothing Then visto = True : reloj.Stop() : dlg.Close()
+                                   End Sub
+            reloj.Start()
+            Pulsar("B_info_licencia")
+            Assert.True(visto)
         End Sub
 
         <Fact> Public Sub IsoSaveGuardaYCierraElDocumentoActivo()
