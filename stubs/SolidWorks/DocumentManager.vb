@@ -137,7 +137,8 @@ Namespace SolidWorks.Interop.swdocumentmgr
             If s Is Nothing Then Properties = Nothing : Return swSheetPropertiesResult.swSheetProperties_SheetNotFound
             Dim w, h As Double
             CadFile.PaperSize(s.Paper, w, h)
-            Properties = New Double() {s.Paper, s.Paper, 1, 1, 0, w, h}
+            ' paper size, width, height, scale, scale, first angle (1), template, template visible (1)
+            Properties = New Double() {s.Paper, w, h, 1, 1, 0, s.Paper, 1}
             Return swSheetPropertiesResult.swSheetProperties_Success
         End Function
 
