@@ -71,9 +71,8 @@ Partial Public Class Aw_Treview
     End Sub
 
     ''' <summary>
-    ''' Reads a part's or assembly's custom property of the given configuration through the Document
-    ''' Manager into VALOR_PROPIEDAD_PARA_NOMBRE, or the document's own property when the configuration
-    ''' has none.
+    ''' Reads a part's or assembly's custom property through the Document Manager into
+    ''' VALOR_PROPIEDAD_PARA_NOMBRE: PP from the given configuration, PG from the document.
     ''' </summary>
     Sub obtener_documento_dcmngr(ByVal FULLNAME_DOC As String, ByVal configuracion As String, ByVal nombre_propiedad As String, ByVal tipo_campo As String)
         VALOR_PROPIEDAD_PARA_NOMBRE = ""
@@ -82,11 +81,13 @@ Partial Public Class Aw_Treview
         If documento Is Nothing Then Exit Sub
         Dim tipo As SwDmCustomInfoType
         Try
-            Dim configuracion_doc As SwDMConfiguration13 = documento.ConfigurationManager.GetConfigurationByName(configuracion)
-            VALOR_PROPIEDAD_PARA_NOMBRE = configuracion_doc.GetCustomProperty(nombre_propiedad, tipo) & ""
+            If tipo_campo = "PP" Then
+                VALOR_PROPIEDAD_PARA_NOMBRE = documento.ConfigurationManager.GetConfigurationByName(configuracion).GetCustomProperty(nombre_propiedad, tipo) & ""
+            Else
+                VALOR_PROPIEDAD_PARA_NOMBRE = documento.GetCustomProperty(nombre_propiedad, tipo) & ""
+            End If
         Catch ex As Exception
         End Try
-        If VALOR_PROPIEDAD_PARA_NOMBRE = "" Then VALOR_PROPIEDAD_PARA_NOMBRE = documento.GetCustomProperty(nombre_propiedad, tipo) & ""
         documento.CloseDoc()
     End Sub
 
