@@ -43,5 +43,57 @@ Namespace Sql
             Pulsar("B_CONFIGURADOR_IXDAZA")
             Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType().Name = "F_Configurador_Ixdaza" AndAlso f.Visible)
         End Sub
+        ' The update check: the pane's server settings point at the SQL stand-in (APLICACIONES), the vendor's
+        ' version service and download are its stand-in (stubs/LicenceServer) reached as the proxy. Each message
+        ' is answered Yes, the download folder dialog is cancelled (the add-in's folder stays).
+        Private Function UpdateCheck(version As Integer) As List(Of String)
+            Variables_Globales.SERVER_NAME = SqlStandIn.Server : Variables_Globales.user_id = SqlStandIn.User : Variables_Globales.password = SqlStandIn.Password
+            Dim port = 18790 + version
+            Dim web = Process.Start(New ProcessStartInfo("/usr/bin/python3", "licence_server.py --port " & port & " --app-version " & version) With {
+                .UseShellExecute = False, .WorkingDirectory = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "LicenceServer")})
+            Dim proxy = Net.WebRequest.DefaultWebProxy
+            Dim texts As New List(Of String)
+            Dim field = GetType(Form).Assembly.GetType("System.Windows.Forms.MessageBox+MessageBoxForm").GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Try
+                Dim limite = Date.Now.AddSeconds(10)
+                Do
+                    Try
+                        Using c As New Net.Sockets.TcpClient("127.0.0.1", port) : End Using
+                        Exit Do
+                    Catch ex As Net.Sockets.SocketException When Date.Now < limite
+                        Threading.Thread.Sleep(100)
+                    End Try
+                Loop
+                Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
+                Using t As New Timer With {.Interval = 100}
+                    AddHandler t.Tick, Sub()
+                                           For Each m In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                               If m.GetType().Name = "MessageBoxForm" Then texts.Add(CStr(field.GetValue(m))) : m.DialogResult = DialogResult.Yes Else m.DialogResult = DialogResult.Cancel
+                                           Next
+                                       End Sub
+                    t.Start()
+                    Pulsar("B_actualización")
+                End Using
+            Finally
+                Net.WebRequest.DefaultWebProxy = proxy
+                web.Kill()
+            End Try
+            Return texts
+        End Function
+
+        <Fact>
+        Public Sub TheUpdateCheckWithTheSameVersionSaysThereIsNone()
+            Assert.Equal({"No existen actualizaciones disponibles"}, UpdateCheck(version_instalada))
+        End Sub
+
+        <Fact>
+        Public Sub AHigherVersionIsOfferedAndDownloadedFromTheVendor()
+            Dim rar = IO.Path.Combine(My.Application.Info.DirectoryPath, "ZalvaRa.rar")
+            Dim texts = UpdateCheck(version_instalada + 1)
+            Assert.Equal("Existe una nueva actualización, pulsa Si para descargarla?", texts.First())
+            Assert.StartsWith("Cierre SolidWorks e instale la nueva versión desde: ", texts.Last())
+            Assert.Equal("stand-in download of /appdownload/ZalvaRa.rar", IO.File.ReadAllText(rar))
+            IO.File.Delete(rar)
+        End Sub
     End Class
 End Namespace
