@@ -24,7 +24,7 @@ Namespace Ftp
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            If f IsNot Nothing Then f.Close()
+            For Each o In Application.OpenForms.Cast(Of Form).ToList() : o.Close() : Next
             Variables_Globales.id_cliente = ""
             Directory.Delete(Path.Combine(Root, dir), True)
             Directory.Delete(local, True)
@@ -55,9 +55,11 @@ Namespace Ftp
 
         ' Opens the form and connects with the user's FTP settings (host, user, password, domain).
         Private Sub OpenAndConnect(Optional hosted As Boolean = False, Optional app As SolidWorks.Interop.sldworks.SldWorks = Nothing)
-            swapp2 = If(app, New SolidWorks.Interop.sldworks.SldWorks())
-            f = New F_Filebox_QR
-            f.Show()
+            If f Is Nothing Then
+                swapp2 = If(app, New SolidWorks.Interop.sldworks.SldWorks())
+                f = New F_Filebox_QR
+                f.Show()
+            End If
             C(Of TextBox)("T_host_ftp").Text = "127.0.0.1"
             C(Of TextBox)("T_user_ftp").Text = "zalvara"
             C(Of TextBox)("T_pass_ftp").Text = "zalvara"
@@ -85,7 +87,16 @@ Namespace Ftp
         End Function
 
         <Fact> Public Sub ConnectsAndBrowsesBothTrees()
+            ' Opened from the licensed pane's B_FILEBOXQR, the pane as SwAddin creates it on the host stand-in.
+            Dim addin As New SwAddin()
+            addin.ConnectToSW(New SolidWorks.Interop.sldworks.SldWorks(), 1)
+            Dim pane = CType(OBJETO_ADDIN, SWTaskpaneHost_ZalvaRa)
+            pane.returnLicenseStatus(True)
+            Dim boton = pane.Controls.Find("B_FILEBOXQR", True)(0)
+            Answering(DialogResult.OK, Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty}))
+            f = Application.OpenForms.OfType(Of F_Filebox_QR).Single()
             Answering(DialogResult.OK, Sub() OpenAndConnect())
+            addin.DisconnectFromSW()
             Assert.Equal("Connect", C(Of Label)("L_Estado").Text)
             Dim remoto = Walk("filesystem_remoto", "\", dir)
             Assert.Contains("remoto.txt", remoto.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
