@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Xunit
 Imports SolidWorks.Interop.sldworks
 Imports Tests.Common
@@ -13,6 +14,7 @@ Namespace Dxf
         Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "dxf" & Guid.NewGuid().ToString("N"))
         Private ReadOnly app As New SldWorks()
         Private ReadOnly w As New MessageBoxWatcher()
+        Private ReadOnly addin As New SwAddin()
         Private form As F_DXF_NEW
 
         Public Sub New()
@@ -20,22 +22,24 @@ Namespace Dxf
             For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Dxf"))
                 File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
             Next
-            Variables_Globales.swApp = app
-            Variables_Globales.swapp2 = app
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             form?.Close()
+            addin.DisconnectFromSW()
             w.Dispose()
             Directory.Delete(dir, True)
         End Sub
 
-        ''' <summary>Opens the document and the form as the pane's button does.</summary>
+        ''' <summary>Opens the document, then the form from the licensed pane's B_new_dxf (the pane as SwAddin creates it).</summary>
         Private Function Abrir(doc As String) As F_DXF_NEW
             Dim e, wn As Integer
             app.OpenDoc6(Path.Combine(dir, doc), 0, 0, "", e, wn)
-            form = New F_DXF_NEW()
-            form.Show()
+            addin.ConnectToSW(app, 1)
+            Dim pane = CType(OBJETO_ADDIN, SWTaskpaneHost_ZalvaRa)
+            pane.returnLicenseStatus(True)
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pane.Controls.Find("B_new_dxf", True)(0), {EventArgs.Empty})
+            form = Application.OpenForms.OfType(Of F_DXF_NEW)().Single()
             Application.DoEvents()
             Return form
         End Function
