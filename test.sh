@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 if ! (exec 3<>/dev/tcp/127.0.0.1/21) 2>/dev/null; then
   d=/tmp/zalvara-ftp; mkdir -p $d/root; chown nobody:nogroup $d/root; rm -f $d/passwd $d/passwd.pdb
   printf 'zalvara\nzalvara\n' | pure-pw useradd zalvara -u nobody -g nogroup -d $d/root -f $d/passwd -m -F $d/passwd.pdb >/dev/null
-  pure-ftpd -B -S 127.0.0.1,21 -l puredb:$d/passwd.pdb -E -u 1 -p 30000:30100
+  pure-ftpd -B -S 127.0.0.1,21 -l puredb:$d/passwd.pdb -E -u 1 -c 200 -p 30000:31000
   sleep 1
 fi
 # SQL Server stand-in for the configurator tests: PostgreSQL and stubs/TdsServer on 127.0.0.1:1433 (idempotent).

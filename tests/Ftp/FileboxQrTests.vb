@@ -28,7 +28,7 @@ Namespace Ftp
             Variables_Globales.id_cliente = ""
             Directory.Delete(Path.Combine(Root, dir), True)
             Directory.Delete(local, True)
-            If Directory.Exists(Path.Combine(Root, "FileboxQr-7")) Then Directory.Delete(Path.Combine(Root, "FileboxQr-7"), True)
+            If Directory.Exists(Path.Combine(Root, "FileboxQr-" & dir)) Then Directory.Delete(Path.Combine(Root, "FileboxQr-" & dir), True)
         End Sub
 
         ' Runs a user action, answering each message the host shows (a message box under Mono) with answer.
@@ -156,28 +156,28 @@ Namespace Ftp
             Assert.Equal(url, qr.Text)
         End Sub
 
-        ' Hosted mode (FileBoxQR): the customer sees only FileboxQr-<id> (made on first use) and nothing lands at the root.
+        ' Hosted mode (FileBoxQR): the customer (id dir) sees only FileboxQr-<id> (made on first use) and nothing lands at the root.
         <Fact> Public Sub HostedModeKeepsTheCustomerInsideItsFolder()
-            Variables_Globales.id_cliente = "7"
+            Variables_Globales.id_cliente = dir
             Variables_Globales.host_FPT_APPLI = "127.0.0.1" : Variables_Globales.USER_FPT_APPLI = "zalvara" : Variables_Globales.pass_FPT_APPLI = "zalvara"
             Answering(DialogResult.OK, Sub() OpenAndConnect(hosted:=True))
             Dim raiz = Walk("filesystem_remoto", "\")
-            Assert.Equal({"FileboxQr-7"}, raiz.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            Assert.Equal({"FileboxQr-" & dir}, raiz.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
             C(Of RadioButton)("r_pc_file").Checked = True
             LocalFolder("local.txt")
             Walk("filesystem_remoto", "\")
             Assert.Contains("No se pueden subir elementos en el directorio raíz de FileBoxQR", Answering(DialogResult.OK, Sub() C(Of Button)("b_upload").PerformClick()))
-            Walk("filesystem_remoto", "\", "FileboxQr-7")
+            Walk("filesystem_remoto", "\", "FileboxQr-" & dir)
             Assert.Contains("No se puede borrar el elemento seleccionado", Answering(DialogResult.Yes, Sub() C(Of Button)("B_delete_file_ftp").PerformClick()))
-            Assert.True(Directory.Exists(Path.Combine(Root, "FileboxQr-7")))
+            Assert.True(Directory.Exists(Path.Combine(Root, "FileboxQr-" & dir)))
         End Sub
 
         <Fact> Public Sub UploadIsRefusedOverTheHostedQuota()
-            Directory.CreateDirectory(Path.Combine(Root, "FileboxQr-7"))
-            Using big = File.Create(Path.Combine(Root, "FileboxQr-7", "big.bin"))
+            Directory.CreateDirectory(Path.Combine(Root, "FileboxQr-" & dir))
+            Using big = File.Create(Path.Combine(Root, "FileboxQr-" & dir, "big.bin"))
                 big.SetLength(100000001) ' sparse: the listing reports the size
             End Using
-            Variables_Globales.id_cliente = "7"
+            Variables_Globales.id_cliente = dir
             Answering(DialogResult.OK, Sub() OpenAndConnect())
             C(Of RadioButton)("r_pc_file").Checked = True
             LocalFolder("local.txt")
