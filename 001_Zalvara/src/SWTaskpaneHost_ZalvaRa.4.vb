@@ -293,7 +293,7 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
         TabControl.SelectTab(0)
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TabControl.SelectTab(0)
 
     End Sub
