@@ -6,37 +6,38 @@ Imports Tests.Common
 Imports Zalvara
 
 Namespace Export
-    ''' <summary>The Export Tool opened as the pane's B_EXPORT_TOOL opens it, on stand-in documents copied
-    ''' from data/Export to a fresh folder.</summary>
+    ''' <summary>The Export Tool opened from the licensed pane's B_EXPORT_TOOL (the pane as SwAddin creates it),
+    ''' on stand-in documents copied from data/Export to a fresh folder.</summary>
     Public Class ExportTests
         Implements IDisposable
 
         Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "export-" & Guid.NewGuid().ToString("N"))
         Private f As Form
+        Private ReadOnly app As New SldWorks()
+        Private ReadOnly addin As New SwAddin()
 
         Public Sub New()
             My.Computer.FileSystem.CopyDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Export"), dir)
-            Variables_Globales.swapp2 = New SldWorks()
-            Variables_Globales.swapp2.SetUserPreferenceStringValue(25, dir) ' properties.txt
+            app.SetUserPreferenceStringValue(25, dir) ' properties.txt
+            addin.ConnectToSW(app, 1)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
+            addin.DisconnectFromSW()
             For Each fi In New DirectoryInfo(dir).GetFiles("*", SearchOption.AllDirectories) : fi.IsReadOnly = False : Next
             Directory.Delete(dir, True)
         End Sub
 
-        ''' <summary>Opens the document (Nothing: none) and the form, as the pane's launcher does.</summary>
-        Private Function Abrir(doc As String) As Form
+        ''' <summary>Opens the document (Nothing: none), then the form with the licensed pane's B_EXPORT_TOOL.</summary>
+        Private Sub Abrir(doc As String)
             Dim e As Integer
-            If doc IsNot Nothing Then Variables_Globales.swapp2.OpenDoc6(Path.Combine(dir, doc), 0, 1, "", e, e)
-            Variables_Globales.swApp = Variables_Globales.swapp2
-            Variables_Globales.swmodel = Variables_Globales.swApp.ActiveDoc
-            Variables_Globales.swmodel_inicial = Variables_Globales.swmodel
-            f = New F_EXPORT_TOOL_V2()
-            f.Show()
-            Return f
-        End Function
+            If doc IsNot Nothing Then app.OpenDoc6(Path.Combine(dir, doc), 0, 1, "", e, e)
+            Dim pane = CType(Variables_Globales.OBJETO_ADDIN, SWTaskpaneHost_ZalvaRa)
+            pane.returnLicenseStatus(True)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pane.Controls.Find("B_EXPORT_TOOL", True)(0), {EventArgs.Empty})
+            f = Application.OpenForms.OfType(Of F_EXPORT_TOOL_V2)().Single()
+        End Sub
 
         Private Function C(Of T As Control)(name As String) As T
             Return CType(f.Controls.Find(name, True)(0), T)
