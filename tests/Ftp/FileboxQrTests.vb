@@ -78,7 +78,7 @@ Namespace Ftp
                 n.Expand()
                 nodes = n.Nodes
             Next
-            tv.SelectedNode = n
+            Answering(DialogResult.OK, Sub() tv.SelectedNode = n) ' selecting rebuilds the URL, which may report an error
             Return n
         End Function
 
