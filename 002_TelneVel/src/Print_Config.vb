@@ -114,8 +114,8 @@ Public Class Print_Config
 
     Private Sub Print_Config_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Try
-            MyBase.Finalize()
-            Me.Finalize()
+            MyBase.Dispose() ' Finalize here left ShowDialog running under Mono
+            Me.Dispose()
             Me.Close()
         Catch ex As Exception
 
