@@ -68,6 +68,14 @@ Namespace Misc
             C(Of ListView)(f, "lvFics").Items(0).Selected = True
             C(Of Button)(f, "btnAbrirFic").PerformClick()
             Assert.Equal(Path.Combine(dir, "planos", "PL1.slddrw"), CType(app.ActiveDoc, ModelDoc2).GetPathName)
+            ' Its folder: explorer.exe is the stand-in in stubs/Explorer, which notes what it opens in EXPLORER_LOG.
+            Dim log = Path.Combine(dir, "explorer.log")
+            Environment.SetEnvironmentVariable("EXPLORER_LOG", log)
+            Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/Explorer")) & ":" & Environment.GetEnvironmentVariable("PATH"))
+            C(Of Button)(f, "btnAbrirDir").PerformClick()
+            Dim limite = Date.Now.AddSeconds(10)
+            While Not File.Exists(log) AndAlso Date.Now < limite : Threading.Thread.Sleep(100) : End While
+            Assert.Equal(Path.Combine(dir, "planos"), File.ReadAllText(log).Trim())
         End Sub
 
         <Fact> Public Sub LosPlanosHalladosMuestranLaConfiguracionActivaOUnaHija()
