@@ -38,6 +38,7 @@ Namespace Sql
             Assert.Equal({"BATIENTE", "CORREDERA"}, Items(Ctl(Of ComboBox)(Soldafen.form_Configurador_Soldafen, "C_TIPO_KV")))
         End Sub
 
+        ' Its tab shows only with its feature key (the branch of the pane's Load for it is empty): the button as the pane holds it.
         <Fact>
         Public Sub TheIxdazaButtonOpensTheConfigurator()
             Pulsar("B_CONFIGURADOR_IXDAZA")
