@@ -143,5 +143,128 @@ Namespace TelneVel
             Assert.Equal(Path.Combine(dir, "Soporte.slddrw"), abierto.GetPathName().Replace("\", "/"))
             Assert.Equal("Hoja1", CType(abierto, DrawingDoc).GetCurrentSheet().GetName())
         End Sub
+        ' Answers a modal window of type T the action opens: act runs on it once it shows.
+        Private Sub WithDialog(Of T As Form)(act As Action(Of T), open As Action)
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                           If d Is Nothing Then Return
+                                           timer.Stop()
+                                           d.BeginInvoke(act, d) ' from the dialog's own loop, so its messages are answered
+                                       End Sub
+                timer.Start()
+                open()
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Keeps_a_printer_per_paper_size_and_the_excluded_folders()
+            OpenAndFill()
+            WithDialog(Of Print_Config)(Sub(d)
+                                            For Each t In {"A4", "A3"}
+                                                Dim combo = CType(d.Controls.Find(t & "_PRINT", True)(0), ComboBox)
+                                                combo.Items.Add("Impresora " & t) ' an installed printer
+                                                combo.SelectedItem = "Impresora " & t
+                                            Next
+                                            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d.Controls.Find("Button1", True)(0), {EventArgs.Empty})
+                                        End Sub, Sub() Click("B_CONF"))
+            Assert.Equal({"A4;Impresora A4", "A3;Impresora A3", "A2;", "A1;", "A0;"}, File.ReadAllLines(Path.Combine(dir, "tmp", "Printer config.ini")))
+            Assert.Equal({"Para que los cambios surjan efecto, cierre y vuelva a iniciar la función"}, messages.Texts)
+            WithDialog(Of F_RUTAS)(Sub(d)
+                                       d.Controls.Find("t_ruta_excluir", True)(0).Text = "excluidas"
+                                       GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d.Controls.Find("B_añadir_list2", True)(0), {EventArgs.Empty})
+                                       d.Close()
+                                   End Sub, Sub() Click("B_RUTAS"))
+            Assert.Equal({"excluidas"}, File.ReadAllLines(Path.Combine(dir, "tmp", "Rutas excluidas.ini")))
+
+            f.Dispose() ' the window opened again, as the message asks
+            OpenAndFill()
+            C(Of CheckBox)("Check_rutas_excluidas").Checked = True
+            Click("B_llenar_treeview")
+            Assert.DoesNotContain("Viejo>>Default", Nodes().Select(Function(n) n.Text))
+            Click("B_MARCAR_TODOS_TREE")
+            Dim impresoras = C(Of ListView)("ListView1").Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(1).Text & " " & x.SubItems(2).Text & " " & x.SubItems(4).Text)
+            Assert.Equal({"Hoja1 A3 Impresora A3", "Hoja2 A4 Impresora A4", "Hoja1 A4 Impresora A4", "Hoja1 A3 Impresora A3"}, impresoras)
+        End Sub
+
+        <Fact>
+        Public Sub Prints_and_exports_the_listed_sheets_with_the_QR()
+            OpenAndFill()
+            C(Of CheckBox)("Check_cambios_tiempo_real").Checked = False
+            Node("Conjunto>>Hoja2").Checked = True
+            Node("Soporte>>Hoja1").Checked = True
+            Click("B_cargar_planos")
+            For Each caja In {"Check_PRINT", "Check_PDF", "Check_DWG", "Check_DXF", "Check_insertar_qr"}
+                C(Of CheckBox)(caja).Checked = True
+            Next
+            C(Of TextBox)("txtTextoQR").Text = "OF-2024-07"
+            Click("btGenerarQR")
+            Click("B_START1")
+            Assert.Equal({"Impresión terminada!."}, messages.Texts)
+            Assert.Equal(2, app.PrintJobs.Count)
+            Assert.EndsWith("Conjunto.slddrw|Hoja2|" & C(Of ListView)("ListView1").Items(0).SubItems(4).Text & "|6|1", app.PrintJobs(0).Replace("\", "/"))
+            Dim pdf = File.ReadAllLines(Path.Combine(dir, "Conjunto.pdf"))
+            Assert.Equal("exported PDF", pdf(0))
+            Assert.Equal("sheet Hoja2", pdf(2))
+            Assert.StartsWith("picture ", pdf(3))                               ' the QR in the sheet format
+            Assert.Contains("OF-2024-07.jpg", pdf(3))
+            Assert.Equal({"exported DXF", "sheet Hoja1"}, File.ReadAllLines(Path.Combine(dir, "Soporte.dxf")).Where(Function(l) Not l.StartsWith("source") AndAlso Not l.StartsWith("picture")))
+            Assert.True(File.Exists(Path.Combine(dir, "Soporte.dwg")))
+        End Sub
+        ' Rules the jobs rest on.
+
+        <Fact>
+        Public Sub A_check_goes_down_to_the_children_and_up_to_the_parent()
+            OpenAndFill()
+            Node("Soporte>>Default").Checked = True
+            Assert.True(Node("Soporte>>Hoja1").Checked)
+            Assert.True(Node("Conjunto>>Default").Checked)
+            Node("Soporte>>Hoja1").Checked = False
+            Assert.False(Node("Soporte>>Default").Checked)                     ' no child left checked
+        End Sub
+
+        <Fact>
+        Public Sub The_custom_name_takes_document_and_configuration_properties_names_and_text()
+            OpenAndFill()
+            Dim plano = Path.Combine(dir, "Conjunto.slddrw"), pieza = Path.Combine(dir, "Placa.sldprt")
+            Assert.Equal("P-100", f.CAMBIAR_NOMBRE_GUARDADO_LISTADO(plano, "", "Proyecto", "PG"))
+            Assert.Equal("Conjunto", f.CAMBIAR_NOMBRE_GUARDADO_LISTADO(plano, "", "FileName", "VE"))
+            Assert.Equal("Placa", f.CAMBIAR_NOMBRE_GUARDADO_LISTADO(pieza, "Default", "Descripcion", "PP"))   ' configuration property
+            Assert.Equal("", f.CAMBIAR_NOMBRE_GUARDADO_LISTADO(pieza, "Default", "Descripcion", "PG"))        ' not a document property
+            Assert.Equal("-rev", f.CAMBIAR_NOMBRE_GUARDADO_LISTADO(plano, "", "-rev", "CP"))
+        End Sub
+
+        <Fact>
+        Public Sub Each_paper_size_code_takes_its_printer()
+            f = New Aw_Treview()
+            Variables_Globales.impresora_A4 = "P4" : Variables_Globales.impresora_A3 = "P3" : Variables_Globales.impresora_A2 = "P2"
+            Variables_Globales.impresora_A1 = "P1" : Variables_Globales.impresora_A0 = "P0"
+            Dim tamaño As String = ""
+            For Each caso In {"6 A4 P4", "7 A4 P4", "1 A P4", "8 A3 P3", "9 A2 P2", "10 A1 P1", "11 A0 P0"}
+                Dim partes = caso.Split(" "c)
+                f.GetPaperSize(CDbl(partes(0)), tamaño)
+                Assert.Equal(partes(1), tamaño.Split(";"c)(0))
+                Assert.Equal(partes(2), Variables_Globales.impresora_plano)
+            Next
+        End Sub
+
+        <Fact>
+        Public Sub Excluded_folders_match_in_any_case_skip_blanks_and_outlive_a_removal()
+            Directory.CreateDirectory(Path.Combine(dir, "tmp"))
+            File.WriteAllLines(Path.Combine(dir, "tmp", "Rutas excluidas.ini"), {"", "EXCLUIDAS", "soporte"})
+            OpenAndFill()
+            C(Of CheckBox)("Check_rutas_excluidas").Checked = True
+            Click("B_llenar_treeview")
+            Assert.Equal({"Conjunto", "Conjunto", "Conjunto", "Placa", "Placa", "Sub", "Placa", "Placa", "Eje"}, Nodes().Select(Function(n) n.Text.Split(">"c)(0)))
+            Dim rutas As New F_RUTAS() ' one folder taken out of the list again
+            rutas.Show()
+            CType(rutas.Controls.Find("ListBox2", True)(0), ListBox).SelectedItem = "soporte"
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rutas.Controls.Find("B_eliminar_list2", True)(0), {EventArgs.Empty})
+            rutas.Close()
+            Assert.Equal({"", "EXCLUIDAS"}, File.ReadAllLines(Path.Combine(dir, "tmp", "Rutas excluidas.ini")))
+            C(Of CheckBox)("Check_componentes_con_plano").Checked = True              ' refills with the list in memory
+            Assert.Contains("Soporte>>Default", Nodes().Select(Function(n) n.Text))
+            Assert.DoesNotContain("Viejo>>Default", Nodes().Select(Function(n) n.Text))
+        End Sub
     End Class
 End Namespace
