@@ -229,7 +229,7 @@ Partial Public Class F_Configurador_soldafen
 
         ' A model code is required before the template is opened.
         If C_CODIGO_KV.Text = "" Then
-            respuesta = swApp.SendMsgToUser2("Debes elegir un modelo...", swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk)
+            respuesta = swapp2.SendMsgToUser2("Debes elegir un modelo...", swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk) ' swApp is only set below
             Exit Sub
         End If
 

@@ -136,6 +136,16 @@ Namespace Sql
         End Sub
 
         <Fact>
+        Public Sub GenerarWithoutACodeAsksForOne()
+            swApp = Nothing
+            Combo("C_TIPO_KV").SelectedItem = "CORREDERA"
+            Using w As New Common.MessageBoxWatcher()
+                Ctl(Of Button)(f, "B_GENERAR").PerformClick()
+                Assert.Equal({"Debes elegir un modelo..."}, w.Texts)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub AFinishKeepsTheCascadeLevel()
             Combo("C_ACABADO_KV").SelectedItem = "LACADO"
             Combo("C_TIPO_KV").SelectedItem = "CORREDERA"
