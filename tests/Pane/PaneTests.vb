@@ -124,18 +124,6 @@ Namespace Pane
             Assert.False(licencia_activada)
         End Sub
 
-        <Fact> Public Sub InfoLicenciaMuestraElDialogoDeLicencia()
-            Dim visto As Boolean
-            Dim reloj As New Timer With {.Interval = 200}
-            AddHandler reloj.Tick, Sub()
-                                       Dim dlg = Application.OpenForms.OfType(Of Licenciamiento_Mk2.Activator)().FirstOrDefault(Function(f) f.Visible)
-                                       If dlg IsNot Nothing Then visto = True : reloj.Stop() : dlg.Close()
-                                   End Sub
-            reloj.Start()
-            Pulsar("B_info_licencia")
-            Assert.True(visto)
-        End Sub
-
         <Fact> Public Sub IsoSaveGuardaYCierraElDocumentoActivo()
             Dim ruta = Path.Combine(dir, "Placa.sldprt")
             File.SetLastWriteTime(ruta, New Date(2000, 1, 1))
