@@ -25,17 +25,31 @@ export MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
+# Each area of tests runs in its own runner process: Mono's WinForms (X11) now and then dies of a native crash
+# (SIGSEGV) once many windows and worker threads have come and gone in one process; an area whose runner dies
+# that way is run once more.
+areas=$(ls -d tests/*/ | xargs -n1 basename | grep -vE '^(Common|data|bin.*|obj.*)$')
+[ $# -gt 0 ] && areas=ALL
+rc=0
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$out"
-rc=${PIPESTATUS[0]}
+for area in $areas; do
+  filter=(-namespace "Tests.$area"); [ "$area" = ALL ] && filter=("$@")
+  for try in 1 2; do
+    xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "${filter[@]}" > "$out.$area" 2>&1
+    r=$?
+    grep -q "Native Crash Reporting" "$out.$area" || break
+  done
+  cat "$out.$area" | tee -a "$out"
+  [ $r -ne 0 ] && rc=$r
+done
 set -e
-# The closing line: N passed, N failed (from the runner's summary).
+# The closing line: N passed, N failed (from the runners' summaries).
 python3 - "$out" <<'PY'
 import re, sys
 t = open(sys.argv[1], errors="replace").read()
 m = re.findall(r"Total: (\d+), Errors: (\d+), Failed: (\d+), Skipped: (\d+)", t)
-total, errors, failed, skipped = (int(x) for x in (m[-1] if m else (0, 0, 0, 0)))
+total, errors, failed, skipped = (sum(int(x[i]) for x in m) for i in range(4))
 print(f"{total - errors - failed - skipped} passed, {failed + errors} failed, {skipped} skipped")
 PY
-rm -f "$out"
+rm -f "$out" "$out".*
 exit $rc
