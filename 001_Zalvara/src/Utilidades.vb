@@ -20,6 +20,16 @@ Public Module Utilidades
         Return swmodel
     End Function
 
+    ''' <summary>The active document when it is a part or an assembly; a drawing is refused with its message.</summary>
+    Private Function pieza_o_ensamblaje_activo() As ModelDoc2
+        If documento_activo() Is Nothing Then Return Nothing
+        If swmodel.GetType = swDocumentTypes_e.swDocDRAWING Then
+            respuesta = swApp.SendMsgToUser2("Esta función solo es aplicable a piezas y ensamblajes.", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
+            Return Nothing
+        End If
+        Return swmodel
+    End Function
+
     ''' <summary>The drawing of the configuration, as the drawing lookups name it (folder\number.slddrw).</summary>
     Private Function plano_de_configuracion(ByVal modelo As ModelDoc2, ByVal config As Configuration) As String
         Return Path.Combine(Path.GetDirectoryName(modelo.GetPathName), obtener_numero_de_plano(modelo, config) & ".slddrw")
@@ -60,11 +70,7 @@ Public Module Utilidades
 
     ''' <summary>Abrir Plano de documento: opens the drawing of the active configuration.</summary>
     Public Sub ARBRIR_PLANO_CONF_ACTIVA()
-        If documento_activo() Is Nothing Then Exit Sub
-        If swmodel.GetType = swDocumentTypes_e.swDocDRAWING Then
-            respuesta = swApp.SendMsgToUser2("Esta función solo es aplicable a piezas y ensamblajes.", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
-            Exit Sub
-        End If
+        If pieza_o_ensamblaje_activo() Is Nothing Then Exit Sub
         thisConfig = swmodel.GetActiveConfiguration
         Dim plano As String = plano_de_configuracion(swmodel, thisConfig)
         If Not File.Exists(plano) Then
@@ -80,11 +86,7 @@ Public Module Utilidades
     ''' active model in its active configuration (or a child of it).
     ''' </summary>
     Public Sub ARBRIR_PLANO_CONF_ACTIVA2()
-        If documento_activo() Is Nothing Then Exit Sub
-        If swmodel.GetType = swDocumentTypes_e.swDocDRAWING Then
-            respuesta = swApp.SendMsgToUser2("Esta función solo es aplicable a piezas y ensamblajes.", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
-            Exit Sub
-        End If
+        If pieza_o_ensamblaje_activo() Is Nothing Then Exit Sub
         FULLNAME_REFERENCIA = swmodel.GetPathName
         filenamewithext = Path.GetFileName(FULLNAME_REFERENCIA)
         configuracion_ref_doc_abierto = swmodel.GetActiveConfiguration.Name
@@ -99,11 +101,7 @@ Public Module Utilidades
     ''' other configuration without a drawing gets a copy of it whose views show that configuration.
     ''' </summary>
     Public Sub GENERADOR_DE_PLANOS()
-        If documento_activo() Is Nothing Then Exit Sub
-        If swmodel.GetType = swDocumentTypes_e.swDocDRAWING Then
-            respuesta = swApp.SendMsgToUser2("Esta función solo es aplicable a piezas y ensamblajes.", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
-            Exit Sub
-        End If
+        If pieza_o_ensamblaje_activo() Is Nothing Then Exit Sub
         Dim modelo As ModelDoc2 = swmodel
         Dim referencia As String = plano_de_configuracion(modelo, modelo.GetActiveConfiguration)
         If Not File.Exists(referencia) Then
@@ -180,11 +178,7 @@ Public Module Utilidades
     ''' named after the configuration, holding only that configuration.
     ''' </summary>
     Public Sub SEPARAR_CONFIGURACIONES()
-        If documento_activo() Is Nothing Then Exit Sub
-        If swmodel.GetType = swDocumentTypes_e.swDocDRAWING Then
-            respuesta = swApp.SendMsgToUser2("Esta función solo es aplicable a piezas y ensamblajes.", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
-            Exit Sub
-        End If
+        If pieza_o_ensamblaje_activo() Is Nothing Then Exit Sub
         Dim modelo As ModelDoc2 = swmodel
         Dim nombres() As String = modelo.GetConfigurationNames
         Dim separados As Integer = 0
