@@ -10,8 +10,11 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/21) 2>/dev/null; then
   pure-ftpd -B -S 127.0.0.1,21 -l puredb:$d/passwd.pdb -E -u 1 -c 200 -p 30000:31000
   sleep 1
 fi
-# SQL Server stand-in for the configurator tests: PostgreSQL and stubs/TdsServer on 127.0.0.1:1433 (idempotent).
-bash stubs/TdsServer/start.sh
+# SQL Server stand-in for the configurator tests and the pane's update check: PostgreSQL and stubs/TdsServer on
+# 127.0.0.1:1433 (idempotent), with the login of the update check and IXDAZA (user sa, their password); the update
+# check's server name (sql.vendor.example, looked up by the pane's Load) is mapped to this machine.
+grep -q ' sql.vendor.example$' /etc/hosts || echo '127.0.0.1 sql.vendor.example' >> /etc/hosts
+TDS_SA_PASSWORD='<password>' bash stubs/TdsServer/start.sh
 # Licence-server and version stand-in (stubs/LicenceServer) on 127.0.0.1:18080, reached as the HTTP proxy.
 if ! (exec 3<>/dev/tcp/127.0.0.1/18080) 2>/dev/null; then
   python3 stubs/LicenceServer/licence_server.py --port 18080 &

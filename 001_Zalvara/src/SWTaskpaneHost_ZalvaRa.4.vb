@@ -36,6 +36,8 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
             Catch ex As Exception
 
             End Try
+            user_id = user
+            password = pass
         Catch ex As Exception
 
         End Try
@@ -437,6 +439,7 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
             dataStream = response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             version_servidor_WEB = Convert.ToInt32(responseFromServer)
 
@@ -473,6 +476,7 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
             dataStream = response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             version_licenciamiento_WEB = Convert.ToInt32(responseFromServer)
             If version_licenciamiento_WEB > licensorVersion Then

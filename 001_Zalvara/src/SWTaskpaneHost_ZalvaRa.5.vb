@@ -12,14 +12,17 @@ Imports System.Data.SqlClient
 Partial Public Class SWTaskpaneHost_ZalvaRa
     Inherits System.Windows.Forms.UserControl
 
+    ' The login of database APLICACIONES: comprobar_version_servidor's, and the update check's (the pane's Load hands
+    ' it to the globals user_id and password that verificarconexion reads).
+    Dim user As String = "sa"
+    Dim pass As String = "<password>"
+
     ''' <summary>
     ''' Returns True only when the server lists a higher version than the one installed. As a side
     ''' effect it leaves that server version in version_servidor.
     ''' </summary>
     Public Function comprobar_version_servidor() As Boolean
         Dim base As String = "APLICACIONES"
-        Dim user As String = "sa"
-        Dim pass As String = "<password>"
         Dim host As String = "sql.servidor.example"
         Dim campo_result As String = ""
         Dim tabla As String = ""

@@ -207,7 +207,9 @@ Public Class Activator
         If (File.Exists(license_path)) Then
             Try
 
-                Process.Start(license_path)
+                ' The file browser opens the document with its viewer (Mono's Process.Start of a document fails here);
+                ' the quotes keep the path whole.
+                Process.Start("explorer.exe", """" & license_path & """")
             Catch ex As Exception
                 MsgBox("Error abriendo el archivo de licencia: " & ex.Message, vbInformation, "Error")
             End Try

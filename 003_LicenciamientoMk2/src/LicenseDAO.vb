@@ -62,6 +62,7 @@ Public Class LicenseDAO
 
             'Almaceno la respuesta en la variable string respoonseFromServer
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             'Genero un objeto JSON elemental
             Dim o As JObject = JObject.Parse(responseFromServer)
@@ -134,6 +135,7 @@ Public Class LicenseDAO
                     Dim responseFromString As Stream = newRqst.GetResponse().GetResponseStream()
                     Dim responseStreamReader As New StreamReader(responseFromString)
                     Dim responseFromServer As String = responseStreamReader.ReadToEnd()
+                    responseStreamReader.Close()
                     Return responseFromServer
 
                 Else
@@ -200,6 +202,7 @@ Public Class LicenseDAO
 
             'Almaceno la respuesta en la variable string respoonseFromServer
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             'Genero un objeto JSON elemental
             Dim o As JObject = JObject.Parse(responseFromServer)
@@ -281,6 +284,7 @@ Public Class LicenseDAO
 
             'Almaceno la respuesta en la variable string respoonseFromServer
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             'Retorno la cadena que representa el día límite de validez de la licencia
             Return responseFromServer
@@ -335,6 +339,7 @@ Public Class LicenseDAO
 
             'Almaceno la respuesta en la variable string respoonseFromServer
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             'Retorno si el servidor ha confirmado la desactivación
             Return String.Compare(responseFromServer, "ok", True) = 0
@@ -388,6 +393,7 @@ Public Class LicenseDAO
 
             'Almaceno la respuesta en la variable string respoonseFromServer
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & appId & "_license", appId & "_license_content_licensor_version", licensorVersion.ToString())
 
@@ -439,6 +445,7 @@ Public Class LicenseDAO
 
             'Almaceno la respuesta en la variable string respoonseFromServer
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
 
         Catch ex As Exception
 

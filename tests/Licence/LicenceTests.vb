@@ -20,11 +20,6 @@ Namespace Licence
         Private ReadOnly app As String = "Test" & Guid.NewGuid().ToString("N")
         Private ReadOnly caller As New CallingForm
 
-        Public Sub New()
-            ' The client never closes its responses: more connections than the default two keep the calls apart.
-            Net.ServicePointManager.DefaultConnectionLimit = 100
-        End Sub
-
         Private Function Stored(name As String) As Object
             Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & app & "_license", app & name, Nothing)
         End Function
@@ -53,6 +48,45 @@ Namespace Licence
             End Using
             Assert.Null(Stored("_license_content"))
             Assert.DoesNotContain(True, caller.Statuses)
+        End Sub
+
+        <Fact> Public Sub RequestsInARowAreEachAnswered()
+            ' After the dialog's silent check, three activations in a row: each reaches the stand-in and is answered.
+            Using w As New MessageBoxWatcher
+                Dim dlg As New Activator(app, caller, 15, 4)
+                dlg.Show()
+                Find(dlg, "NewLicense").Text = "ABCD-EFGH-1234"
+                For n = 1 To 3
+                    CType(Find(dlg, "ActivateBtn"), Button).PerformClick()
+                    Assert.True(w.WaitFor(n))
+                Next
+                Assert.All(w.Texts, Sub(t) Assert.Equal("La licencia especificada no es correcta", t))
+                dlg.Close()
+            End Using
+        End Sub
+
+        <Fact> Public Sub TermsLinkOpensTheLicenceTermsPdf()
+            ' explorer.exe is the stand-in in stubs/Explorer; it notes what it opens in EXPLORER_LOG.
+            Dim log = IO.Path.Combine(IO.Path.GetTempPath(), app & ".log")
+            Environment.SetEnvironmentVariable("EXPLORER_LOG", log)
+            Environment.SetEnvironmentVariable("PATH", IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/Explorer")) & ":" & Environment.GetEnvironmentVariable("PATH"))
+            Using w As New MessageBoxWatcher
+                Dim dlg As New Activator(app, caller, 15, 4)
+                dlg.Show()
+                Dim link = CType(Find(dlg, "LinkLabel_Acuerdo"), LinkLabel)
+                GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                    .Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                Dim limit = Date.Now.AddSeconds(10)
+                While Not IO.File.Exists(log) AndAlso Date.Now < limit
+                    Threading.Thread.Sleep(100)
+                End While
+                dlg.Close()
+                Assert.Empty(w.Texts)
+            End Using
+            Dim opened = IO.File.ReadAllText(log).Trim()
+            IO.File.Delete(log)
+            Assert.EndsWith("/UsersGuide/ES/LicenseTermsZalvaRa.pdf", opened)
+            Assert.StartsWith("%PDF", IO.File.ReadAllText(opened))
         End Sub
 
         <Fact> Public Sub TrialWithEmptyOrMalformedMailIsStopped()

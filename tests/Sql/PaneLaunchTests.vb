@@ -44,11 +44,14 @@ Namespace Sql
             Pulsar("B_CONFIGURADOR_IXDAZA")
             Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType().Name = "F_Configurador_Ixdaza" AndAlso f.Visible)
         End Sub
-        ' The update check: the pane's server settings point at the SQL stand-in (APLICACIONES), the vendor's
-        ' version service and download are its stand-in (stubs/LicenceServer) reached as the proxy. Each message
-        ' is answered Yes, the download folder dialog is cancelled (the add-in's folder stays).
+        ' The update check from the start: the pane shown in a window as the host example shows it, its Load setting the
+        ' server and login that lead to the SQL stand-in (APLICACIONES; test.sh maps the server's host name to this
+        ' machine); the vendor's version service and download are its stand-in (stubs/LicenceServer) reached as the
+        ' proxy. Each message is answered Yes, the download folder dialog is cancelled (the add-in's folder stays).
         Private Function UpdateCheck(version As Integer) As List(Of String)
-            Variables_Globales.SERVER_NAME = SqlStandIn.Server : Variables_Globales.user_id = SqlStandIn.User : Variables_Globales.password = SqlStandIn.Password
+            Dim host As New Form
+            host.Controls.Add(pane)
+            host.Show()
             Dim port = 18790 + version
             Dim web = Process.Start(New ProcessStartInfo("/usr/bin/python3", "licence_server.py --port " & port & " --app-version " & version) With {
                 .UseShellExecute = False, .WorkingDirectory = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "LicenceServer")})

@@ -4,13 +4,13 @@ Imports System.Reflection
 
 Namespace Sql
     ''' <summary>
-    ''' The SQL Server stand-in that test.sh starts (stubs/TdsServer on 127.0.0.1, login sa) and the
-    ''' form-side settings that point a configurator at it.
+    ''' The SQL Server stand-in that test.sh starts (stubs/TdsServer on 127.0.0.1, with the login of the pane's
+    ''' update check and of IXDAZA) and the form-side settings that point a configurator at it.
     ''' </summary>
     Public Module SqlStandIn
         Public Const Server As String = "127.0.0.1"
         Public Const User As String = "sa"
-        Public Const Password As String = "sa_stand_in"
+        Public Const Password As String = "<password>"
 
         ''' <summary>Replaces the rows of a database with the sample rows in data/Sql/name.</summary>
         Public Sub LoadRows(database As String, name As String)
