@@ -313,7 +313,7 @@ saltar:
                 End Try
                 ''hemos conseguido ver todos los nombre de las hojas
                 Dim limite As Integer = UBound(vnames_Hojas_del_documento)
-                ' Each sheet is activated in turn, so the last sheet is left active afterwards.
+                ' Each sheet is activated in turn, so each exported sheet takes its QR while active; the last is left active.
                 For contador_hojas As Integer = 0 To limite
                     ''recorre todas las hojas 
                     resultado_bool = swDraw.ActivateSheet(vnames_Hojas_del_documento(contador_hojas))
@@ -341,6 +341,7 @@ saltar:
                                     End If
                                 Catch ex As Exception
                                 End Try
+                                If insertar_qr_en_plano = True Then INSERTAR_QR(imgQR)
                             End If
 
                             ReDim Preserve hojas_para_exportar(contador_hojas)
@@ -405,8 +406,8 @@ saltar:
                 Filename = filelocation & item.SubItems(12).Text & ".pdf"
             End If
 
-            ' The QR is inserted before SaveAs so it appears in the saved PDF.
-            If insertar_qr_en_plano = True Then
+            ' In separate mode the QR is inserted here, before SaveAs, so it appears in the saved PDF.
+            If insertar_qr_en_plano = True And C_exportar_hojas_separadas.Checked = True Then
                 INSERTAR_QR(imgQR)
 
             End If

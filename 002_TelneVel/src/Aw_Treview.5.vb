@@ -313,6 +313,7 @@ Partial Public Class Aw_Treview
         For Each n As TreeNode In MyTreeNode.Nodes
             CheckAll(n, CheckAll_YesNo)
             n.Checked = CheckAll_YesNo
+            DataGridView1.Rows(n.Tag - 1).Cells("Print").Value = CStr(CheckAll_YesNo)
         Next
     End Sub
 #Region "Documento Activo"

@@ -211,6 +211,32 @@ Namespace TelneVel
             Assert.Equal({"exported DXF", "sheet Hoja1"}, File.ReadAllLines(Path.Combine(dir, "Soporte.dxf")).Where(Function(l) Not l.StartsWith("source") AndAlso Not l.StartsWith("picture")))
             Assert.True(File.Exists(Path.Combine(dir, "Soporte.dwg")))
         End Sub
+
+        <Fact>
+        Public Sub Untick_all_leaves_no_drawing_to_print()
+            OpenAndFill()
+            Node("Soporte>>Hoja1").Checked = True
+            Click("B_DESMARCAR_TODOS_TREE")
+            Node("Placa>>Hoja1").Checked = True
+            Assert.Equal({"Placa.slddrw|Hoja1|Placa"}, Listed())
+        End Sub
+
+        <Fact>
+        Public Sub Each_exported_sheet_carries_the_QR_once()
+            OpenAndFill()
+            Node("Conjunto>>Hoja1").Checked = True
+            Node("Conjunto>>Hoja2").Checked = True
+            C(Of CheckBox)("Check_PDF").Checked = True
+            C(Of CheckBox)("Check_insertar_qr").Checked = True
+            C(Of TextBox)("txtTextoQR").Text = "OF-2024-07"
+            Click("btGenerarQR")
+            Dim sheets As Func(Of IEnumerable(Of String)) = Function() File.ReadAllLines(Path.Combine(dir, "Conjunto.pdf")).Skip(2).Select(Function(l) If(l.StartsWith("picture "), "picture", l))
+            Click("B_START1")
+            Assert.Equal({"sheet Hoja1", "picture", "sheet Hoja2", "picture"}, sheets())
+            C(Of ListView)("ListView1").Items(1).Checked = False                 ' only the first sheet
+            Click("B_START1")
+            Assert.Equal({"sheet Hoja1", "picture"}, sheets())
+        End Sub
         ' Rules the jobs rest on.
 
         <Fact>
