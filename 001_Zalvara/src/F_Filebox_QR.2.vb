@@ -174,6 +174,8 @@ Partial Public Class F_Filebox_QR
                 Me.ftp.upload_fichero(local, remoto)
             Else
                 respuesta = swApp.SendMsgToUser2("No se pueden subir Carpetas al directorio FTP", SwConst.swMessageBoxIcon_e.swMbStop, SwConst.swMessageBoxBtn_e.swMbOk)
+                Me.contenedor.Enabled = True
+                Me.Cursor = Cursors.Default
                 Me.Focus()
                 Return
             End If
@@ -185,6 +187,8 @@ Partial Public Class F_Filebox_QR
             Me.Focus()
         Catch ex As Exception
             respuesta = swApp.SendMsgToUser2(ex.Message, SwConst.swMessageBoxIcon_e.swMbWarning, SwConst.swMessageBoxBtn_e.swMbOk)
+            Me.contenedor.Enabled = True
+            Me.Cursor = Cursors.Default
             Return
         End Try
 

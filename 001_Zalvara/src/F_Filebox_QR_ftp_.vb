@@ -676,7 +676,7 @@ Partial Public Class F_Filebox_QR
 
     Private Sub R_Active_model_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles R_Active_model.CheckedChanged, r_pc_file.CheckedChanged
         b_upload.Enabled = r_pc_file.Checked
-        crear_ruta_destino()
+        If ruta_destino IsNot Nothing Then crear_ruta_destino()
     End Sub
 
     'Borra el fichero o la carpeta remota seleccionada (nunca la raíz, ni en FileBoxQR la carpeta del cliente)

@@ -103,6 +103,33 @@ Namespace Ftp
             Assert.Contains("local.txt", LocalFolder().Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
         End Sub
 
+        ' With no document open, the pane's B_FILEBOXQR shows only the no-document message.
+        <Fact> Public Sub OpensWithNoDocumentShowingOnlyThatMessage()
+            Dim addin As New SwAddin()
+            addin.ConnectToSW(New SolidWorks.Interop.sldworks.SldWorks(), 1)
+            Dim pane = CType(OBJETO_ADDIN, SWTaskpaneHost_ZalvaRa)
+            pane.returnLicenseStatus(True)
+            Dim boton = pane.Controls.Find("B_FILEBOXQR", True)(0)
+            Dim textos = Answering(DialogResult.OK, Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty}))
+            addin.DisconnectFromSW()
+            Assert.Equal({"No Existe ningún documento activo, solo podrá subir archivos desde el explorador"}, textos.ToArray())
+        End Sub
+
+        ' A refused folder upload, and a failed one, leave the window usable.
+        <Fact> Public Sub RefusedOrFailedUploadLeavesTheWindowUsable()
+            Answering(DialogResult.OK, Sub() OpenAndConnect())
+            C(Of RadioButton)("r_pc_file").Checked = True
+            LocalFolder()
+            Walk("filesystem_remoto", "\", dir)
+            Assert.Contains("No se pueden subir Carpetas al directorio FTP", Answering(DialogResult.OK, Sub() C(Of Button)("b_upload").PerformClick()))
+            Assert.True(C(Of Panel)("contenedor").Enabled)
+            Assert.Equal(Cursors.Default, f.Cursor)
+            Walk("filesystem_local", "Mi PC") ' its empty path fails inside upload
+            Answering(DialogResult.OK, Sub() C(Of Button)("b_upload").PerformClick())
+            Assert.True(C(Of Panel)("contenedor").Enabled)
+            Assert.Equal(Cursors.Default, f.Cursor)
+        End Sub
+
         <Fact> Public Sub UploadsDownloadsCreatesAndDeletes()
             Answering(DialogResult.OK, Sub() OpenAndConnect())
             C(Of RadioButton)("r_pc_file").Checked = True
