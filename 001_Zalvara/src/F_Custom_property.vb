@@ -30,8 +30,10 @@ Public Class F_Custom_property
 
         Dim v As Integer = UBound(vector_propiedades_GENERAL_MODELO_qr, 1)
         fila = 0
+        DataGridView_Propiedades.Rows.Clear()
         Do While fila <= v
             Debug.Print(vector_propiedades_GENERAL_MODELO_qr(fila, 0))
+            DataGridView_Propiedades.Rows.Add(vector_propiedades_GENERAL_MODELO_qr(fila, 0), Nothing, vector_propiedades_GENERAL_MODELO_qr(fila, 1))
 
             fila += 1
         Loop
@@ -68,6 +70,7 @@ Public Class F_Custom_property
                     fila = 0
                     Do While fila <= y
                         Debug.Print(vector_propiedades_PERSONALIZADAS_MODELO_qr(fila, 0))
+                        DataGridView_Propiedades.Rows.Add(vector_propiedades_PERSONALIZADAS_MODELO_qr(fila, 0), Nothing, vector_propiedades_PERSONALIZADAS_MODELO_qr(fila, 1))
 
                         fila += 1
                     Loop

@@ -6,9 +6,11 @@ Partial Public Class F_DXF_NEW
 
     Private components As System.ComponentModel.IContainer
     Private Const swUIN As Integer = 12
+    Private iniciado As Boolean 'False mientras el diseñador pone las casillas
 
     Public Sub New()
         InitializeComponent()
+        iniciado = True
         ' The list holds only the parts read from the model; B_todas/B_NINGUNA tick every row, a new-row line included.
         DataGridView1.AllowUserToAddRows = False
     End Sub
@@ -92,11 +94,15 @@ Partial Public Class F_DXF_NEW
         If _folderDialog.ShowDialog() = DialogResult.OK Then T_nueva_ruta.Text = _folderDialog.SelectedPath
     End Sub
 
-    ' Cada casilla rehace los bits; las dos que lee la carga se guardan.
+    ' Cada casilla rehace los bits; las dos que lee la carga se guardan (no las que pone el diseñador).
     Private Sub check_bits_CheckedChanged(sender As Object, e As EventArgs) Handles check_bit1.CheckedChanged, check_bit2.CheckedChanged, check_bit3.CheckedChanged, check_bit4.CheckedChanged, check_bit5.CheckedChanged, check_bit6.CheckedChanged, check_bit7.CheckedChanged
         sumar_bits()
+        If Not iniciado Then Exit Sub
         If sender Is check_bit1 Then My.Settings.check_options = check_bit1.Checked : My.Settings.Save()
         If sender Is check_bit2 Then My.Settings.Check_export_archivo_unico = check_bit2.Checked : My.Settings.Save()
+    End Sub
+
+    Private Sub GroupBox6_Enter(sender As Object, e As EventArgs) Handles GroupBox6.Enter
     End Sub
 
 End Class

@@ -38,7 +38,12 @@ Namespace Dxf
             addin.ConnectToSW(app, 1)
             Dim pane = CType(OBJETO_ADDIN, SWTaskpaneHost_ZalvaRa)
             pane.returnLicenseStatus(True)
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pane.Controls.Find("B_new_dxf", True)(0), {EventArgs.Empty})
+            Return NuevoDxf()
+        End Function
+
+        ''' <summary>Clicks the pane's B_new_dxf and takes the form it opens.</summary>
+        Private Function NuevoDxf() As F_DXF_NEW
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(CType(OBJETO_ADDIN, Control).Controls.Find("B_new_dxf", True)(0), {EventArgs.Empty})
             form = Application.OpenForms.OfType(Of F_DXF_NEW)().Single()
             Application.DoEvents()
             Return form
@@ -105,6 +110,22 @@ Namespace Dxf
             C(Of Button)("B_INICIAR").PerformClick()
             Assert.Equal({"100-A.dwg"}, Directory.GetFiles(salida).Select(Function(f) Path.GetFileName(f)))
             Assert.Contains("options 21", File.ReadAllLines(Path.Combine(salida, "100-A.dwg")))
+        End Sub
+
+        <Fact> Public Sub GeometriaYArchivoUnicoSeConservanAlReabrir()
+            Abrir("Chapa.SLDPRT")
+            C(Of CheckBox)("check_bit1").Checked = False
+            C(Of CheckBox)("check_bit2").Checked = True
+            form.Close()
+            NuevoDxf()
+            Try
+                Assert.False(C(Of CheckBox)("check_bit1").Checked)
+                Assert.True(C(Of CheckBox)("check_bit2").Checked)
+            Finally
+                ' Back to the options the other tests open with (the form saves them).
+                C(Of CheckBox)("check_bit1").Checked = True
+                C(Of CheckBox)("check_bit2").Checked = False
+            End Try
         End Sub
 
         <Theory>

@@ -115,15 +115,9 @@ Namespace Misc
             Abrir("Bloque.SLDPRT")
             Pulsar("B_config_property_tool")
             Dim f = Abierto(Of F_Custom_property)()
-            Dim salida As New StringWriter()
-            Dim oyente As New TextWriterTraceListener(salida)
-            Trace.Listeners.Add(oyente)
-            Try
-                C(Of Button)(f, "Button1").PerformClick()
-            Finally
-                Trace.Listeners.Remove(oyente)
-            End Try
-            Assert.Equal({"Autor", "Proyecto", "Default", "Default", "Acabado"}, salida.ToString().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries))
+            C(Of Button)(f, "Button1").PerformClick()
+            Dim filas = C(Of DataGridView)(f, "DataGridView_Propiedades").Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow)
+            Assert.Equal({"Autor|Ana", "Proyecto|P17", "Acabado|Pintado"}, filas.Select(Function(r) r.Cells("Nombre").Value & "|" & r.Cells("Valor").Value))
         End Sub
 
         <Fact> Public Sub HtmlSeGuardaJuntoAlModeloConSuNumeroDePlano()
