@@ -42,8 +42,8 @@ Namespace Licence
                 dlg.Show()
                 Find(dlg, "NewLicense").Text = "ABCD-EFGH-1234"
                 CType(Find(dlg, "ActivateBtn"), Button).PerformClick()
-                Assert.True(w.WaitFor(1))
-                Assert.Equal("La licencia especificada no es correcta", w.Texts(0))
+                Assert.True(w.Settled())
+                Assert.Equal({"La licencia especificada no es correcta"}, w.Texts.ToArray())
                 dlg.Close()
             End Using
             Assert.Null(Stored("_license_content"))
@@ -59,8 +59,9 @@ Namespace Licence
                 For n = 1 To 3
                     CType(Find(dlg, "ActivateBtn"), Button).PerformClick()
                     Assert.True(w.WaitFor(n))
+                    Assert.True(w.Settled())
                 Next
-                Assert.All(w.Texts, Sub(t) Assert.Equal("La licencia especificada no es correcta", t))
+                Assert.Equal(Enumerable.Repeat("La licencia especificada no es correcta", 3), w.Texts)
                 dlg.Close()
             End Using
         End Sub
@@ -80,6 +81,7 @@ Namespace Licence
                 While Not IO.File.Exists(log) AndAlso Date.Now < limit
                     Threading.Thread.Sleep(100)
                 End While
+                Assert.True(w.Settled())
                 dlg.Close()
                 Assert.Empty(w.Texts)
             End Using
@@ -97,7 +99,7 @@ Namespace Licence
                 CType(Find(dlg, "FreeTrialBtn"), Button).PerformClick()
                 Find(dlg, "T_mail").Text = "ana.example.com"
                 CType(Find(dlg, "FreeTrialBtn"), Button).PerformClick()
-                Assert.True(w.WaitFor(2))
+                Assert.True(w.Settled())
                 Assert.Equal({"Introduce un mail de contacto", "El mail no es válido"}, w.Texts.ToArray())
                 Assert.False(Find(dlg, "ProgressBar").Visible)
                 dlg.Close()
@@ -113,9 +115,9 @@ Namespace Licence
                 Find(dlg, "TextBox1").Text = "600111222"
                 Find(dlg, "clientNIF").Text = "B12345678"
                 CType(Find(dlg, "FreeTrialBtn"), Button).PerformClick()
-                Assert.True(w.WaitFor(1))
+                Assert.True(w.Settled())
+                Assert.Equal(1, w.Texts.Count)
                 Assert.Contains("No se puede obtener una prueba gratuíta", w.Texts(0))
-                Threading.Thread.Sleep(200)
                 Assert.False(Find(dlg, "ProgressBar").Visible)
                 dlg.Close()
             End Using
@@ -128,8 +130,9 @@ Namespace Licence
             Using w As New MessageBoxWatcher
                 Dim splash As New Splash()
                 splash.Show()
-                Assert.True(w.WaitFor(2))
-                Assert.All(w.Texts, Sub(t) Assert.Equal("El estado de la licencia es (T/F): False", t))
+                ' Its own check on this thread and the Activator's on a worker: two messages, in no fixed order.
+                Assert.True(w.Settled())
+                Assert.Equal(Enumerable.Repeat("El estado de la licencia es (T/F): False", 2), w.Texts)
                 splash.Close()
             End Using
         End Sub
@@ -142,8 +145,8 @@ Namespace Licence
             Using w As New MessageBoxWatcher
                 Dim controller As New LicenseController(caller, 15, 3, 4, app)
                 controller.silentLicenseCheck(app)
-                Assert.True(w.WaitFor(1))
-                Assert.Contains("La licencia ha caducado", w.Texts(0))
+                Assert.True(w.Settled())
+                Assert.Equal({"La licencia ha caducado"}, w.Texts.ToArray())
             End Using
             Assert.Equal("0", Stored("_license_content_active"))
             Assert.Equal({False}, caller.Statuses.ToArray())
@@ -156,7 +159,8 @@ Namespace Licence
                 Dim dlg As New Activator(app, caller, 15, 4)
                 dlg.Show()
                 CType(Find(dlg, "TransferLicenseBtn"), Button).PerformClick()
-                Assert.True(w.WaitFor(1))
+                Assert.True(w.Settled())
+                Assert.Equal(1, w.Texts.Count)
                 Assert.Contains("No se pudo desactivar la licencia", w.Texts(0))
                 dlg.Close()
             End Using

@@ -98,7 +98,9 @@ Namespace Pane
             Dim pestanas = C(Of TabControl)("TabControl").TabPages.Cast(Of TabPage).Select(Function(p) p.Name).ToArray()
             Assert.Equal({"TabPage_home", "TabPage_utilidades", "TabPage_Cod_QR"}, pestanas)
             Assert.False(C(Of GroupBox)("GroupBox_HRS").Visible)
-            dlg.BeginInvoke(New MethodInvoker(AddressOf dlg.Close))
+            ' The dialog is shown by the licence check's worker thread: closed on it, and the check's threads ended.
+            w.CloseUntilGone(dlg)
+            Assert.True(w.Settled())
         End Sub
 
         <Fact> Public Sub LeerRegeditSoloAbreConElValorDelCodigo()

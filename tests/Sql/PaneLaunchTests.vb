@@ -47,8 +47,10 @@ Namespace Sql
         ' The update check from the start: the pane shown in a window as the host example shows it, its Load setting the
         ' server and login that lead to the SQL stand-in (APLICACIONES; test.sh maps the server's host name to this
         ' machine); the vendor's version service and download are its stand-in (stubs/LicenceServer) reached as the
-        ' proxy. Each message is answered Yes, the download folder dialog is cancelled (the add-in's folder stays).
+        ' proxy. Each message is answered Yes; the download folder dialog (the add-in's folder stays) and the licence dialog
+        ' are cancelled, each on its own thread.
         Private Function UpdateCheck(version As Integer) As List(Of String)
+            Dim workers As New Common.Workers()
             Dim host As New Form
             host.Controls.Add(pane)
             host.Show()
@@ -72,11 +74,14 @@ Namespace Sql
                 Using t As New Timer With {.Interval = 100}
                     AddHandler t.Tick, Sub()
                                            For Each m In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal).ToList()
-                                               If m.GetType().Name = "MessageBoxForm" Then texts.Add(CStr(field.GetValue(m))) : m.DialogResult = DialogResult.Yes Else m.DialogResult = DialogResult.Cancel
+                                               If m.GetType().Name = "MessageBoxForm" Then texts.Add(CStr(field.GetValue(m))) : m.DialogResult = DialogResult.Yes Else m.BeginInvoke(New MethodInvoker(Sub() m.DialogResult = DialogResult.Cancel))
                                            Next
                                        End Sub
                     t.Start()
                     Pulsar("B_actualización")
+                    ' The pane's own licence check (its Load) shows the licence dialog from a worker thread, answered
+                    ' on that thread whenever it comes: the check's threads end.
+                    Assert.True(workers.Ended())
                 End Using
             Finally
                 Net.WebRequest.DefaultWebProxy = proxy
