@@ -16,12 +16,12 @@ Namespace Common
         Private ReadOnly open As New List(Of Form) ' seen, or handed in by CloseUntilGone, and not yet gone
         Private running As Boolean = True
         Private ReadOnly worker As Thread
-        Private ReadOnly workers As Workers
+        Private ReadOnly pathWorkers As Workers
 
         Public Sub New()
             worker = New Thread(AddressOf Watch) With {.IsBackground = True}
             worker.Start()
-            workers = New Workers() ' after the watcher's own thread, which is not the path's
+            pathWorkers = New Workers() ' after the watcher's own thread, which is not the path's
         End Sub
 
         Private Sub Watch()
@@ -89,7 +89,7 @@ Namespace Common
                                      SyncLock open
                                          If open.Count > 0 Then Return False
                                      End SyncLock
-                                     Return Not workers.Running()
+                                     Return Not pathWorkers.Running()
                                  End Function, timeoutMs)
         End Function
 
