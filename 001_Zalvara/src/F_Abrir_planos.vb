@@ -102,6 +102,7 @@ Public Class F_Abrir_planos
             .Save()
         End With
 
+        Try
         Dim di As New IO.DirectoryInfo(directorio)
         lvFics.Items.Clear()
 
@@ -121,8 +122,10 @@ Public Class F_Abrir_planos
         End If
 
         Me.Refresh()
+        Finally
         cancelar = False
         estaBuscando = False
+        End Try
         Dim n As Integer = lvFics.Items.Count
     End Sub
 
@@ -304,7 +307,7 @@ Public Class F_Abrir_planos
                                 Dim swConfig As SolidWorks.Interop.sldworks.Configuration
                                 For n = 0 To UBound(v)
                                     swConfig = v(n)
-                                    If swConfig.Name = ref_conf Then
+                                    If LCase(ref_doc) = LCase(filenamewithext) And swConfig.Name = ref_conf Then
                                         añadir_plano_a_listado = True
 
                                         Try
@@ -330,6 +333,8 @@ Public Class F_Abrir_planos
             Next
         Catch ex As Exception
             swGetRefs = VariantType.Null
+        Finally
+            If swDoc IsNot Nothing Then swDoc.CloseDoc()
         End Try
     End Function
 
