@@ -192,7 +192,10 @@ Partial Class F_Configurador_Ixdaza
                 C_ESPESOR.Text = espesor
             Catch ex As Exception
 
+                espesor = ""
+                C_ESPESOR.Items.Clear()
                 C_ESPESOR.Text = ""
+                PESO = 0
 
             End Try
             'BUSCAMOS LOS BASTIDORES
@@ -209,6 +212,7 @@ Partial Class F_Configurador_Ixdaza
                 ' thickness.
                 C_BASTIDOR.Text = value(0)
             Catch ex As Exception
+                C_BASTIDOR.SelectedIndex = -1
 
             End Try
         Catch ex As Exception
@@ -280,9 +284,10 @@ Partial Class F_Configurador_Ixdaza
 
     Private Sub Lista_Tablas_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lista_Tablas.SelectedIndexChanged
 
-        nombre_tabla = Lista_Tablas.Text
-        ' Brackets let a table name that contains spaces be used in the query.
-        If (InStr(nombre_tabla, " ") > 0) Then nombre_tabla = "[" & nombre_tabla & "]"
+        ' Brackets let any table name be used in the query, qualified by its schema.
+        nombre_tabla = "[" & Lista_Tablas.Text.Replace("]", "]]") & "]"
+        Dim esquema As String = buscar_unico_valor_sql(cs, "INFORMATION_SCHEMA.TABLES", "TABLE_SCHEMA", "TABLE_NAME", Lista_Tablas.Text)
+        If Not String.IsNullOrEmpty(esquema) Then nombre_tabla = "[" & esquema.Replace("]", "]]") & "]." & nombre_tabla
 
         cargar_registros("Select * From " & nombre_tabla, DataGridView1, bs)
 
@@ -495,11 +500,12 @@ Partial Class F_Configurador_Ixdaza
         End Try
 
         Try
-            ' If no motor is found, T_MOTOR keeps its previous text, and the reference lookup
-            ' below runs with that text.
+            ' If no motor is found, T_MOTOR is cleared, and the reference lookup
+            ' below runs with that empty text.
             T_MOTOR.Text = value(0)
 
         Catch ex As Exception
+            T_MOTOR.Text = ""
 
 
         End Try
@@ -550,6 +556,7 @@ Partial Class F_Configurador_Ixdaza
 
 
         Catch ex As Exception
+            C_MOTOR.SelectedIndex = -1
 
         End Try
 

@@ -5,7 +5,8 @@
 # PostgreSQL, the catalog picks the PostgreSQL database, "master" is "postgres"), SQL batches, RPC
 # sp_executesql with parameters, result sets, row counts, and errors as SQL errors. Minimal T-SQL
 # translation: N'..' literals, [names], identifiers matched case-insensitively (as SQL Server does)
-# against the database's own tables and columns, @params, sys.databases, INFORMATION_SCHEMA.tables.
+# against the database's own tables and columns, @params, sys.databases, INFORMATION_SCHEMA.tables
+# (every table in schema dbo, which names PostgreSQL's public schema).
 # Usage: tds_server.py [port]   (default 1433; PostgreSQL on 127.0.0.1:5432, PGPORT overrides)
 import datetime, decimal, os, re, socketserver, struct, sys
 import psycopg2
@@ -160,6 +161,8 @@ TOKEN = re.compile(r"(N?'(?:[^']|'')*')|(\[(?:[^\]]|\]\])*\])|(\"[^\"]*\")|(@\w+
 
 
 def translate(sql, names):
+    if re.search(r'\binformation_schema\.tables\b', sql, re.I):  # its columns, as the view below names them
+        names = dict(names, **{c.lower(): c for c in ('TABLE_CATALOG', 'TABLE_SCHEMA', 'TABLE_NAME', 'TABLE_TYPE')})
     out = []
     for lit, br, dq, par, ident, pct, other in TOKEN.findall(sql):
         if lit:
@@ -183,6 +186,7 @@ def translate(sql, names):
     pg = re.sub(r'\binformation_schema\.tables\b', "(select table_catalog as \"TABLE_CATALOG\", 'dbo' as \"TABLE_SCHEMA\", "
                 "table_name as \"TABLE_NAME\", case table_type when 'VIEW' then 'VIEW' else 'BASE TABLE' end as \"TABLE_TYPE\" "
                 "from information_schema.tables where table_schema = 'public') as tables", pg, flags=re.I)
+    pg = re.sub(r'(\bdbo|"dbo")\.', '', pg, flags=re.I)
     return pg
 
 
