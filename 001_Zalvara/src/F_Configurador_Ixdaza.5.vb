@@ -125,12 +125,26 @@ Partial Class F_Configurador_Ixdaza
             swmodel = swApp.OpenDoc6(RUTA_MODELO_GENERAR, swDocumentTypes_e.swDocASSEMBLY, swOpenDocOptions_e.swOpenDocOptions_Silent Or swOpenDocOptions_e.swOpenDocOptions_ReadOnly, CONF_MODELO, nErrors, nWarnings)
 
         Catch ex As Exception
-
+            swmodel = Nothing
         End Try
+
+        If swmodel Is Nothing OrElse nErrors <> 0 Then
+            respuesta = swApp.SendMsgToUser2("Error abriendo el modelo CAD", swMessageBoxIcon_e.swMbStop, swMessageBoxBtn_e.swMbOk)
+            Me.Focus()
+
+            Exit Sub
+        End If
 
         ' The design table must be filled before the rebuild below, or the rebuild keeps the old
         ' values.
         modificar_excel()
+
+        If Not excel_ok Then
+            respuesta = swApp.SendMsgToUser2("Error editando la tabla de diseño", swMessageBoxIcon_e.swMbStop, swMessageBoxBtn_e.swMbOk)
+            Me.Focus()
+
+            Exit Sub
+        End If
 
         Try
             swassy = swmodel
@@ -152,13 +166,16 @@ Partial Class F_Configurador_Ixdaza
 
     End Sub
 
+    Private excel_ok As Boolean
+
     ''' <summary>
     ''' Writes the form values into fixed cells of the design table. Order data goes to B24–B27 and
     ''' sizes to B8–B19, so the spreadsheet layout must keep these addresses.
     ''' </summary>
     Sub modificar_excel()
 
-        Dim App As Microsoft.Office.Interop.Excel.Application
+        Dim App As Microsoft.Office.Interop.Excel.Application = Nothing
+        excel_ok = False
 
         Try
 
@@ -172,7 +189,9 @@ Partial Class F_Configurador_Ixdaza
         Catch ex As Exception
 
         End Try
+
         If App Is Nothing Then App = CreateObject("Excel.Application") ' GetObject(, ...) fails under Mono: the running one
+        excel_ok = boolstatus AndAlso App IsNot Nothing
         Try
             ' The sheet must be unprotected before cells can be written. An error here is ignored,
             ' so an unprotected sheet also works.
