@@ -236,6 +236,8 @@ GetRow:
             For i = 0 To UBound(value)
                 Debug.Print(value(i))
             Next
+        Catch SqlEx As SqlException
+            MsgBox(SqlEx.Message.ToString, vbCritical, "Connexion Failed")
         Catch ex As Exception
         End Try
     End Sub
