@@ -103,6 +103,8 @@ Partial Public Class F_Configurador_soldafen
         Catch ex As SqlClient.SqlException
             cn.Close()
             cn = Nothing
+        Finally
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Sub
 
@@ -251,6 +253,7 @@ Partial Public Class F_Configurador_soldafen
         Try
             busqueda_parametros_modelos()
         Catch ex As Exception
+            buscar_parametros_en_modelos = False
         End Try
         Try
             generar_codigo()
@@ -357,7 +360,7 @@ Partial Public Class F_Configurador_soldafen
             concurrencia = 4
         End If
         columna_a_buscar6 = "Acabado"
-        valor_a_buscar6 = C_VARIANTE_KV.Text
+        valor_a_buscar6 = C_ACABADO_KV.Text
         If C_ACABADO_KV.Text <> "" Then
             concurrencia = concurrencia ' was 6, which no Case serves: the finish is no column of V_MODELOS2, the level stays
         End If
@@ -452,9 +455,8 @@ Partial Public Class F_Configurador_soldafen
 
     Private Sub busqueda_parametros_modelos()
         ' While this flag is True the combo handlers return at once, so writing the combos below
-        ' does not start new searches. It is reset only at the two exits. An exception before
-        ' them, such as value(0) on a code with no row, leaves it True and the handlers stay
-        ' inert.
+        ' does not start new searches. It is reset at the two exits, and by the caller when an
+        ' exception before them, such as value(0) on a code with no row, leaves the Sub.
         buscar_parametros_en_modelos = True
         nombre_tabla = "V_MODELOS2"
         codigo = C_CODIGO_KV.Text
@@ -574,6 +576,7 @@ Partial Public Class F_Configurador_soldafen
     Private Sub C_VARIANTE_KV_SelectedValueChanged(sender As System.Object, e As System.EventArgs) Handles C_VARIANTE_KV.SelectedValueChanged
         If buscar_parametros_en_modelos = True Then Exit Sub
         OB_Buscar_en_modelos.Checked = True
+        variante = C_VARIANTE_KV.Text
         busqueda_modelo()
     End Sub
 
