@@ -187,6 +187,7 @@ Partial Public Class F_Configurador_soldafen
     End Sub
 
     Private Sub B_recovery_Click(sender As Object, e As EventArgs) Handles B_recovery.Click
+        If fila_seleccionada < 0 Then Exit Sub
         RECUPERAR_DATOS_TABLA()
 
     End Sub
@@ -290,10 +291,12 @@ Partial Public Class F_Configurador_soldafen
 
         ' With an empty order or reference, no folder is created and nothing is copied.
         If C_PEDIDO.Text = "" Then
+            swApp.CloseDoc(RUTA_MODELO_GENERAR)
             Exit Sub
         End If
 
         If C_REFERENCIA.Text = "" Then
+            swApp.CloseDoc(RUTA_MODELO_GENERAR)
             Exit Sub
         End If
 
@@ -320,7 +323,9 @@ Partial Public Class F_Configurador_soldafen
 
 
         Catch ex As Exception
-
+            respuesta = swApp.SendMsgToUser2("Error creando carpetas: " & ex.Message, swMessageBoxIcon_e.swMbStop, swMessageBoxBtn_e.swMbOk)
+            swApp.CloseDoc(RUTA_MODELO_GENERAR)
+            Exit Sub
         End Try
 
         Try
