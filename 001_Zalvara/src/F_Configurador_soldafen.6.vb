@@ -52,13 +52,17 @@ Partial Public Class F_Configurador_soldafen
             ' CreateDirectory does nothing when the folder already exists, so the CAD folder is
             ' ensured on every run.
             IO.Directory.CreateDirectory(RUTA_REFERENCIA & "\" & "CAD")
-        Catch
+        Catch ex As System.Exception
+            MsgBox("ERROR CREANDO CARPETAS: " & ex.Message)
+            Exit Sub
         End Try
         Try
             ' Dimensions and properties go into the source model first, so the copies saved below
             ' carry the order's values.
             MODIFICAR_DIMENSIONES(swmodel, swmodel.GetActiveConfiguration)
-        Catch
+        Catch ex As System.Exception
+            MsgBox("ERROR MODIFICANDO DIMENSIONES: " & ex.Message)
+            Exit Sub
         End Try
 
         Select Case Soldafen.CARPETA_MODELO_GENERAR
@@ -210,8 +214,8 @@ aqui2:
     End Sub
     ''' <summary>
     ''' ANCHO, ALTO, espesor and MANETA are taken as millimetres and set in metres, the system unit.
-    ''' For example, "825" becomes 0.825. A non-numeric text throws before the Try blocks, and the
-    ''' caller then ignores it, so no dimension changes.
+    ''' For example, "825" becomes 0.825. A non-numeric text throws before the Try blocks, so no
+    ''' dimension changes, and the caller stops before copying the model.
     ''' </summary>
     Private Sub MODIFICAR_DIMENSIONES(ByVal SWMODEL As ModelDoc, ByVal SWCONFIG As Configuration)
         Dim ANCHO1, ALTO1, ESPESOR1, MANETA1 As Double
