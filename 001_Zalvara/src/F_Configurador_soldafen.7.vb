@@ -25,6 +25,8 @@ Partial Public Class F_Configurador_soldafen
             swmodel = swApp.OpenDoc6(RUTA_MODELO_ABRIR, 2, 17, CONF_MODELO, nErrors, nWarnings)
             swConfig = swmodel.GetActiveConfiguration()
         Catch ex As Exception
+            MsgBox("No se pudo abrir " & RUTA_MODELO_ABRIR & ": " & ex.Message)
+            Exit Sub
         End Try
 
         fullname = swmodel.GetPathName
@@ -58,7 +60,7 @@ Partial Public Class F_Configurador_soldafen
 
             swComp = obj_comp(cont_comp)
 
-            If swComp.GetSuppression = 2 Or swComp.GetSuppression = 2 Then
+            If swComp.GetSuppression = 2 Or swComp.GetSuppression = 3 Then
                 swmodel = swComp.GetModelDoc2
                 Debug.Print(swmodel.GetTitle)
                 Debug.Print(swmodel.GetPathName)
@@ -208,7 +210,7 @@ Partial Public Class F_Configurador_soldafen
                     ' inserted.
                     Dim dr As String = cmd.ExecuteScalar
                     If dr = Nothing Then
-                        sSel = "INSERT INTO OFERTAS (" & razon_social & ") Values (" & razon_social1 & ")"
+                        sSel = "INSERT INTO OFERTAS (" & razon_social & ") OUTPUT INSERTED.id Values (" & razon_social1 & ")"
 
                         conn1.Open()
 
@@ -217,14 +219,15 @@ Partial Public Class F_Configurador_soldafen
                             ' Nothing values are sent as "" rather than NULL.
                             Comando.Parameters.AddWithValue("@p" & i, If(valores(i), ""))
                         Next
-                        Comando.ExecuteNonQuery()
+                        Dim id_insertado As Object = Comando.ExecuteScalar()
                         Try
 
 
-                            ' The highest id is taken as the id of the row just inserted.
-                            sSel = "Select * From OFERTAS Where id = (Select MAX(id) From OFERTAS)"
+                            ' The id returned by the insert identifies the row just inserted.
+                            sSel = "Select * From OFERTAS Where id = @id"
                             consulta = sSel
                             cmd = New SqlCommand(consulta, connotro)
+                            cmd.Parameters.AddWithValue("@id", id_insertado)
                             dr = cmd.ExecuteScalar()
                             ' Set updates a property that already exists and Add creates a missing
                             ' one, so one of the two calls takes effect.
@@ -242,20 +245,18 @@ Partial Public Class F_Configurador_soldafen
 
             Catch ex As Exception
                 conn1.Close()
+                Throw
             End Try
 
 
             Debug.Print(sSel)
-            conn1.Open()
-
-            Comando = New SqlCommand(sSel, conn1)
-            Comando.ExecuteNonQuery()
-            conn1.Close()
+            If conn1 IsNot Nothing Then conn1.Close()
 
             conn1 = Nothing
         Catch ex As Exception
             If conn1 IsNot Nothing Then conn1.Close()
             conn1 = Nothing
+            MsgBox("No se pudo guardar la oferta: " & ex.Message)
 
         End Try
     End Sub
@@ -326,7 +327,7 @@ Partial Public Class F_Configurador_soldafen
             ' The workbook is only shown; saving is left to the user.
             excelApp.Visible = True
         Catch ex As Exception
-
+            MsgBox("No se pudo exportar a Excel: " & ex.Message)
         End Try
 
     End Sub

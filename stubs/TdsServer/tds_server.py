@@ -6,7 +6,7 @@
 # sp_executesql with parameters, result sets, row counts, and errors as SQL errors. Minimal T-SQL
 # translation: N'..' literals, [names], identifiers matched case-insensitively (as SQL Server does)
 # against the database's own tables and columns, @params, sys.databases, INFORMATION_SCHEMA.tables
-# (every table in schema dbo, which names PostgreSQL's public schema).
+# (every table in schema dbo, which names PostgreSQL's public schema), INSERT .. OUTPUT INSERTED.col.
 # Usage: tds_server.py [port]   (default 1433; PostgreSQL on 127.0.0.1:5432, PGPORT overrides)
 import datetime, decimal, os, re, socketserver, struct, sys
 import psycopg2
@@ -187,6 +187,7 @@ def translate(sql, names):
                 "table_name as \"TABLE_NAME\", case table_type when 'VIEW' then 'VIEW' else 'BASE TABLE' end as \"TABLE_TYPE\" "
                 "from information_schema.tables where table_schema = 'public') as tables", pg, flags=re.I)
     pg = re.sub(r'(\bdbo|"dbo")\.', '', pg, flags=re.I)
+    pg = re.sub(r'\bOUTPUT\s+INSERTED\.("?\w+"?)\s+(VALUES\b.*)$', r'\2 RETURNING \1', pg, flags=re.I | re.S)
     return pg
 
 
