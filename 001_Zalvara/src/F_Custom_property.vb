@@ -126,6 +126,8 @@ Public Class F_Custom_property
 
 
 
+        Try
+
         ' Deleting first means Add2 recreates the property as text, whatever type it had before.
         retval = swCustPropMgr.Delete(NOMBRE_PROPIEDAD)
 
@@ -147,8 +149,6 @@ Public Class F_Custom_property
 
 
         End If
-
-        Try
 
         Catch ex As Exception
             Return False
