@@ -153,6 +153,7 @@ Partial Public Class F_DXF_NEW
 
             ' image is a shared field. Clearing it stops a later call whose preview read fails
             ' from saving this call's picture.
+            If image IsNot Nothing Then image.Dispose()
             image = Nothing
 
 
@@ -301,8 +302,12 @@ QuitNow:
             bRet = ModDoc.SaveAs(Filename, swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent, exportPDFData, errors, warnings)
 
         Catch ex As Exception
-
+            respuesta = swApp.SendMsgToUser2(ex.Message, swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk)
         End Try
+
+        If Not bRet Then
+            respuesta = swApp.SendMsgToUser2("No se pudo guardar el PDF " & Filename & " (errores: " & errors & ", avisos: " & warnings & ")", swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk)
+        End If
 
     End Sub
 
