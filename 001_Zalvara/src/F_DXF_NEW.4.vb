@@ -94,7 +94,7 @@ Partial Public Class F_DXF_NEW
             sPathName = carpeta_guardado + "\" + System.IO.Path.GetFileNameWithoutExtension(FULLNAME_PLANO)
         End If
 
-        Dim Carpeta As String = T_nueva_ruta.Text
+        Dim Carpeta As String = carpeta_guardado
         Debug.Print(Carpeta)
 
         Dim OutputStr As String
@@ -164,9 +164,14 @@ Partial Public Class F_DXF_NEW
 
                         Try
                             ' The drawing name feeds every output file name of this row; if the
-                            ' lookup throws, the value from the previous row is kept.
+                            ' lookup throws, the component is closed and the row is skipped.
                             FULLNAME_PLANO = OBTENER_DRAWING_NAME(swModelPieza, swConfig)
                         Catch ex As Exception
+                            Try
+                                swApp.CloseDoc((swModelPieza.GetPathName))
+                            Catch ex2 As Exception
+                            End Try
+                            Continue For
                         End Try
 
                         FORMATO_SALIDA = ".dxf"
@@ -380,11 +385,11 @@ Partial Public Class F_DXF_NEW
                                             imprimir_pdf(swdraw, sPathName) 'exportamos el PDF
                                         Catch ex As Exception
                                         End Try
-                                        ' The drawing is closed in both branches, even when it was
+                                        ' The drawing is closed in both branches, unless it was
                                         ' already open before this run.
-                                        swApp.CloseDoc(fullnameplano)
+                                        If Not plano_abierto Then swApp.CloseDoc(fullnameplano)
                                     Else
-                                        swApp.CloseDoc(fullnameplano)
+                                        If Not plano_abierto Then swApp.CloseDoc(fullnameplano)
 
 
                                     End If
