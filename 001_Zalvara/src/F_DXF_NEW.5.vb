@@ -355,6 +355,8 @@ Good_exit:
 
                 Dim padre_kit As String
                 padre_kit = fullname + estado_config
+                drawingname = ""
+                codigo_modelo = ""
                 Try
                     swconfig_modelo_para_obtener_codigo = swchildcompmodel2.GetConfigurationByName(estado_config)
                     drawingname = OBTENER_DRAWING_NAME(swchildcompmodel2, swconfig_modelo_para_obtener_codigo)
