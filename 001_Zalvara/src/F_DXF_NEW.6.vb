@@ -70,6 +70,7 @@ Partial Public Class F_DXF_NEW
         NewRow("Dimensions") = Dimensions
 
         Dim swPartDoc As PartDoc = swModelPieza
+        Dim masaCalculada As Boolean = False
 
         Try
 
@@ -85,6 +86,7 @@ Partial Public Class F_DXF_NEW
 
             ' Get the mass
             Mass = Math.Round(swMass.Mass, 2)
+            masaCalculada = True
             swMass = swModelPieza.Extension.CreateMassProperty()
 
             Volume = swMass.Volume
@@ -130,7 +132,9 @@ Partial Public Class F_DXF_NEW
         ' A separate Try keeps a failing weight assignment from stopping the rest of the row.
         Try
 
-            NewRow("Weight") = Mass
+            If masaCalculada Then
+                NewRow("Weight") = Mass
+            End If
         Catch ex As Exception
 
         End Try
@@ -150,7 +154,7 @@ Partial Public Class F_DXF_NEW
         Dim swDocConfig As SolidWorks.Interop.sldworks.Configuration
 
         Try
-            If LCase(Path.GetFileNameWithoutExtension(column6)) = LCase("PLCPA201559") Then
+            If Debugger.IsAttached AndAlso LCase(Path.GetFileNameWithoutExtension(column6)) = LCase("PLCPA201559") Then
 
                 Debugger.Break()
             End If
@@ -262,6 +266,7 @@ Partial Public Class F_DXF_NEW
             Dim itemX2 As ListViewItem = Nothing
 
             For i = 0 To numConfigs - 1
+              Try
                 Try
                     ' InsertarDataRow reads these class fields, not parameters, so they are reset
                     ' for each configuration. Without the reset, a configuration would carry the
@@ -464,7 +469,7 @@ salta_find_config:
                         CALCULAR_VOLUMEN(swModel, thisConfig)
                         ' volumen_texto is a String, so this assignment converts it to Double
                         ' using the current culture. Text that does not parse throws, and the
-                        ' outer Catch then leaves the loop.
+                        ' per-configuration Catch then moves on to the next configuration.
                         VOLUMEN = volumen_texto
                         Dimensions = DIMENSIONES
 
@@ -484,6 +489,9 @@ salta_find_config:
 
                     End If
                 End If
+              Catch ex As Exception
+
+              End Try
             Next
 
             ' Puts back the configuration that was active on entry, since the loop leaves the last
