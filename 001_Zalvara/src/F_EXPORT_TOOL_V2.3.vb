@@ -622,7 +622,7 @@ Partial Public Class F_EXPORT_TOOL_V2
 
                             exportar(worker, e)
                         Catch ex As Exception
-
+                            respuesta = swApp2.SendMsgToUser2("Error al exportar " & item.SubItems.Item(0).Text & ": " & ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
 
                         End Try
 
