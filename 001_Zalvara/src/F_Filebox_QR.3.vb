@@ -268,7 +268,7 @@ Partial Public Class F_Filebox_QR
             End Select
 
         Catch ex As Exception
-
+            respuesta = swApp.SendMsgToUser2(ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
             Me.Focus()
         End Try
 
