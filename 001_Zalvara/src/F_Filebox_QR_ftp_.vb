@@ -201,7 +201,7 @@ Partial Public Class F_Filebox_QR
                             'Resize the array to the number of sheets
                             ReDim stArray(UBound(swSheetNames))
 
-                            For i = 0 To UBound(swSheetNames) - 1 Step 1
+                            For i = 0 To UBound(swSheetNames) Step 1
 
                                 'Activate the lower sheet
                                 boolstatus = swDraw.ActivateSheet(swSheetNames(i))
@@ -233,8 +233,7 @@ Partial Public Class F_Filebox_QR
 
                     End Select
 
-                    swExportPDFData = swApp.GetExportFileData(swExportDataFileType_e.swExportPdfData)
-                    swExportPDFData.ExportAs3D = True
+                    swExportPDFData.ExportAs3D = False
                     bret = swExportPDFData.ExportAs3D
                     bret = swmodel.Extension.SaveAs(swmodel_file_name_temp, swSaveAsVersion_e.swSaveAsCurrentVersion,
                                                         0,
@@ -290,6 +289,7 @@ Partial Public Class F_Filebox_QR
 
                         'espero a que genere todas las capturas del modelo
                         Thread.Sleep(7000)
+                        formulario_html.Dispose()
 
                         'EDITO el HTML para ponerle las imágenes
                         Try
