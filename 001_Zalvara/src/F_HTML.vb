@@ -8,7 +8,7 @@ Public Class F_HTML
         Try
 
             ' Throws when the eDrawings control is not registered; the Catch swallows it and the
-            ' export then does nothing.
+            ' export below then reports its failure.
             mytype = CreateObject("EModelView.EModelViewControl").GetType() ' Mono has no GetTypeFromProgID
             myEdraw = New AxControl2(mytype.GUID.ToString)
             myEdraw.BeginInit()
@@ -45,6 +45,7 @@ Public Class F_HTML
         Try
             EXPORTAR_HTML()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, TITLE)
         End Try
 
 
@@ -96,7 +97,8 @@ Public Class F_HTML
                 objEDrw.save(RUTA_HTML_MODELO_FINAL, False, "")
 
 
-            Catch
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, TITLE)
             End Try
 
             ' Runs even when save failed; if GetOcx failed, objEDrw is Nothing and this throws
@@ -104,6 +106,7 @@ Public Class F_HTML
             objEDrw.CloseActiveDoc("")
             objEDrw = Nothing
         Catch
+            Throw
         End Try
     End Sub
 
