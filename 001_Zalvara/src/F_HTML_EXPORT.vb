@@ -45,9 +45,7 @@ Public Class F_HTML_EXPORT
 
     Private Sub BrowseButton_Click(sender As System.Object, e As System.EventArgs) Handles BrowseButton.Click
         Try
-            ' The template box is ticked before the dialog opens, so it stays ticked even if the
-            ' user cancels.
-            Check_plantilla.Checked = True
+
 
 
             Dim dlg As New FolderBrowserDialog()
@@ -66,9 +64,15 @@ Public Class F_HTML_EXPORT
 
             ' This also runs after a cancel, so it checks a typed or empty path too.
             If IO.Directory.Exists(T_nueva_ruta_plantilla.Text) = False Then
+                Check_plantilla.Checked = False
                 respuesta = swApp.SendMsgToUser2("Debes seleccionar una ruta de guardado válida", 1, 2)
                 Me.Focus()
                 Exit Sub
+            End If
+
+            ' The template box is ticked only once a valid folder has been chosen.
+            If result = Windows.Forms.DialogResult.OK Then
+                Check_plantilla.Checked = True
             End If
 
 
