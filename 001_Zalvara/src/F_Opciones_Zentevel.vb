@@ -54,6 +54,7 @@ Public Class F_Opciones_Zentevel
 
         End Try
         Try
+            datos_RUTAS = Nothing
             leer_rutas(ruta_sw_formatos)
             datos_RUTAS_SW_formatos = datos_RUTAS
 
@@ -61,7 +62,7 @@ Public Class F_Opciones_Zentevel
 
         End Try
         Try
-            ListBox1.Items.AddRange(datos_RUTAS_formatos)
+            If datos_RUTAS_formatos IsNot Nothing Then ListBox1.Items.AddRange(datos_RUTAS_formatos)
             ListBox2.Items.AddRange(datos_RUTAS_SW_formatos)
         Catch ex As Exception
 
@@ -218,11 +219,13 @@ Public Class F_Opciones_Zentevel
     End Function
 
     Private Sub B_eliminar_list2_Click(sender As Object, e As EventArgs) Handles B_eliminar_list2.Click
+        If ListBox2.SelectedIndex = -1 Then Exit Sub
         ReDim datos_RUTAS_SW_formatos(0)
         datos_RUTAS_SW_formatos = ELIMINAR_RUTA(ListBox2, ruta_sw_formatos, datos_RUTAS_SW_formatos)
     End Sub
 
     Private Sub B_eliminar_list1_Click(sender As Object, e As EventArgs) Handles B_eliminar_list1.Click
+        If ListBox1.SelectedIndex = -1 Then Exit Sub
         ReDim datos_RUTAS_formatos(0)
         datos_RUTAS_formatos = ELIMINAR_RUTA(ListBox1, TABLA_CRUZADA_formatos_REEMPLAZAR, datos_RUTAS_formatos)
     End Sub
