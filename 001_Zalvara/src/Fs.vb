@@ -32,6 +32,10 @@ ByVal cbFileInfo As Integer, _
 ByVal uFlags As UInteger) As IntPtr
     End Function
 
+    <DllImport("User32.dll", EntryPoint:="DestroyIcon")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     Public Sub New(ByVal treeview As TreeView)
         Me.treeview = treeview
     End Sub
@@ -52,6 +56,7 @@ ByVal uFlags As UInteger) As IntPtr
         Dim hImgSmall As IntPtr = SHGetFileInfo(Escritorio.Tag.ToString(), 0, shinfo, Marshal.SizeOf(shinfo), flags)
 
         treeview.ImageList.Images.Add("escritorio", Icon.FromHandle(shinfo.hIcon))
+        DestroyIcon(shinfo.hIcon)
         Escritorio.ImageKey = "escritorio"
         Escritorio.SelectedImageKey = "escritorio"
         Escritorio.StateImageKey = "escritorio"
@@ -77,6 +82,7 @@ ByVal uFlags As UInteger) As IntPtr
         hImgSmall = SHGetFileInfo(MiPC.Tag.ToString(), 0, shinfo, Marshal.SizeOf(shinfo), flags)
 
         treeview.ImageList.Images.Add("mipc", Icon.FromHandle(shinfo.hIcon))
+        DestroyIcon(shinfo.hIcon)
         MiPC.ImageKey = "mipc"
         MiPC.SelectedImageKey = "mipc"
         MiPC.StateImageKey = "mipc"
@@ -112,6 +118,7 @@ ByVal uFlags As UInteger) As IntPtr
             ' Drive icons are keyed by the full drive name, such as "C:\", so each drive keeps its
             ' own icon.
             treeview.ImageList.Images.Add(drive.Name, Icon.FromHandle(shinfo.hIcon))
+            DestroyIcon(shinfo.hIcon)
             nodoUnidad.ImageKey = drive.Name
             nodoUnidad.SelectedImageKey = drive.Name
             nodoUnidad.StateImageKey = drive.Name
@@ -164,6 +171,7 @@ ByVal uFlags As UInteger) As IntPtr
 
                             'Añadir icono carpeta a la lista de imágenes del TreeView
                             treeview.ImageList.Images.Add("carpeta", Icon.FromHandle(shinfo.hIcon))
+                            DestroyIcon(shinfo.hIcon)
                         End If
                     Catch generatedExceptionName As Exception
                     End Try
@@ -214,6 +222,7 @@ ByVal uFlags As UInteger) As IntPtr
 
                             'Añadir los iconos encontrados a la lista de imágenes del TreeView
                             treeview.ImageList.Images.Add(fi.Extension, Icon.FromHandle(shinfo.hIcon))
+                            DestroyIcon(shinfo.hIcon)
                         End If
 
                         nodoArchivo.ImageKey = fi.Extension

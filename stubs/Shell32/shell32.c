@@ -1,5 +1,6 @@
 /* Stand-in for Shell32's SHGetFileInfo (not the Windows library): fills hIcon with a plain 16x16
-   image made by libgdiplus, a folder (yellow) or a file (white), which Mono's Icon.FromHandle takes. */
+   image made by libgdiplus, a folder (yellow) or a file (white), which Mono's Icon.FromHandle copies;
+   and for User32's DestroyIcon, which frees that image. */
 #include <stdint.h>
 #include <string.h>
 #include <sys/stat.h>
@@ -8,6 +9,7 @@ extern int GdipCreateBitmapFromScan0(int w, int h, int stride, int format, unsig
 typedef struct { uint32_t version; void *cb; int noThread, noCodecs; } StartupInput;
 extern int GdiplusStartup(uintptr_t *token, const StartupInput *in, void *out);
 extern int GdipBitmapSetPixel(void *bitmap, int x, int y, uint32_t argb);
+extern int GdipDisposeImage(void *image);
 void *SHGetFileInfo(const char *path, unsigned int attrs, SHFILEINFO *psfi, int cb, unsigned int flags)
 {
     struct stat st; void *bmp = 0; int x, y; char p[4096] = "";
@@ -20,4 +22,9 @@ void *SHGetFileInfo(const char *path, unsigned int attrs, SHFILEINFO *psfi, int 
     for (y = 2; y < 14; y++) for (x = 1; x < 15; x++) GdipBitmapSetPixel(bmp, x, y, (y == 2 || y == 13 || x == 1 || x == 14) ? 0xFF606060u : c);
     psfi->hIcon = bmp; psfi->iIcon = 0;
     return (void *)1;
+}
+
+int DestroyIcon(void *hIcon)
+{
+    return hIcon && GdipDisposeImage(hIcon) == 0;
 }
