@@ -50,7 +50,7 @@ Public Module Mivanix
         ' dissolve are not visited in this pass.
         v_Components = swassy.GetComponents(True)
         h = 0
-        For j = 0 To UBound(v_Components)
+        For j = 0 To If(v_Components Is Nothing, -1, UBound(v_Components))
             swComp = v_Components(j)
             If swComp.GetSuppression <> swComponentSuppressionState_e.swComponentSuppressed Then
                 swmodel = swComp.GetModelDoc2
@@ -77,8 +77,12 @@ Public Module Mivanix
         Try
             ' The Try encloses the whole loop, so an exception escaping one component stops the
             ' rest.
+            Dim procesados As New System.Collections.Generic.List(Of Object)
             For j = 0 To UBound(v_components_separados)
-                separar_parasolido(v_components_separados(j), True, swassy_origen)
+                If v_components_separados(j) IsNot Nothing AndAlso Not procesados.Contains(v_components_separados(j)) Then
+                    procesados.Add(v_components_separados(j))
+                    separar_parasolido(v_components_separados(j), True, swassy_origen)
+                End If
             Next
         Catch ex As Exception
 
@@ -155,9 +159,8 @@ Public Module Mivanix
                 '"*Isometric","*Trimetric","*Dimetric","Replacement Back","Replacement Bottom","Replacement Front","Replacement Left","Replacement Right","Replacement Top"
 
                 Try
-                    ' Index 7 relies on the view names coming back in the order listed above. A
-                    ' model with another set of named views gets a different view.
-                    swView = swIcam.CreateDrawViewFromModelView3(swmodel1.GetPathName, DrawingInfo(7), width, height, 0)
+                    ' The view is taken by its name, so it does not depend on the order of the list.
+                    swView = swIcam.CreateDrawViewFromModelView3(swmodel1.GetPathName, "Replacement Right", width, height, 0)
                 Catch ex As Exception
                 End Try
                 ' If the view was not created, swView is Nothing and this throws. The enclosing
@@ -181,17 +184,19 @@ Public Module Mivanix
                 End Try
                 ' Save with version 0 (current) and option 1 (silent).
                 bret = myModelView2.SaveAs(filelocation & "\" & Filename & ".slddrw", 0, 1, Nothing, nErrors, nWarnings)
+                If Not bret Then respuesta = swApp.SendMsgToUser2("NO SE HA PODIDO GUARDAR EL PLANO: " & filelocation & "\" & Filename & ".slddrw", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
 
             Catch ex As Exception
-
+                respuesta = swApp.SendMsgToUser2("ERROR AL CREAR EL PLANO: " & ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
             End Try
 
         Catch ex As Exception
-
+            respuesta = swApp.SendMsgToUser2("ERROR AL CREAR EL PLANO: " & ex.Message, swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
         End Try
 
         Try
             ' Closes the new drawing first and the model after it.
+            If swIcam IsNot Nothing AndAlso CType(swIcam, ModelDoc2).GetPathName = "" Then swApp.CloseDoc(CType(swIcam, ModelDoc2).GetTitle)
             swApp.CloseDoc(filelocation & "\" & Filename & ".slddrw")
             swApp.CloseDoc(swmodel.GetPathName)
         Catch ex As Exception
@@ -315,8 +320,8 @@ Public Module Mivanix
 
 
             thisConfig = SWMODEL.GetActiveConfiguration
-            ' partnumber0 is the base of every new file name. In the ParentName case, and for any
-            ' other source, it is not set here and keeps its previous value.
+            ' partnumber0 is the base of every new file name. For any other source, it is not set
+            ' here and keeps its previous value.
             Select Case thisConfig.BOMPartNoSource  ' Get the path of the document to be saved
                 Case swBOMPartNumberSource_e.swBOMPartNumber_ConfigurationName
                     partnumber0 = thisConfig.Name
@@ -326,6 +331,7 @@ Public Module Mivanix
                     partnumber0 = Filename
                 Case swBOMPartNumberSource_e.swBOMPartNumber_ParentName
                     Dim swconfigpadre As Configuration = thisConfig.GetParent
+                    partnumber0 = swconfigpadre.Name
                 Case 3
             End Select
             Debug.Print("Nº PIEZA 1ª CONF.   :" & partnumber0)
@@ -593,9 +599,8 @@ Public Module Mivanix
                                 Case swBOMPartNumberSource_e.swBOMPartNumber_UserSpecified
                                     nombre_config = thisConfig.AlternateName
                                 Case swBOMPartNumberSource_e.swBOMPartNumber_DocumentName
-                                    ' Filename is the module-level value last set elsewhere, not
-                                    ' this component's name.
-                                    nombre_config = Filename
+                                    ' The component's own file name, without extension.
+                                    nombre_config = Path.GetFileNameWithoutExtension(swComp.GetPathName)
                                 Case swBOMPartNumberSource_e.swBOMPartNumber_ParentName
                                     swconfigpadre = thisConfig.GetParent
                                 Case 3
