@@ -183,13 +183,13 @@ Partial Public Class SWTaskpaneHost_ZalvaRa
                     Try
                         P_ISO_SAVE_CLOSE()
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 Case True
                     Try
                         P_ISO_SAVE_CLOSE_all_docs()
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 Case Else
             End Select
