@@ -66,13 +66,14 @@ Module ZENTEVEL
 
                 Dim RUTA_FORMATOS As String = ""
                 Try
-                    ' Only the first line is used as the formats folder. A read error is swallowed
-                    ' and leaves the folder empty.
+                    ' Only the first line is used as the formats folder. A read error shows a message
+                    ' and stops.
                     leer_rutas((ruta_sw_formatos))
                     RUTA_FORMATOS = datos_RUTAS(0)
                     Debug.Print(RUTA_FORMATOS)
                 Catch ex As Exception
-
+                    respuesta = swApp.SendMsgToUser2("No se puede leer la ruta de los formatos, ejecute las opciones", swMbStop, swMbOk)
+                    Exit Sub
                 End Try
 
                 Try
@@ -153,7 +154,7 @@ Module ZENTEVEL
                             ' Strips the folder and then the extension: "C:\F\A3.slddrt" becomes
                             ' "A3.slddrt", then "A3".
                             sTemplateName = Microsoft.VisualBasic.Right(sTemplateName, Microsoft.VisualBasic.Len(sTemplateName) - Microsoft.VisualBasic.InStrRev(sTemplateName, "\"))
-                            sTemplateName = Microsoft.VisualBasic.Left(sTemplateName, Microsoft.VisualBasic.InStrRev(sTemplateName, ".") - 1)
+                            If Microsoft.VisualBasic.InStrRev(sTemplateName, ".") > 0 Then sTemplateName = Microsoft.VisualBasic.Left(sTemplateName, Microsoft.VisualBasic.InStrRev(sTemplateName, ".") - 1)
 
                             ' Sheets are compared by file name only, so a same-named format from
                             ' another folder also matches.
