@@ -245,6 +245,7 @@ saltar:
                     Dim swModel As SolidWorks.Interop.sldworks.ModelDoc2
                     swModel = swApp.OpenDoc6(name_plano_para_imprimir, SolidWorks.Interop.swconst.swDocumentTypes_e.swDocDRAWING, swOpenDocOptions_e.swOpenDocOptions_Silent Or swOpenDocOptions_e.swOpenDocOptions_ReadOnly, "", nErrors, nWarnings)
                     Dim drawingDocTarget As SolidWorks.Interop.sldworks.DrawingDoc
+                    swApp.ActivateDoc2(name_plano_para_imprimir, True, errors)
                     drawingDocTarget = swApp.ActiveDoc
                     Dim swSheet As SolidWorks.Interop.sldworks.Sheet
                     swSheet = drawingDocTarget.GetCurrentSheet
@@ -313,6 +314,7 @@ saltar:
                 End Try
                 ''hemos conseguido ver todos los nombre de las hojas
                 Dim limite As Integer = UBound(vnames_Hojas_del_documento)
+                Dim numero_hojas As Integer = 0
                 ' Each sheet is activated in turn, so each exported sheet takes its QR while active; the last is left active.
                 For contador_hojas As Integer = 0 To limite
                     ''recorre todas las hojas 
@@ -344,15 +346,22 @@ saltar:
                                 If insertar_qr_en_plano = True Then INSERTAR_QR(imgQR)
                             End If
 
-                            ReDim Preserve hojas_para_exportar(contador_hojas)
-                            hojas_para_exportar(contador_hojas) = swSheet2
+                            ReDim Preserve hojas_para_exportar(numero_hojas)
+                            hojas_para_exportar(numero_hojas) = swSheet2
+                            numero_hojas = numero_hojas + 1
 
                         End If
                     Next
                 Next
+                If numero_hojas = 0 Then
+                    MsgBox("No hay hojas para exportar: " & name_plano_para_imprimir)
+                    Exit Sub
+                End If
                 ' If anything above throws, swSheetArray stays unset.
                 swSheetArray = ObjectArrayToDispatchWrapperArray(hojas_para_exportar)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
             End Try
         End If
         swModExt = swModelActivo.Extension
@@ -433,7 +442,7 @@ saltar:
         Try
             ' The current value of preference 253 is kept in K and restored after the save. K
             ' stays 0 if the read fails.
-            K = swApp.GetUserPreferenceToggle(253) * 1
+            K = swApp.GetUserPreferenceIntegerValue(253)
         Catch ex As Exception
 
         End Try
@@ -453,8 +462,9 @@ saltar:
         Try
             ' The extension in Filename decides the output format.
             resultado_bool = swModExt.SaveAs(Filename, swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent, swExportPDFData, errors, warnings)
+            If resultado_bool = False Then MsgBox("No se pudo guardar: " & Filename)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         Try
             resultado_bool = swApp.SetUserPreferenceIntegerValue(253, K)
