@@ -215,6 +215,7 @@ Partial Public Class Aw_Treview
 
         Dim swModel_cadenas As Object
         swModel_cadenas = swapp.GetDocuments
+        If swModel_cadenas Is Nothing Then swModel_cadenas = New Object() {}
 
         'Comprobamos si los planos seleccionados están abiertos, y le pedimos al usuario que los cierre.
         'Comprobamos si está abierto el archivo origen, si es así obligamos al usuario a cerrarlo para proseguir.
@@ -385,14 +386,14 @@ Partial Public Class Aw_Treview
             Extension = System.IO.Path.GetExtension(texto)
             Dim tipo_Archivo As Long
 
-            ' The type is found by the text anywhere in the lowercased path, tested in the order
+            ' The type is found by the text anywhere in the lowercased extension, tested in the order
             ' part, assembly, drawing; 1, 2 and 3 are passed to OpenDoc6 as the document type, and
             ' any other file returns without a message.
-            If InStr(LCase(texto), "sldprt", vbBinaryCompare) > 0 Then
+            If InStr(LCase(Extension), "sldprt", vbBinaryCompare) > 0 Then
                 tipo_Archivo = 1
-            ElseIf InStr(LCase(texto), "sldasm", vbBinaryCompare) > 0 Then
+            ElseIf InStr(LCase(Extension), "sldasm", vbBinaryCompare) > 0 Then
                 tipo_Archivo = 2
-            ElseIf InStr(LCase(texto), "slddrw", vbBinaryCompare) > 0 Then
+            ElseIf InStr(LCase(Extension), "slddrw", vbBinaryCompare) > 0 Then
                 tipo_Archivo = 3
             Else
                 Me.Focus()
@@ -448,6 +449,11 @@ Partial Public Class Aw_Treview
                         ' Drawings are opened with no configuration; the node's stored name is
                         ' used as a sheet name instead.
                         swModel = swapp.OpenDoc6(texto, tipo_Archivo, swOpenDocOptions_e.swOpenDocOptions_Silent, "", swErrors, swWarnings)
+                        If swModel Is Nothing Then
+                            respuesta = swapp.SendMsgToUser2("Error abriendo el archivo", swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk)
+                            Me.Focus()
+                            Exit Sub
+                        End If
 
                     Catch ex As Exception
                         respuesta = swapp.SendMsgToUser2("Error abriendo el archivo", swMessageBoxIcon_e.swMbInformation, swMessageBoxBtn_e.swMbOk)
@@ -505,6 +511,7 @@ Partial Public Class Aw_Treview
     Public Sub generar_qr()
         ' Reset first so the flag is true only when this run saved an image.
         IMAGEN_QR_GUARDADA = False
+        imgQR.Image = Nothing
 
         If txtEscalaPixel.Text.Trim = "" Then
             MsgBox("Debe indicar la escala de los píxeles del QR que se generará.", MsgBoxStyle.Information)
@@ -512,15 +519,15 @@ Partial Public Class Aw_Treview
 
         Else
             ' Val reads only leading digits, so text such as "abc" gives 0 and becomes 4; the text
-            ' must still parse as a whole number on the next lines.
-            If Val(txtEscalaPixel.Text) = 0 Then
+            ' is read again on the next lines and only its whole part is used.
+            If Int(Val(txtEscalaPixel.Text)) = 0 Then
                 txtEscalaPixel.Text = 4
             End If
 
             Dim qrEncoder As New ThoughtWorks.QRCode.Codec.QRCodeEncoder
 
             qrEncoder.QRCodeEncodeMode = ThoughtWorks.QRCode.Codec.QRCodeEncoder.ENCODE_MODE.BYTE
-            qrEncoder.QRCodeScale = Integer.Parse(txtEscalaPixel.Text)
+            qrEncoder.QRCodeScale = CInt(Int(Val(txtEscalaPixel.Text)))
 
             ' The combo text must match these captions exactly; any other text keeps the encoder's
             ' default level.
@@ -557,8 +564,8 @@ Partial Public Class Aw_Treview
             End Try
         End If
 
-        ' This block runs even when the scale was blank, so an image left from an earlier run is
-        ' saved under the current text.
+        ' This block runs even when the scale was blank; the image was cleared above, so only an
+        ' image made by this run is saved under the current text.
         Try
             If IsNothing(imgQR.Image) Then
                 respuesta = swapp.SendMsgToUser2("No se ha generado el Código QR. Antes de guardar debe generar un código QR.", swMessageBoxIcon_e.swMbWarning, swMessageBoxBtn_e.swMbOk)
