@@ -33,8 +33,8 @@ Partial Public Class Aw_Treview
         insertar_qr_en_plano = False
 
 
-        swapp.Visible = True
         Try
+            swapp.Visible = True
         Catch ex As Exception
 
         End Try
