@@ -16,13 +16,13 @@ Partial Public Class Aw_Treview
         Dim swDoc13 As SwDMDocument13
         Try
             sDocFileName = swfilename
-            ' The type test searches the whole lowercased path, and the first match wins in the
-            ' order part, assembly, drawing.
-            If InStr(LCase(sDocFileName), "sldprt") > 0 Then
+            ' The type test uses the lowercased file extension only, in the order part,
+            ' assembly, drawing.
+            If LCase(Path.GetExtension(sDocFileName)) = ".sldprt" Then
                 nDocType = SwDmDocumentType.swDmDocumentPart
-            ElseIf InStr(LCase(sDocFileName), "sldasm") > 0 Then
+            ElseIf LCase(Path.GetExtension(sDocFileName)) = ".sldasm" Then
                 nDocType = SwDmDocumentType.swDmDocumentAssembly
-            ElseIf InStr(LCase(sDocFileName), "slddrw") > 0 Then
+            ElseIf LCase(Path.GetExtension(sDocFileName)) = ".slddrw" Then
                 nDocType = SwDmDocumentType.swDmDocumentDrawing
             Else
                 ' Any other file leaves nDocType at 0 and produces no image.
@@ -69,9 +69,9 @@ Partial Public Class Aw_Treview
                 If File.Exists(cache_preview) Then
 
                 Else
-                    ' If no preview was read, image is Nothing and Save throws. The outer Catch
-                    ' then skips the rest of this block, including closing and display.
-                    image.Save(cache_preview, System.Drawing.Imaging.ImageFormat.Bmp)
+                    ' If no preview was read, image is Nothing and nothing is saved; the
+                    ' document is still closed below.
+                    If image IsNot Nothing Then image.Save(cache_preview, System.Drawing.Imaging.ImageFormat.Bmp)
                 End If
 
 
@@ -100,6 +100,10 @@ Partial Public Class Aw_Treview
                     ' The picture is read back from the cache file, so the same path serves a
                     ' preview just written and one cached earlier. Bitmap.FromFile keeps the file
                     ' open while IMAGE2 is alive.
+                    If IMAGE2 IsNot Nothing Then
+                        PictureBox3.Image = Nothing
+                        IMAGE2.Dispose()
+                    End If
                     IMAGE2 = System.Drawing.Bitmap.FromFile(cache_preview)
                     PictureBox3.Image = IMAGE2
 
@@ -398,6 +402,8 @@ Partial Public Class Aw_Treview
 
 
                     For i = 0 To UBound(ruta_planos)
+                        If LCase(texto_completo_split_nombredoc & ".slddrw") <> LCase(System.IO.Path.GetFileName(ruta_planos(i))) OrElse
+                                LCase(texto_completo_split_nombrehoja) <> LCase(nombre_hoja_plano(i)) Then Continue For
 
                         item = ListView1.Items.Add(System.IO.Path.GetFileName(ruta_planos(i)))
 
@@ -441,7 +447,7 @@ Partial Public Class Aw_Treview
 
                     Next
                 Else
-                    For x = 0 To ListView1.Items.Count - 1
+                    For x = ListView1.Items.Count - 1 To 0 Step -1
                         Try
 
 
