@@ -484,8 +484,9 @@ Partial Public Class Aw_Treview
             Try
                 obtener_cantidad_hojas_draw(ruta_plano, array_nombres_hojas)
             Catch ex As Exception
-
+                Debug.Print("obtener_cantidad_hojas_draw: " & ex.ToString)
             End Try
+            If array_nombres_hojas Is Nothing Then array_nombres_hojas = New Object() {}
 
 
             Dim rutaplano_ As String
