@@ -316,11 +316,13 @@ Partial Public Class Aw_Treview
                 'obtiene las rutas de los drawings
                 If File.Exists(nombre_rut_dibujo) Then
 
-                    ' If the drawing cannot be opened, hojas stays Nothing and UBound throws. The
-                    ' outer Catch then skips the rest of this child, including its recursion.
-                    Dim hojas() = Nothing
+                    ' If the drawing cannot be opened, hojas stays empty and no sheet rows are
+                    ' added, but the children are still recursed under the component.
+                    Dim hojas() As Object = New Object() {}
 
                     obtener_cantidad_hojas_draw(nombre_rut_dibujo, hojas)
+
+                    nodo_padre = nodo_padre_con_dibujo
 
                     For x = 0 To UBound(hojas)
                         Dim elpadre_hoja = configuraciones_hijo
