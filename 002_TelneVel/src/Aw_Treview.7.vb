@@ -50,6 +50,7 @@ Partial Public Class Aw_Treview
             Dim strTemplateSize As String = ""
             ' GetPaperSize also sets impresora_plano for the A4, A3, A2, A1 and A0 codes (1 and 6
             ' to 11), so it must run before name_impresora_plano is filled below.
+            impresora_plano = ""
             GetPaperSize(size, strTemplateSize)
             Debug.Print("Paper Size = " + strTemplateSize)
 
@@ -230,6 +231,7 @@ Partial Public Class Aw_Treview
                 ' index 0.
                 i = 0
 
+                Try
                 Do
                     s = leer.ReadLine
 
@@ -247,6 +249,10 @@ Partial Public Class Aw_Treview
                         i = i + 1
                     End If
                 Loop Until s Is Nothing
+                Catch ex2 As Exception
+                    leer.Close()
+                    Throw
+                End Try
 
                 leer.Close()
             Else
@@ -455,6 +461,7 @@ nombredearchivo:
                     LLENAR_TREEVIEW_LOAD()
                     cargar_sin_cambio_combo_conf = False
                 Catch ex As Exception
+                    cargar_sin_cambio_combo_conf = False
                 End Try
 
             End If
