@@ -218,11 +218,13 @@ Partial Public Class Aw_Treview
                 Catch ex As Exception
                 End Try
 
-                cargar_doc_generar_arbol()
-
                 Try
-                    TreeView1.EndUpdate()
-                Catch ex As Exception
+                    cargar_doc_generar_arbol()
+                Finally
+                    Try
+                        TreeView1.EndUpdate()
+                    Catch ex As Exception
+                    End Try
                 End Try
             Catch ex As Exception
             End Try
@@ -357,7 +359,7 @@ Partial Public Class Aw_Treview
                                         Select Case Extension
                                             Case ".sldprt"
                                                 caso_especial = 1
-                                                configname_LISTADO = item.SubItems.Item(1).Text
+                                                configname_LISTADO = nombre_hoja_plano(i)
                                             Case ".sldasm"
                                                 caso_especial = 2
                                                 configname_LISTADO = nombre_hoja_plano(i)
