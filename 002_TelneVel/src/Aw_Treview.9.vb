@@ -107,8 +107,6 @@ Partial Public Class Aw_Treview
 
         Next
 
-        Stop
-
         ' Unlike AÑADIR_A_LISTVIEW, this adds every flagged entry without looking for an
         ' existing row, so calling both can list a sheet twice.
         For i = 0 To UBound(ruta_planos)
@@ -162,17 +160,19 @@ Partial Public Class Aw_Treview
 
     Private Sub B_Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
+        Dim impresion_completa As Boolean = False
         Try
 
             lanzar_impresion()
+            impresion_completa = True
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         Try
 
-            ' This shows even when printing failed, because exceptions from lanzar_impresion
-            ' are ignored.
-            respuesta = swapp.SendMsgToUser2("Impresión terminada!.", 2, 2)
+            ' This shows only when lanzar_impresion finished without an exception.
+            If impresion_completa Then respuesta = swapp.SendMsgToUser2("Impresión terminada!.", 2, 2)
         Catch ex As Exception
         End Try
 
@@ -278,8 +278,8 @@ Partial Public Class Aw_Treview
                 Next
 
                 ' formato_plano entries need at least three ";" fields. With fewer, this line
-                ' throws, and B_Aceptar_Click swallows the exception, so the remaining rows
-                ' are skipped but the finish message still appears.
+                ' throws, and B_Aceptar_Click shows the error instead of the finish message,
+                ' so the remaining rows are skipped.
                 tamaño_papel = texto_separado_formato(1)
                 indicador_tamaño_papel = texto_separado_formato(2)
 
