@@ -140,9 +140,9 @@ Public Class F_RUTAS
         Dim fs As Microsoft.VisualBasic.MyServices.FileSystemProxy
         Dim n As Integer
 
-        ' An item must be selected; with none, SelectedIndex is -1 and RemoveAt throws.
+        ' With no item selected, SelectedIndex is -1 and nothing is removed.
         indexEditar = LISTBOX.SelectedIndex
-        LISTBOX.Items.RemoveAt(indexEditar)
+        If indexEditar >= 0 Then LISTBOX.Items.RemoveAt(indexEditar)
 
         'ACTUALIZAMOS EL ARCH.TXT
         nomArch = RUTA
