@@ -11,6 +11,9 @@ Class Ftp
     <System.Runtime.InteropServices.DllImport("Shell32.dll")>
     Shared Function SHGetFileInfo(ByVal pszPath As String, ByVal dwFileAttributes As UInteger, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As UInteger) As IntPtr
     End Function
+    <System.Runtime.InteropServices.DllImport("User32.dll")>
+    Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
     'Structure que va a almacenar elinstanceo con la informacion del archivo
     Public Structure SHFILEINFO
         Public hIcon As IntPtr
@@ -105,6 +108,7 @@ Class Ftp
             If Not treeview.ImageList.Images.ContainsKey("carpeta") Then
                 SHGetFileInfo(tmp, 0, a, Runtime.InteropServices.Marshal.SizeOf(a), SHGFI_ICON Or SHGFI_SMALLICON)
                 treeview.ImageList.Images.Add("carpeta", Drawing.Icon.FromHandle(a.hIcon))
+                DestroyIcon(a.hIcon)
             End If
 
             root.ImageKey = "carpeta"
@@ -212,6 +216,7 @@ Class Ftp
                                 If Not treeview.ImageList.Images.ContainsKey("carpeta") Then
                                     SHGetFileInfo(directorio, 0, a, Runtime.InteropServices.Marshal.SizeOf(a), SHGFI_ICON Or SHGFI_SMALLICON)
                                     treeview.ImageList.Images.Add("carpeta", Drawing.Icon.FromHandle(a.hIcon))
+                                    DestroyIcon(a.hIcon)
                                 End If
                                 node.ImageKey = "carpeta"
                                 node.SelectedImageKey = "carpeta"
@@ -271,6 +276,7 @@ Class Ftp
                                 If Not treeview.ImageList.Images.ContainsKey(archivo.Extension()) Then
                                     SHGetFileInfo(fname, 0, a, Runtime.InteropServices.Marshal.SizeOf(a), SHGFI_ICON Or SHGFI_SMALLICON)
                                     treeview.ImageList.Images.Add(archivo.Extension, Drawing.Icon.FromHandle(a.hIcon))
+                                    DestroyIcon(a.hIcon)
                                 End If
                                 node.ImageKey = archivo.Extension
                                 node.SelectedImageKey = archivo.Extension
