@@ -333,7 +333,9 @@ Partial Public Class F_Configurador_soldafen
             ' the new sizes.
             MODIFICAR_DIMENSIONES(swmodel, swmodel.GetActiveConfiguration)
         Catch ex As Exception
-
+            respuesta = swApp.SendMsgToUser2("Error modificando dimensiones: " & ex.Message, swMessageBoxIcon_e.swMbStop, swMessageBoxBtn_e.swMbOk)
+            swApp.CloseDoc(RUTA_MODELO_GENERAR)
+            Exit Sub
         End Try
 
 
