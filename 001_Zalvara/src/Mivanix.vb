@@ -424,7 +424,7 @@ Public Module Mivanix
 
         Try
             arch_nuevos = rutas
-            If SWMODEL.GetPathName = "D:\Dropbox\WELDATEC\2017\01 PROYECTOS\P17-022 MIVANIX GENERAR PIEZA\stepsydxfmivanix\PARASOLIDO\Simetría" _
+            If Debugger.IsAttached AndAlso SWMODEL.GetPathName = "D:\Dropbox\WELDATEC\2017\01 PROYECTOS\P17-022 MIVANIX GENERAR PIEZA\stepsydxfmivanix\PARASOLIDO\Simetría" _
                 & "S4816039G-refuerzo inferior 5 mm^" _
                 & "S4816039G-CONTENEDOROPCION 2_v2.sldprt" Then
                 Debugger.Break()

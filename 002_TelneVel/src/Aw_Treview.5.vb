@@ -185,7 +185,7 @@ Partial Public Class Aw_Treview
 
                             End If
                         Catch ex As Exception
-                            System.Diagnostics.Debugger.Break()
+                            If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                         End Try
 
                     End If
