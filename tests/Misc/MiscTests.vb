@@ -78,6 +78,19 @@ Namespace Misc
             Assert.Equal(Path.Combine(dir, "planos"), File.ReadAllText(log).Trim())
         End Sub
 
+        <Fact> Public Sub UnaBusquedaSinCarpetaNoImpideLaSiguiente()
+            Abrir("planos/Pieza.SLDPRT")
+            Pulsar("B_buscar_planos")
+            Dim f = Abierto(Of F_Abrir_planos)()
+            Assert.Contains("PL1.slddrw|Default", Listados(f))
+            Dim carpeta = C(Of TextBox)(f, "txtDir")
+            carpeta.Text = ""
+            Assert.ThrowsAny(Of ArgumentException)(Sub() C(Of Button)(f, "btnBuscar").PerformClick())
+            carpeta.Text = Directory.CreateDirectory(Path.Combine(dir, "sin planos")).FullName
+            C(Of Button)(f, "btnBuscar").PerformClick()
+            Assert.Empty(Listados(f))
+        End Sub
+
         <Fact> Public Sub LosPlanosHalladosMuestranLaConfiguracionActivaOUnaHija()
             Abrir("planos/Pieza.SLDPRT")
             Pulsar("B_buscar_planos")
@@ -153,6 +166,15 @@ Namespace Misc
             Dim plano = CType(app.ActiveDoc, DrawingDoc)
             Dim nuevo = Path.Combine(dir, "formatos") & "\A3 nuevo.slddrt"
             Assert.Equal({nuevo, "a4 - iso.slddrt", nuevo}, {"Hoja1", "Hoja2", "Hoja3"}.Select(Function(h) CType(plano.Sheet(h), Sheet).GetTemplateName()).ToArray())
+        End Sub
+
+        <Fact> Public Sub LaCarpetaDeFormatosNoMuestraLaTablaDeCambios()
+            Directory.CreateDirectory(carpetaZ)
+            File.WriteAllLines(tabla, {"a3 - iso;A3 nuevo"})
+            app.RunMenuItem("opciones_formatos_zentevel")
+            Dim f = Abierto(Of F_Opciones_Zentevel)()
+            Assert.Equal({"a3 - iso;A3 nuevo"}, C(Of ListBox)(f, "ListBox1").Items.Cast(Of String).ToArray())
+            Assert.Empty(C(Of ListBox)(f, "ListBox2").Items)
         End Sub
 
         <Fact> Public Sub ElCambioDeFormatoTomaLaPrimeraLineaQueCoincide()

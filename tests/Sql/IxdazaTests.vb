@@ -61,6 +61,9 @@ Namespace Sql
             Assert.Equal("MOT-L", Ctl(Of TextBox)(f, "T_MOTOR").Text)
             Assert.Equal("M2-50H", Combo("C_MOTOR").Text)
             Assert.Equal("ffnl08", Combo("C_TAMBOR").Text)
+            ' A size no thickness row covers leaves no thickness, frame, weight or motor of the size before.
+            Ctl(Of NumericUpDown)(f, "N_Ancho").Value = 3500
+            Assert.Equal({"", "", "0", "", ""}, {Combo("C_ESPESOR").Text, Combo("C_BASTIDOR").Text, Ctl(Of TextBox)(f, "T_PESO").Text, Ctl(Of TextBox)(f, "T_MOTOR").Text, Combo("C_MOTOR").Text})
         End Sub
 
         <Fact>
