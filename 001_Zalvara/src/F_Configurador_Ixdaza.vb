@@ -67,7 +67,7 @@ Partial Friend Class F_Configurador_Ixdaza
     ''' Declared WithEvents so the BindingSource's own events, such as position changes, can be
     ''' handled with Handles clauses.
     ''' </summary>
-    ' bs is built once, as the fuller New BindingSource in .2.vb.
+    ' bs is built once, as the fuller New BindingSource in F_Configurador_Ixdaza.Campos.vb.
     'Private WithEvents bs As BindingSource 'variable para relacionar información con la datagrid
 
     ''' <summary>
