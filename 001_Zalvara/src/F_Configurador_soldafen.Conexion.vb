@@ -9,7 +9,7 @@ Partial Public Class F_Configurador_soldafen
     Inherits System.Windows.Forms.Form
 
 #Region "declaraciones"
-    ' bs is built once, as the fuller New BindingSource in .2.vb.
+    ' bs is built once, as the fuller New BindingSource in F_Configurador_soldafen.Campos.vb.
     'Private WithEvents bs As BindingSource
     Private nombre_tabla As String
 #End Region
