@@ -18,7 +18,7 @@ Partial Public Class F_Filebox_QR
     Dim swmodel_file_name_temp As String
     Dim swExportPDFData As SolidWorks.Interop.sldworks.ExportPdfData
 
-    ' actualizar: the Button declared in F_Filebox_QR.2.vb
+    ' actualizar: the Button declared in F_Filebox_QR.Transferencias.vb
     Friend WithEvents t_path_ftp_REMOTO As System.Windows.Forms.TextBox
     Friend WithEvents t_path_ftp_local As System.Windows.Forms.TextBox
 
