@@ -1,3 +1,4 @@
+Imports ThoughtWorks.QRCode.Codec
 Imports SolidWorks.Interop.sldworks
 Imports SolidWorks.Interop.swconst
 Imports SolidWorks.Interop.swdocumentmgr

@@ -1,4 +1,0 @@
-Partial Class SWTaskpaneHost_ZalvaRa
-    Inherits System.Windows.Forms.UserControl
-
-End Class
