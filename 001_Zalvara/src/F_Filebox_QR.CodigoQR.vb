@@ -30,8 +30,8 @@ Partial Public Class F_Filebox_QR
 
 #Region "Valores Especiales QR"
     ''' <summary>
-    ''' Builds a text listing of every custom property of one configuration of swModel, one "name -
-    ''' value" line each, ending with a rule line.
+    ''' Returns every custom property of one configuration of swModel as an N x 2 array: column 0
+    ''' the name, column 1 the resolved value. The text listing built beside it is only printed.
     ''' </summary>
     Private Function getProperties(ByVal swModel As SolidWorks.Interop.sldworks.ModelDoc2, ByVal configName As String)
         Dim longstatus As Long
