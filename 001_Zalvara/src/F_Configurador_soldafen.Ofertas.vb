@@ -60,7 +60,7 @@ Partial Public Class F_Configurador_soldafen
 
             swComp = obj_comp(cont_comp)
 
-            If swComp.GetSuppression = 2 Or swComp.GetSuppression = 3 Then
+            If swComp.GetSuppression = swComponentSuppressionState_e.swComponentFullyResolved Or swComp.GetSuppression = swComponentSuppressionState_e.swComponentResolved Then
                 swmodel = swComp.GetModelDoc2
                 Debug.Print(swmodel.GetTitle)
                 Debug.Print(swmodel.GetPathName)

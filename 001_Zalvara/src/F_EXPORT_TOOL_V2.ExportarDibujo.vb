@@ -129,7 +129,7 @@ Partial Public Class F_EXPORT_TOOL_V2
 EXPORTAR_PDF:
                     Dim swex As SolidWorks.Interop.sldworks.ExportPdfData
                     ' Export data type 1 is the PDF settings object. It is reset to 2D here.
-                    swex = swApp.GetExportFileData(1)
+                    swex = swApp.GetExportFileData(swExportDataFileType_e.swExportPdfData)
                     swex.ExportAs3D = False
                     value = swex.ExportAs3D
 
@@ -169,7 +169,7 @@ EXPORTAR_PDF:
 EXPORTAR_3DPDF:
 
                     Dim swexpdf As SolidWorks.Interop.sldworks.ExportPdfData
-                    swexpdf = swApp.GetExportFileData(1)
+                    swexpdf = swApp.GetExportFileData(swExportDataFileType_e.swExportPdfData)
                     swexpdf.ExportAs3D = True
                     value = swexpdf.ExportAs3D
                     ' The "-3D" suffix keeps the 3D PDF from overwriting the 2D one, for example

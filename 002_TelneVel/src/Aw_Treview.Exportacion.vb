@@ -365,7 +365,7 @@ saltar:
             End Try
         End If
         swModExt = swModelActivo.Extension
-        swExportPDFData = swApp.GetExportFileData(1)
+        swExportPDFData = swApp.GetExportFileData(swExportDataFileType_e.swExportPdfData)
 
         ' Only the sheets in swSheetArray go into the PDF.
         resultado_bool = swExportPDFData.SetSheets(swExportDataSheetsToExport_e.swExportData_ExportSpecifiedSheets, swSheetArray)
