@@ -5,7 +5,6 @@ Partial Public Class F_DXF_NEW
     Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
-    Private Const swUIN As Integer = 12
     Private iniciado As Boolean 'False mientras el diseñador pone las casillas
 
     Public Sub New()
