@@ -289,7 +289,6 @@ Partial Public Class F_Filebox_QR
 
                         'espero a que genere todas las capturas del modelo
                         Thread.Sleep(7000)
-                        formulario_html.Dispose()
 
                         'EDITO el HTML para ponerle las imágenes
                         Try

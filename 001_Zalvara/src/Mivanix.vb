@@ -154,8 +154,6 @@ Public Module Mivanix
                 Dim swView As SolidWorks.Interop.sldworks.View
                 Dim Dims As Object, Centers As Object, xs As Double, ys As Double
 
-                Dim DrawingInfo As Object
-                DrawingInfo = swmodel.GetModelViewNames()
                 '"*Isometric","*Trimetric","*Dimetric","Replacement Back","Replacement Bottom","Replacement Front","Replacement Left","Replacement Right","Replacement Top"
 
                 Try
@@ -196,7 +194,7 @@ Public Module Mivanix
 
         Try
             ' Closes the new drawing first and the model after it.
-            If swIcam IsNot Nothing AndAlso CType(swIcam, ModelDoc2).GetPathName = "" Then swApp.CloseDoc(CType(swIcam, ModelDoc2).GetTitle)
+            If swNewDrawing2 IsNot Nothing AndAlso swNewDrawing2.GetPathName = "" Then swApp.CloseDoc(swNewDrawing2.GetTitle)
             swApp.CloseDoc(filelocation & "\" & Filename & ".slddrw")
             swApp.CloseDoc(swmodel.GetPathName)
         Catch ex As Exception
