@@ -30,20 +30,20 @@ runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
 # Each area of tests runs in its own runner process: Mono's WinForms (X11) now and then dies of a native crash
 # (SIGSEGV) once many windows and worker threads have come and gone in one process, or stalls in its X11 driver or
-# its crash report when windows come and go on two threads at once (the licence classes show their messages from
-# worker threads); an area whose runner dies that way, or is stopped after 5 minutes (with a thread dump), is run
-# once more.
+# its crash report when windows come and go on two threads at once (the licence classes and the Export Tool show
+# their messages from worker threads); an area whose runner dies that way, or is stopped after 5 minutes (with a
+# thread dump), is run again, up to twice.
 areas=$(ls -d tests/*/ | xargs -n1 basename | grep -vE '^(Common|data|bin.*|obj.*)$')
 [ $# -gt 0 ] && areas=ALL
 rc=0
 set +e
 for area in $areas; do
   filter=(-namespace "Tests.$area"); [ "$area" = ALL ] && filter=("$@")
-  for try in 1 2; do
+  for try in 1 2 3; do
     xvfb-run -a -s "-screen 0 1280x1024x24" timeout -s QUIT -k 10 300 mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "${filter[@]}" > "$out.$area" 2>&1
     r=$?
     grep -q "Native Crash Reporting" "$out.$area" || [ $r -eq 124 ] || [ $r -eq 137 ] || break
-    [ $try -eq 1 ] && echo "$area: the runner crashed or stalled (exit $r); it runs once more" >&2
+    [ $try -lt 3 ] && echo "$area: the runner crashed or stalled (exit $r); it runs again" >&2
   done
   cat "$out.$area" | tee -a "$out"
   [ $r -ne 0 ] && rc=$r
