@@ -233,7 +233,7 @@ Partial Class F_Configurador_Ixdaza
             App.Range("B12").Value = GAP_DINTEL_GUIA
             App.Range("B13").Value = ESPESOR_PANEL
             App.Range("B14").Value = ALTO_LUZ_INCRUSTADA
-            App.Range("B14").Value = ANCHO_LUZ_INCRUSTADA
+            App.Range("B20").Value = ANCHO_LUZ_INCRUSTADA
             App.Range("B15").Value = INCUSTRADA
             App.Range("B16").Value = TIPO_INCRUSTADA
             App.Range("B17").Value = ESPACIO_HUECO_PANEL

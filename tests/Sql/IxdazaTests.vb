@@ -90,6 +90,8 @@ Namespace Sql
             Assert.Contains("cell B8=3000", text)
             Assert.Contains("cell B9=2000", text)
             Assert.Contains("cell B10=90", text)
+            Assert.Contains("cell B14=2000", text) ' the inlay light's height and width (the form's defaults)
+            Assert.Contains("cell B20=800", text)
             Assert.Contains("cell B24=P11", text)
             Assert.Contains("component I000011-LAMA.SLDPRT|090", text)
         End Sub
