@@ -45,8 +45,8 @@ Partial Public Class F_DXF_NEW
 
         Dim UnitConvert As Double
 
-        ' The quantity restarts at 0 on every call, so a part whose path and configuration are not
-        ' found below is recorded with quantity 0.
+        ' The quantity restarts at 0 for each part below, where it counts the children at this level
+        ' with the same path and configuration.
         numComp = 0
 
         Dim aComponents As Object = swComp.GetChildren
@@ -89,7 +89,7 @@ Partial Public Class F_DXF_NEW
                     swCompModel = swChildComp.GetModelDoc2
                     ' Type 1 is a part document. Assemblies and drawings are not exported, but
                     ' their children are still walked at siguiente_paso.
-                    If swCompModel.GetType = 1 Then 'lo haga sólo para piezas
+                    If swCompModel IsNot Nothing AndAlso swCompModel.GetType = 1 Then 'lo haga sólo para piezas
                         Try
                             ' A part whose path and configuration are already in the spreadsheet
                             ' lists is skipped, so it gets no second row or second export. While
@@ -123,7 +123,8 @@ Partial Public Class F_DXF_NEW
                         ListBody = swPart.GetBodies2(swAllBodies, True)
 
                         ' Only the first body decides whether the part counts as sheet metal. A
-                        ' part that is not sheet metal goes straight to the recursion.
+                        ' part that is not sheet metal, or has no body, goes straight to the recursion.
+                        If ListBody Is Nothing Then GoTo siguiente_paso
                         aBody = ListBody(0)
                         If aBody.IsSheetMetal = 0 Then
                             GoTo siguiente_paso
@@ -173,9 +174,10 @@ Partial Public Class F_DXF_NEW
                         End If
 
                         Try
-                            For jj As Integer = 0 To conta - 1
-                                If (vector_piezas_exportar(jj) = swChildComp.GetPathName And vector_configuraciones_piezas_exportar(jj) = swChildComp.ReferencedConfiguration) Then
-                                    numComp = vector_cantidades_piezas_exportar(jj)
+                            numComp = 0
+                            For jj As Integer = 0 To UBound(aComponents)
+                                If (aComponents(jj).GetPathName = swChildComp.GetPathName And aComponents(jj).ReferencedConfiguration = swChildComp.ReferencedConfiguration) Then
+                                    numComp = numComp + 1
                                 End If
 
                             Next
@@ -367,7 +369,7 @@ Partial Public Class F_DXF_NEW
                                     Dim a, b As Integer
                                     a = LBound(open_docs)
                                     b = UBound(open_docs)
-                                    Dim salida As Boolean
+                                    Dim salida As Boolean = False
                                     ' Paths are compared case-insensitively because Windows paths
                                     ' ignore case. After the loop swmodel_inicial holds the last
                                     ' document in the list, and that document is reactivated when
@@ -449,12 +451,13 @@ Partial Public Class F_DXF_NEW
 
                                         End Try
 
-                                        ' The drawing is closed whether or not a PDF was printed,
-                                        ' so drawings do not pile up across parts.
-                                        swApp.CloseDoc(SWDRAWING_OUT)
+                                        ' A drawing this export opened is closed whether or not a PDF
+                                        ' was printed, so drawings do not pile up across parts; one the
+                                        ' user had open stays open with its edits.
+                                        If Not salida Then swApp.CloseDoc(SWDRAWING_OUT)
 
                                     Else
-                                        swApp.CloseDoc(SWDRAWING_OUT)
+                                        If Not salida Then swApp.CloseDoc(SWDRAWING_OUT)
                                     End If
                                 End If
                             End If
