@@ -54,7 +54,7 @@ Public Module Mivanix
             swComp = v_Components(j)
             If swComp.GetSuppression <> swComponentSuppressionState_e.swComponentSuppressed Then
                 swmodel = swComp.GetModelDoc2
-                If swmodel.GetType = swDocumentTypes_e.swDocASSEMBLY Then
+                If swmodel IsNot Nothing AndAlso swmodel.GetType = swDocumentTypes_e.swDocASSEMBLY Then
                     bret = swComp.Select4(False, Nothing, False)
                     boolstatus = swassy.DissolveSubAssembly()
                 End If
@@ -601,6 +601,7 @@ Public Module Mivanix
                                     nombre_config = Path.GetFileNameWithoutExtension(swComp.GetPathName)
                                 Case swBOMPartNumberSource_e.swBOMPartNumber_ParentName
                                     swconfigpadre = thisConfig.GetParent
+                                    nombre_config = swconfigpadre.Name
                                 Case 3
                             End Select
                         End If

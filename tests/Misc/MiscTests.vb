@@ -187,6 +187,7 @@ Namespace Misc
         End Sub
 
         <Fact> Public Sub SepararEnsamblajeGuardaUnaPiezaPorCuerpo()
+            File.AppendAllText(Path.Combine(dir, "separar", "Conjunto.SLDASM"), "component Falta.SLDPRT|Default" & vbLf) ' a component whose file is missing
             Abrir("separar/Conjunto.SLDASM")
             app.RunMenuItem("separar_ensamblaje")
             Assert.Equal({"Soldadura1.sldprt", "Soldadura2.sldprt", "Soldadura3.sldprt"},
