@@ -138,8 +138,8 @@ EXPORTAR_PDF:
                     Dim idims() As System.Runtime.InteropServices.DispatchWrapper
                     ReDim idims(0 To iDwgPaperSize)
                     Dim swDraw As DrawingDoc
-                    ' The PDF section treats swmodel as a drawing. If the cast throws, the outer
-                    ' Try ends the export of the remaining formats.
+                    ' The PDF section treats swmodel as a drawing only when it is one (type 3); a
+                    ' part or assembly is saved with the same 2D data.
                     If swmodel.GetType = 3 Then
                     swDraw = swmodel
                     dims = swDraw.GetSheetNames

@@ -306,6 +306,7 @@ salir:
 
                 Case swBOMPartNumberSource_e.swBOMPartNumber_ParentName
                     swconfigpadre = thisConfig.GetParent
+                    partnumberppal = swconfigpadre.Name
 
                 Case swBOMPartNumberSource_e.swBOMPartNumber_UserSpecified
                 Case Else
@@ -481,6 +482,7 @@ salir:
 
                                 Case swBOMPartNumberSource_e.swBOMPartNumber_ParentName
                                     swconfigpadre = thisConfig.GetParent
+                                    partnumberppal = swconfigpadre.Name
 
                                 Case swBOMPartNumberSource_e.swBOMPartNumber_UserSpecified
                                 Case Else

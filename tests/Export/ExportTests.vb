@@ -94,6 +94,11 @@ Namespace Export
             f.Close()
             Abrir("bracket.slddrw")
             Assert.Equal({"bracket.slddrw|Hoja1", "bracket.slddrw|Hoja2"}, Filas(1))
+            f.Close()
+            ' A component in a derived configuration takes its part number from the parent configuration.
+            File.WriteAllText(Path.Combine(dir, "derivada.sldasm"), "type assembly" & vbLf & "config Default" & vbLf & "component bracket.sldprt|Default" & vbLf & "component bracket.sldprt|Largo-D" & vbLf)
+            Abrir("derivada.sldasm")
+            Assert.Equal({"derivada.sldasm|derivada", "bracket.sldprt|bracket", "bracket.sldprt|Largo"}, Filas(2))
         End Sub
 
         ' Job 2: a folder's documents by kind, with and without subfolders.
