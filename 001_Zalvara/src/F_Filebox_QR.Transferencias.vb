@@ -169,9 +169,10 @@ Partial Public Class F_Filebox_QR
             Dim remoto As String = destino.Tag.ToString
             Console.WriteLine("upload " & local & " -> " & remoto)
 
+            Dim subida_ok As Boolean = True
             ' Local folder tags end in "\". Only single files can be uploaded from the PC tree.
             If Not origen.Tag.ToString.Substring(origen.Tag.ToString.Length - 1) = "\" Then
-                Me.ftp.upload_fichero(local, remoto)
+                subida_ok = Me.ftp.upload_fichero(local, remoto)
             Else
                 respuesta = swApp.SendMsgToUser2("No se pueden subir Carpetas al directorio FTP", SwConst.swMessageBoxIcon_e.swMbStop, SwConst.swMessageBoxBtn_e.swMbOk)
                 Me.contenedor.Enabled = True
@@ -183,7 +184,8 @@ Partial Public Class F_Filebox_QR
             Me.ftp.actualizar(destino)
             Me.contenedor.Enabled = True
             Me.Cursor = Cursors.Default
-            respuesta = swApp.SendMsgToUser2("Subida finalizada", SwConst.swMessageBoxIcon_e.swMbInformation, SwConst.swMessageBoxBtn_e.swMbOk)
+            ' A failed upload has already shown its error, so it is not reported as finished.
+            If subida_ok Then respuesta = swApp.SendMsgToUser2("Subida finalizada", SwConst.swMessageBoxIcon_e.swMbInformation, SwConst.swMessageBoxBtn_e.swMbOk)
             Me.Focus()
         Catch ex As Exception
             respuesta = swApp.SendMsgToUser2(ex.Message, SwConst.swMessageBoxIcon_e.swMbWarning, SwConst.swMessageBoxBtn_e.swMbOk)
@@ -206,12 +208,13 @@ Partial Public Class F_Filebox_QR
 
             Console.WriteLine("upload " & local & " -> " & remoto)
 
+            Dim subida_ok As Boolean = True
             ' A path ending in "\" is treated as a folder and uploaded whole. A file is stored
             ' under the name typed in T_nombre_en_ftp plus Extension_salida.
             If Not local.ToString.Substring(local.ToString.Length - 1) = "\" Then
 
                 Try
-                    Me.ftp.upload_fichero_model(local, remoto, Me.T_nombre_en_ftp.Text & Extension_salida)
+                    subida_ok = Me.ftp.upload_fichero_model(local, remoto, Me.T_nombre_en_ftp.Text & Extension_salida)
 
                 Catch ex As Exception
                 End Try
@@ -224,10 +227,13 @@ Partial Public Class F_Filebox_QR
             Me.contenedor.Enabled = True
             Me.Cursor = Cursors.Default
 
-            respuesta = swApp.SendMsgToUser2("Subida finalizada", SwConst.swMessageBoxIcon_e.swMbInformation, SwConst.swMessageBoxBtn_e.swMbOk)
+            ' A failed upload has already shown its error, so it is not reported as finished.
+            If subida_ok Then respuesta = swApp.SendMsgToUser2("Subida finalizada", SwConst.swMessageBoxIcon_e.swMbInformation, SwConst.swMessageBoxBtn_e.swMbOk)
             Me.Focus()
         Catch ex As Exception
             respuesta = swApp.SendMsgToUser2(ex.Message, SwConst.swMessageBoxIcon_e.swMbWarning, SwConst.swMessageBoxBtn_e.swMbOk)
+            Me.contenedor.Enabled = True
+            Me.Cursor = Cursors.Default
             Return
         End Try
 
@@ -258,14 +264,13 @@ Partial Public Class F_Filebox_QR
             End Try
 
 
-            ' The position of the matching name is converted to Environment.SpecialFolder and
-            ' passed to GetFolderPath. If that throws, the error is swallowed and the loop keeps
-            ' looking.
+            ' The matching name is read as an Environment.SpecialFolder and passed to
+            ' GetFolderPath. If that throws, the error is swallowed and the loop keeps looking.
             For Variables_Globales.i = 0 To UBound(archivos)
                 If System.IO.Path.GetFileName(destino.Tag.ToString) = archivos(Variables_Globales.i) Then
                     Try
-                        destino_local = Environment.GetFolderPath(Variables_Globales.i)
-                        ruta_descarga = destino_local
+                        destino_local = Environment.GetFolderPath([Enum].Parse(GetType(Environment.SpecialFolder), archivos(Variables_Globales.i)))
+                        ruta_descarga = destino_local & "\"
                         ' The jump skips the Desktop, Mi Pc and parent-folder branches, so destino
                         ' stays the selected node and that node is the one refreshed after the
                         ' download.
@@ -313,13 +318,14 @@ Partial Public Class F_Filebox_QR
 
             Console.WriteLine("download " & ruta_descarga & " <- " & remoto)
 
+            Dim descarga_ok As Boolean
             Try
                 ' A remote tag ending in "/" is a folder and is downloaded with download_carpeta,
                 ' otherwise as a single file.
                 If Not origen.Tag.ToString.Substring(origen.Tag.ToString.Length - 1) = "/" Then
-                    Me.ftp.download_fichero(remoto, ruta_descarga)
+                    descarga_ok = Me.ftp.download_fichero(remoto, ruta_descarga)
                 Else
-                    Me.ftp.download_carpeta(remoto, ruta_descarga)
+                    descarga_ok = Me.ftp.download_carpeta(remoto, ruta_descarga)
                 End If
             Catch ex As Exception
                 ' The FTP error text is replaced by a generic message asking for another local
@@ -337,9 +343,13 @@ Partial Public Class F_Filebox_QR
             Me.Cursor = Cursors.Default
 
 
-            respuesta = swApp.SendMsgToUser2("Descarga finalizada", SwConst.swMessageBoxIcon_e.swMbInformation, SwConst.swMessageBoxBtn_e.swMbOk)
+            ' A failed download has already shown its error, so it is not reported as finished.
+            If descarga_ok Then respuesta = swApp.SendMsgToUser2("Descarga finalizada", SwConst.swMessageBoxIcon_e.swMbInformation, SwConst.swMessageBoxBtn_e.swMbOk)
 
         Catch ex As Exception
+            respuesta = swApp.SendMsgToUser2(ex.Message, SwConst.swMessageBoxIcon_e.swMbWarning, SwConst.swMessageBoxBtn_e.swMbOk)
+            Me.contenedor.Enabled = True
+            Me.Cursor = Cursors.Default
             Me.Focus()
 
         End Try

@@ -171,6 +171,36 @@ Namespace Ftp
             Assert.Equal("http://files.example/" & dir & "/plano.pdf", C(Of TextBox)("txtTextoQR").Text)
         End Sub
 
+        ' Transfers to a folder removed since it was listed show their error, are not reported as finished and leave the window usable.
+        <Fact> Public Sub FailedTransfersAreNotReportedAsFinished()
+            Directory.CreateDirectory(Path.Combine(Root, dir, "borrada"))
+            Directory.CreateDirectory(Path.Combine(local, "borrada"))
+            Dim pieza = Path.Combine(local, "pieza.SLDPRT")
+            File.WriteAllText(pieza, "type part" & vbLf & "config Default" & vbLf)
+            Dim app As New SolidWorks.Interop.sldworks.SldWorks()
+            app.OpenDoc6(pieza, 1, 0, "", 0, 0)
+            Answering(DialogResult.OK, Sub() OpenAndConnect(app:=app))
+            Walk("filesystem_remoto", "\", dir, "borrada")
+            Directory.Delete(Path.Combine(Root, dir, "borrada"))
+            C(Of ComboBox)("C_tipo_Archivo").SelectedItem = "Pdf"
+            C(Of TextBox)("T_nombre_en_ftp").Text = "plano"
+            For Each accion In {"B_upload_model", "b_upload"}
+                C(Of RadioButton)("r_pc_file").Checked = accion = "b_upload"
+                LocalFolder("local.txt")
+                Dim textos = Answering(DialogResult.OK, Sub() C(Of Button)(accion).PerformClick())
+                Assert.NotEmpty(textos)
+                Assert.DoesNotContain("Subida finalizada", textos)
+            Next
+            Walk("filesystem_remoto", "\", dir, "remoto.txt")
+            LocalFolder("borrada")
+            Directory.Delete(Path.Combine(local, "borrada"))
+            Dim descarga = Answering(DialogResult.OK, Sub() C(Of Button)("b_download").PerformClick())
+            Assert.NotEmpty(descarga)
+            Assert.DoesNotContain("Descarga finalizada", descarga)
+            Assert.True(C(Of Panel)("contenedor").Enabled)
+            Assert.Equal(Cursors.Default, f.Cursor)
+        End Sub
+
         <Fact> Public Sub UploadBuildsTheUrlAndItsQrImage()
             Answering(DialogResult.OK, Sub() OpenAndConnect())
             C(Of RadioButton)("r_pc_file").Checked = True
