@@ -313,7 +313,7 @@ Class Ftp
     ''' </summary>
     Function existeObjeto(ByVal dir As String, ByVal host As String, ByVal usuario As String, ByVal password As String) As Boolean
         'Evaluamos si el directorio existe : True /False
-        Dim peticion As System.Net.FtpWebRequest = CType(System.Net.WebRequest.Create(New Uri(host)), System.Net.FtpWebRequest)
+        Dim peticion As System.Net.FtpWebRequest = CType(System.Net.WebRequest.Create(New Uri(New Uri(host), dir)), System.Net.FtpWebRequest)
         peticion.Credentials = New System.Net.NetworkCredential(usuario, password)
         peticion.Method = "MDTM"
         peticion.UsePassive = False
