@@ -61,7 +61,9 @@ Partial Public Class Aw_Treview
 
             Try
                 Dim cache_preview As String
-                cache_preview = carpeta_cache & "\" & Path.GetFileNameWithoutExtension(swfilename) & "-" & configname & ".bmp"
+                ' The name keeps the extension and a code of the whole path, so a part and an assembly,
+                ' or two folders, with the same name and configuration get one preview each.
+                cache_preview = carpeta_cache & "\" & Path.GetFileName(swfilename) & "-" & configname & "-" & Hex(LCase(swfilename).GetHashCode()) & ".bmp"
                 cache_preview = Path.GetFullPath(cache_preview) ' GDI+ under Mono takes "/" only
 
                 ' An existing cache file is kept as it is, so a preview that has since changed

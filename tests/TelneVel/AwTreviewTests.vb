@@ -78,6 +78,22 @@ Namespace TelneVel
             Assert.NotNull(C(Of PictureBox)("PictureBox3").Image)
             Assert.Empty(messages.Texts)
         End Sub
+
+        <Fact>
+        Public Sub A_part_and_an_assembly_of_one_name_keep_their_own_preview()
+            OpenAndFill()
+            File.WriteAllText(Path.Combine(dir, "Caja.sldprt"), "type part" & vbLf & "config Default" & vbLf)
+            File.WriteAllText(Path.Combine(dir, "Caja.sldasm"), "type assembly" & vbLf & "config Default" & vbLf)
+            Dim vistas As New List(Of String)
+            For Each doc In {"Caja.sldprt", "Caja.sldasm"}
+                f.CREAR_IMAGEN_DE_DOC(Path.Combine(dir, doc), "Default")
+                Using ms As New MemoryStream()
+                    C(Of PictureBox)("PictureBox3").Image.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                    vistas.Add(Convert.ToBase64String(ms.ToArray()))
+                End Using
+            Next
+            Assert.NotEqual(vistas(0), vistas(1))
+        End Sub
         Private Function Node(text As String, Optional index As Integer = 0) As TreeNode
             Return Nodes().Where(Function(n) n.Text = text).ElementAt(index)
         End Function
