@@ -243,12 +243,14 @@ Namespace Pane
             Abrir("Conjunto.sldasm")
             Dim lista As F_Lista_Planos = Nothing
             Dim reloj As New Timer With {.Interval = 200}
+            ' Asked on each tick until it closes: Mono ignores a Close while the message its Load shows is still open.
             AddHandler reloj.Tick, Sub()
-                                       lista = Application.OpenForms.OfType(Of F_Lista_Planos)().FirstOrDefault()
-                                       If lista IsNot Nothing Then reloj.Stop() : lista.Close()
+                                       Dim abierta = Application.OpenForms.OfType(Of F_Lista_Planos)().FirstOrDefault()
+                                       If abierta IsNot Nothing Then lista = abierta : abierta.Close()
                                    End Sub
             reloj.Start()
             Pulsar("B_Imprimir_Planos")
+            reloj.Stop()
             Assert.NotNull(lista)
             Assert.Same(app, lista.swapp)
             Assert.Same(lista, form_lista_planos)
